@@ -1,0 +1,65 @@
+using System;
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using Microsoft.Win32;
+using static System.Windows.Forms.Application;
+using static Microsoft.Win32.Registry;
+
+namespace OblaTia_Client_Installer
+{
+    public partial class frmClientSetup
+    {
+        private void btnNext_Click(object sender, EventArgs e)
+        {
+            string StartupDir = StartupPath;
+            // Removes every "\Client Setup", case-sensitive, so "D:\OblaTia\Client Setup" becomes
+            // "D:\OblaTia".
+            string SharedDir = StartupDir.Replace(@"\Client Setup", "");
+            SaveSetting("OblaTia", "SharedDirectory", SharedDir);
+            System.Diagnostics.Process.Start(StartupDir + @"\setup.exe");
+            Close();
+        }
+
+        private void frmClientSetup_Load(object sender, EventArgs e)
+        {
+            MinimumSize = Size;
+            MaximumSize = Size;
+            // Runs the Next step from Load, so setup starts and the form closes before it is ever
+            // painted; e is null here.
+            btnNext_Click(this, null);
+        }
+
+        private bool SaveSetting(string ProductName, string KeyName, string KeyValue)
+        {
+            RegistryKey softWare;
+
+            // The trailing backslash makes the key SOFTWARE\OblaTia\ under the current user.
+            AddSlashIfMissing(ref ProductName);
+
+            string KeyFolderName = @"SOFTWARE\" + ProductName;
+            try
+            {
+                softWare = CurrentUser;
+                var newSubKey = softWare.CreateSubKey(KeyFolderName);
+                newSubKey.SetValue(KeyName, KeyValue);
+                newSubKey.Close();
+                softWare.Close();
+            }
+            catch (Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                ProjectData.ClearProjectError();
+                // Any registry failure returns false, and setup still starts.
+                return false;
+            }
+
+            return true;
+        }
+
+        private void AddSlashIfMissing(ref string KeyFolderName)
+        {
+            if (!KeyFolderName.EndsWith(@"\"))
+                KeyFolderName = KeyFolderName + @"\";
+        }
+    }
+}

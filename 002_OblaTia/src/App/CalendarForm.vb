@@ -1,0 +1,7 @@
+Option Compare Text
+Namespace App
+Partial Class CalendarForm
+
+
+End Class
+End Namespace
