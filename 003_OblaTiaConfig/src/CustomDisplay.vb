@@ -53,7 +53,7 @@ Public Class MatchValueListCollection
         If Not ob Is Nothing Then List.Remove(ob)
     End Sub
 
-    Public ReadOnly Property Item(ByVal index As Integer) As MatchValueList
+    Default Public ReadOnly Property Item(ByVal index As Integer) As MatchValueList
         Get
             Return CType(List.Item(index), MatchValueList)
         End Get
@@ -207,7 +207,7 @@ Public Class CustomDisplayCollection
         End If
     End Sub
 
-    Public ReadOnly Property Item(ByVal index As Integer) As CustomDisplay
+    Default Public ReadOnly Property Item(ByVal index As Integer) As CustomDisplay
         Get
             Return CType(List.Item(index), CustomDisplay)
         End Get

@@ -69,7 +69,7 @@ Public Class SetupTools
     End Sub
 
     ''' <summary>
-    ''' The setup file and TitleDB are copied only when NewDir has no OblatiaSetup.xml yet, so an
+    ''' The setup file and TitleDB are copied only when NewDir has no OblaTiaSetup.xml yet, so an
     ''' existing shared setup is never replaced. Reports and ImageAttachments files are copied every
     ''' time and overwrite existing ones.
     ''' </summary>
@@ -88,7 +88,7 @@ Public Class SetupTools
         NewDirectory = NewDir
         If Not NewDirectory.EndsWith("\") Then NewDirectory &= "\"
 
-        Dim filetocreate As String = "OblatiaSetup.xml"
+        Dim filetocreate As String = "OblaTiaSetup.xml"
         Try
             Dim msg As String = ""
             Dim success As Boolean = False
@@ -97,7 +97,7 @@ Public Class SetupTools
                 filetocreate = "TitleDB"
                 CreateDirPath(NewDirectory, filetocreate, msg, success) 'Create New Directory
                 filetocreate = "TitleDB\DefaultView.xml"
-                CopyFileType(filetocreate, msg, success, NewDirectory & "TitleDB\", OldDirectory) 'From Default to Shared
+                CopyFileType(filetocreate, msg, success, NewDirectory, OldDirectory) 'From Default to Shared
             Else
                 MsgBox("The " & NewDirectory & " file exist.  The Software will continue to run using this file", MsgBoxStyle.OkOnly, "Shared Files")
             End If

@@ -207,8 +207,6 @@ namespace OblaTia_Client_Installer.My
 
 namespace OblaTia_Client_Installer.My
 {
-    [global::Microsoft.VisualBasic.HideModuleName]
-    [global::System.CodeDom.Compiler.GeneratedCodeAttribute("MyTemplate", "8.0.0.0")]
     internal static partial class MyProject
     {
         [global::System.ComponentModel.Design.HelpKeyword("My.Application")]

@@ -11,7 +11,7 @@ Imports System.Xml.Serialization
 Namespace App
 ''' <summary>
 ''' Process-wide helpers. User values live under HKEY_CURRENT_USER\Software\&lt;ProductName&gt;, and
-''' company values come from Company.xml in the shared directory.
+''' company values come from OblaTiaSetup.xml in the shared directory.
 ''' </summary>
 Module SetupHelper
     Public Const StyleFlag As Integer = &H10
@@ -383,8 +383,8 @@ Module SetupHelper
                 _opened.Title = "Select shared directory with Company setup file"
                 If (_opened.ShowDialog() = DialogResult.OK) Then
                     ' Only the folder of the chosen file is kept; the file looked up is always
-                    ' "Company.xml". Cancelling leaves the directory empty, so the lookup becomes
-                    ' "\Company.xml".
+                    ' "OblaTiaSetup.xml". Cancelling leaves the directory empty, so the lookup becomes
+                    ' "\OblaTiaSetup.xml".
                     _directory = _opened.FileName.Substring(0, _opened.FileName.LastIndexOf("\"))
                     _directory_changed = True
                 End If
@@ -393,9 +393,9 @@ Module SetupHelper
 
         Dim _directory_made_changes As String = _directory
         If (_directory.EndsWith("\")) Then
-            _directory = _directory + "Company.xml"
+            _directory = _directory + "OblaTiaSetup.xml"
         Else
-            _directory = _directory + "\Company.xml"
+            _directory = _directory + "\OblaTiaSetup.xml"
         End If
 
         If (IO.File.Exists(_directory) = True) Then

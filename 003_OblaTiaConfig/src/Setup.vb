@@ -1,0 +1,35 @@
+''' <summary>
+''' The company setup window: SH holds the shared directory that the company settings live in.
+''' </summary>
+Public Class Setup
+    Inherits Form
+    Friend WithEvents SH As TextBox
+    Friend WithEvents SaveButton As Button
+    Private Tools As New SetupTools
+    Private Settings As CompanySetup
+
+    Public Sub New()
+        SH = New TextBox With {.Location = New Point(12, 12), .Width = 360, .ReadOnly = True}
+        SaveButton = New Button With {.Location = New Point(12, 44), .Width = 120, .Text = "Save"}
+        Controls.AddRange(New Control() {SH, SaveButton})
+        ClientSize = New Size(384, 80)
+        Text = "OblaTia Setup"
+    End Sub
+
+    Private Sub Setup_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Settings = Tools.GetCustomSettings(New CompanySetup)
+        If Settings Is Nothing Then
+            Close()
+            Return
+        End If
+        SH.Text = Settings.SharedDirectory
+        Tools.CheckForUpdate(Me)
+    End Sub
+
+    Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+        If Settings.CustomDisplay Is Nothing OrElse Settings.CustomDisplay.Count = 0 Then
+            Settings.CustomDisplay = Tools.NewSetupData
+        End If
+        Tools.SaveXML(Settings)
+    End Sub
+End Class
