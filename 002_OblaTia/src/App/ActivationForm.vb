@@ -125,7 +125,7 @@ Public Class ActivationForm
     End Sub
 
     Private Sub RefreshImport()
-        txtName.Text = _license.RE()
+        txtName.Text = _license.GetMachineCode()
     End Sub
     Private Sub RefreshHome()
         lblRegTitle.Text = StringTable.B(57047) + _ownerName + StringTable.B(54556)
@@ -137,7 +137,7 @@ Public Class ActivationForm
 
 
         ' The early return keeps the red text and skips the normal title below.
-        If _license.KG() OrElse Date.Now > _license.GE Then
+        If _license.KG() OrElse Date.Now > _license.DateExpires Then
             lblTitle.Text = StringTable.B(57513)
             lblTitle.ForeColor = Color.Red
             ContinueButton.Enabled = False
@@ -169,7 +169,7 @@ Public Class ActivationForm
     ''' both true. Otherwise the bars are rebuilt from scratch on every page change.
     ''' </summary>
     Private Sub RefreshUsageBars()
-        If _license.C Is Nothing OrElse _license.C = String.Empty OrElse (Not _license.JG() AndAlso (Not _showUsageBars OrElse Not _license.KE)) Then
+        If _license.C Is Nothing OrElse _license.C = String.Empty OrElse (Not _license.JG() AndAlso (Not _showUsageBars OrElse Not _license.HasDateExpires)) Then
             panel1.Visible = False
             Return
         End If
@@ -180,11 +180,11 @@ Public Class ActivationForm
         If _showUsageBars Then
 
 
-            If _license.KE Then
+            If _license.HasDateExpires Then
                 ' Only the dates are subtracted, so the time of day does not shorten the count.
                 ' For example, GE on the 10th seen on the 7th gives 3; past GE the count clamps to
                 ' 0.
-                Dim diff As TimeSpan = _license.GE.Date - DateTime.Now.Date
+                Dim diff As TimeSpan = _license.DateExpires.Date - DateTime.Now.Date
 
                 Dim dayLeft As Integer = diff.Days
                 If dayLeft < 0 Then
@@ -192,11 +192,11 @@ Public Class ActivationForm
                 End If
 
 
-                Dim str As String = (String.Format(StringTable.B(58213), _license.GE.ToString(StringTable.B(58300)), dayLeft))
+                Dim str As String = (String.Format(StringTable.B(58213), _license.DateExpires.ToString(StringTable.B(58300)), dayLeft))
 
 
                 ' The whole span in days becomes the bar maximum; UsageBar clamps dayLeft into it.
-                Dim diffOrignal As TimeSpan = _license.GE.Date - _license.EE.Date
+                Dim diffOrignal As TimeSpan = _license.DateExpires.Date - _license.DateGenerated.Date
 
 
                 Dim pc As UsageBar = New UsageBar(str, dayLeft, diffOrignal.Days)
@@ -208,48 +208,48 @@ Public Class ActivationForm
         End If
 
 
-        If (_license.KD) Then
+        If (_license.HasMaxExecutions) Then
             ' Adding one counts the current use: HD 10 and ID 3 show 8 of 10. UsageBar clamps the
             ' bar value to HD, but the text shows times as computed.
-            Dim times As Integer = _license.HD - _license.ID
+            Dim times As Integer = _license.MaxExecutions - _license.CurrentExecutions
             If times < 0 Then
                 times = 0
             Else
                 times += 1
             End If
-            Dim str As String = String.Format(StringTable.B(58323), times, _license.HD)
-            Dim pc As UsageBar = New UsageBar(str, times, _license.HD)
+            Dim str As String = String.Format(StringTable.B(58323), times, _license.MaxExecutions)
+            Dim pc As UsageBar = New UsageBar(str, times, _license.MaxExecutions)
             Me.panel1.Controls.Add(pc)
             pc.Dock = DockStyle.Top
         End If
 
 
-        If (_license.OD) Then
+        If (_license.HasMaxUsageDays) Then
             ' The increment applies only while below LD, so LD 5 with MD 0 stays 5 and MD 2 gives
             ' 4.
-            Dim times As Integer = _license.LD - _license.MD
+            Dim times As Integer = _license.MaxUsageDays - _license.CurrentUsageDays
             If times < 0 Then
                 times = 0
-            ElseIf times < _license.LD Then
+            ElseIf times < _license.MaxUsageDays Then
                 times += 1
             End If
-            Dim str As String = String.Format(StringTable.B(58376), times, _license.LD)
-            Dim pc As UsageBar = New UsageBar(str, times, _license.LD)
+            Dim str As String = String.Format(StringTable.B(58376), times, _license.MaxUsageDays)
+            Dim pc As UsageBar = New UsageBar(str, times, _license.MaxUsageDays)
             Me.panel1.Controls.Add(pc)
             pc.Dock = DockStyle.Top
         End If
 
 
-        If (_license.SD) Then
+        If (_license.HasMaxUniqueUsageDays) Then
             ' Same rule as above, with PD and QD.
-            Dim times As Integer = _license.PD - _license.QD
+            Dim times As Integer = _license.MaxUniqueUsageDays - _license.CurrentUniqueUsageDays
             If times < 0 Then
                 times = 0
-            ElseIf times < _license.PD Then
+            ElseIf times < _license.MaxUniqueUsageDays Then
                 times += 1
             End If
-            Dim str As String = String.Format(StringTable.B(58455), times, _license.PD)
-            Dim pc As UsageBar = New UsageBar(str, times, _license.PD)
+            Dim str As String = String.Format(StringTable.B(58455), times, _license.MaxUniqueUsageDays)
+            Dim pc As UsageBar = New UsageBar(str, times, _license.MaxUniqueUsageDays)
             Me.panel1.Controls.Add(pc)
             pc.Dock = DockStyle.Top
         End If
@@ -327,7 +327,7 @@ Public Class ActivationForm
 
 
                 ' Only these values carry over; all other state keeps the new instance's defaults.
-                jp.ZF = _license.ZF
+                jp.LicenseStorageMode = _license.LicenseStorageMode
                 jp.HG = _license.HG
                 jp.SC = _license.SC
                 jp.WF = _license.WF
@@ -338,20 +338,20 @@ Public Class ActivationForm
                 jp.DG = _license.DG
 
 
-                Dim fate As ConnectionState = jp.MF(Me.txtData.Text, String.Empty)
+                Dim fate As ConnectionState = jp.ActivateLicense(Me.txtData.Text, String.Empty)
 
 
                 ' Enabled stops here with a message and changes no state.
-                If fate = ConnectionState.Enabled Then
+                If fate = ConnectionState.Rejected Then
                     Me.lblReq.Text = StringTable.B(58748)
                     Me.lblReq.Visible = True
                     Return
-                ElseIf fate = ConnectionState.Pending Then
-                    jp.QC = ActivationForm.FilterAllowedChars(Me.txtData.Text)
+                ElseIf fate = ConnectionState.Updated Then
+                    jp.SerialNumber = ActivationForm.FilterAllowedChars(Me.txtData.Text)
                 End If
 
 
-                If jp.CC = ResultCode.Success Then
+                If jp.LicenseStatus = ResultCode.Success Then
 
                     ' The old instance gets YB() only when it is about to be replaced.
                     _license.YB()
@@ -359,13 +359,13 @@ Public Class ActivationForm
                 End If
 
                 ' Display any error that may have occured
-                If (jp.CC <> ResultCode.Success) Then
+                If (jp.LicenseStatus <> ResultCode.Success) Then
 
 
-                    Dim st As String = (StringTable.B(58906) + jp.CC.ToString())
+                    Dim st As String = (StringTable.B(58906) + jp.LicenseStatus.ToString())
 
 
-                    Dim ipca As Exception = jp.EF(jp.GB)
+                    Dim ipca As Exception = jp.GetStatusException(jp.GB)
 
 
                     If ipca IsNot Nothing Then

@@ -46,14 +46,14 @@ Friend Class AssemblyLicenseProvider
                     Return Nothing
                 End If
                 ' saves the key always when the designer asks. The user doesn't see the key in the property.
-                If CodecHelper.IsEmptyOrNull(state.QC) Then state.HC()
-                Dim savedKey As String = If(state.OF, state.RF(), state.QC)
+                If CodecHelper.IsEmptyOrNull(state.SerialNumber) Then state.HC()
+                Dim savedKey As String = If(state.OF, state.RF(), state.SerialNumber)
                 context.SetSavedLicenseKey(type, savedKey)
             Else
                 ' A key saved by the designer takes precedence over embedded resources.
                 Dim savedKey As String = context.GetSavedLicenseKey(type, Nothing)
                 If Not CodecHelper.IsEmptyOrNull(savedKey) Then
-                    state.QC = savedKey
+                    state.SerialNumber = savedKey
                 Else
                     ' get it from within one of the loaded assemblies
                     For Each licensedAssembly As Assembly In Assemblies
@@ -71,7 +71,7 @@ Friend Class AssemblyLicenseProvider
                                     Dim keys = DirectCast(content(1), Hashtable)
                                     savedKey = TryCast(keys(type.AssemblyQualifiedName), String)
                                     If Not CodecHelper.IsEmptyOrNull(savedKey) Then
-                                        state.QC = savedKey
+                                        state.SerialNumber = savedKey
                                     End If
                                 End If
                             End If

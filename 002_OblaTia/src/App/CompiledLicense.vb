@@ -16,7 +16,7 @@ Friend Class CompiledLicense
 
     Public Overrides ReadOnly Property LicenseKey() As String
         Get
-            Return licenseState.QC
+            Return licenseState.SerialNumber
         End Get
     End Property
 

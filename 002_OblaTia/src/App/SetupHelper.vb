@@ -568,7 +568,7 @@ Module SetupHelper
             _result = ReplaceTag(_result, "<FirmFile>", _firmfile)
         End If
 
-        _result = ReplaceTag(_result, "<Name>", MainForm.UserNameBox.Text)
+        _result = ReplaceTag(_result, "<Name>", MainForm.FunctionNameBox.Text)
         _result = ReplaceTag(_result, "<Template>", data.Template)
         _result = ReplaceTag(_result, "<FilePath>", data.FilePath)
         _result = ReplaceTag(_result, "<ByrName>", data.ByrName)
@@ -773,7 +773,7 @@ Module SetupHelper
         'empty object
         If target Is Nothing Then
             target = New OblaTia.OblaTia.MySoftProData
-            target.CalendarItem = New CalendarItem(MainForm.CalendarView)
+            target.CalendarItem = New CalendarItem(MainForm.MainCalendar)
             target.FirmFile = ""
         End If
         target.CalendarItem.StartDate = source.StartDate

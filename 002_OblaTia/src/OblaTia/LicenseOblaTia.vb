@@ -203,7 +203,7 @@ Public Class LicenseOblaTia
 
         License.ValidationKey = ValidationKey
         License.LicenseServiceURL = LicenseServiceURL
-        License.WebSettingFilePath = WebSettingFilePath
+        License.LicenseServiceSettingsFilePath = WebSettingFilePath
 
         ' File storage needs the folder created here; registry storage skips that step.
         If Global.App.SetupHelper.IsSameUserProfile() Then
@@ -231,7 +231,7 @@ Public Class LicenseOblaTia
 
     Private Sub SetEvalMode()
         ' Evaluation mode follows CSInPersistMode alone and does not look at LicenseStatus.
-        If MyLicense.CSInPersistMode() Then
+        If MyLicense.IsInEvalMode() Then
             myIsEvalMode = True
         Else
             myIsEvalMode = False
@@ -260,7 +260,7 @@ Public Class LicenseOblaTia
             Else
                 Dim x As Boolean = ActivateTrial()
             End If
-        ElseIf MyLicense.CSInPersistMode() Then
+        ElseIf MyLicense.IsInEvalMode() Then
             If SerialNumber > "" Then
                 Dim y As Boolean = ActivateWithSerialNumber()
             End If
@@ -336,9 +336,9 @@ Public Class LicenseOblaTia
                 MessageBox.Show("An error occured while activating your software! " & vbCrLf & vbCrLf & "Perhaps the 'Username' you supplied is too short ?", Text)
                 Return False ' exit function
             ElseIf AM = Global.App.ConnectionState.Updated Then
-                MyLicense.Username = SerialNumber
+                MyLicense.SerialNumber = SerialNumber
             ElseIf AM = Global.App.ConnectionState.Unchanged Then
-                MyLicense.Username = MyLicense.Username
+                MyLicense.SerialNumber = MyLicense.SerialNumber
             End If
 
             ' Read before the status check so both the failure and success messages can compute
@@ -378,7 +378,7 @@ Public Class LicenseOblaTia
                 ' (Activate Tak 1) Handle successfull activation here
                 Dim FF As New Rock.LicenseServiceClass
                 'get username from webservice
-                Dim Username As String = FF.Activate(MyLicense.Username, MyLicense.GetLicenseCode(), WebSettingFilePath)
+                Dim Username As String = FF.Activate(MyLicense.SerialNumber, MyLicense.GetMachineCode(), WebSettingFilePath)
 
                 'get license information
                 Dim iDaysUntilExpire As Integer = MyLicense.DaysElapsed()

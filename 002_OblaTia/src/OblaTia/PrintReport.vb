@@ -7,6 +7,12 @@ Namespace OblaTia
 Public Class PrintReport
 
     Public dtp As MySoftProDataCollection
+    ' Parts of a short time such as "9:30 AM": its divider, the hour 12 (which counts as 0) and
+    ' the morning marker.
+    Private Const gc4Div As String = ":"
+    Private Const gc12 As String = "12"
+    Private Const gc24 As String = "0"
+    Private Const gc4Pm As String = "AM"
      
     ''' <summary>
     ''' Date range seen in loaded data; starts at today, ReadData only widens it, and it is passed

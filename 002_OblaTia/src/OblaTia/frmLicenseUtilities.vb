@@ -65,7 +65,7 @@ Public Class frmLicenseUtilities
                                        " Machine: " & Environment.MachineName & _
                                        " OS: " & Environment.OSVersion.VersionString & _
                                        "."
-        licActResults = myCompanySerialNumberLicense.MF(txtLicenseSerialNumber.Text, activationInfo)
+        licActResults = myCompanySerialNumberLicense.ActivateLicense(txtLicenseSerialNumber.Text, activationInfo)
         If licActResults = App.ConnectionState.Rejected Then
             MessageBox.Show("There is a problem contacting the internet server." + vbCrLf + _
                             "Check your internet connection.")
@@ -75,33 +75,33 @@ Public Class frmLicenseUtilities
         ElseIf licActResults = App.ConnectionState.Updated Then
             ' With saveSerialNumber False, the text box is reset below to the stored SerialNumber
             ' instead of keeping the typed value.
-            myCompanySerialNumberLicense.QC = txtLicenseSerialNumber.Text
+            myCompanySerialNumberLicense.SerialNumber = txtLicenseSerialNumber.Text
             saveSerialNumber = False
         ElseIf licActResults = App.ConnectionState.Unchanged Then
             ' Copies QC onto the current licence before it is replaced below. This needs myLicense
             ' to be set already.
-            Me.myLicense.QC = myCompanySerialNumberLicense.QC
+            Me.myLicense.SerialNumber = myCompanySerialNumberLicense.SerialNumber
         End If
-        daysRemaining = myCompanySerialNumberLicense.FD
+        daysRemaining = myCompanySerialNumberLicense.DaysUntilExpiration
         ' A non-Valid status shows the status and any exception from EF. The serial is still saved
         ' and myLicense still replaced afterwards.
-        If myCompanySerialNumberLicense.CC <> LogicNP.CryptoLicensing.LicenseStatus.Valid Then
+        If myCompanySerialNumberLicense.LicenseStatus <> LogicNP.CryptoLicensing.LicenseStatus.Valid Then
             'last call in to the server failed for whatever reason so display it.
-            Dim result As DialogResult = MessageBox.Show("Process Call failed. " + myCompanySerialNumberLicense.CC.ToString(), Me.Text)
-            deactivateErrEx = myCompanySerialNumberLicense.EF(LogicNP.CryptoLicensing.LicenseStatus.ActivationFailed)
+            Dim result As DialogResult = MessageBox.Show("Process Call failed. " + myCompanySerialNumberLicense.LicenseStatus.ToString(), Me.Text)
+            deactivateErrEx = myCompanySerialNumberLicense.GetStatusException(LogicNP.CryptoLicensing.LicenseStatus.ActivationFailed)
             If Not deactivateErrEx Is Nothing Then
                 MessageBox.Show(deactivateErrEx.ToString(), Me.Text)
             End If
 
         Else
-            Dim currentSerial As String = myCompanySerialNumberLicense.QC
-            Dim actkey As String = myCompanySerialNumberLicense.RE
+            Dim currentSerial As String = myCompanySerialNumberLicense.SerialNumber
+            Dim actkey As String = myCompanySerialNumberLicense.GetMachineCode
             Dim licsvc As New Rock.LicenseServiceClass
             ' Passes QC, RE and the web settings path to the service only when the status is
             ' Valid.
-            licsvc.Activate(myCompanySerialNumberLicense.QC, myCompanySerialNumberLicense.RE, App.DataAccess.DataHost.T.WebSettingFilePath)
+            licsvc.Activate(myCompanySerialNumberLicense.SerialNumber, myCompanySerialNumberLicense.GetMachineCode, App.DataAccess.DataHost.T.WebSettingFilePath)
             Dim serviceCalls As Integer
-            serviceCalls = myCompanySerialNumberLicense.EH
+            serviceCalls = myCompanySerialNumberLicense.DaysElapsed
             lblLicenseActivated.Visible = True
             ' The remaining count is FD minus EH. For example, FD 10 and EH 3 show 7.
             Dim result As DialogResult = MessageBox.Show("License Deactivated on the server." + vbCrLf + _
@@ -110,7 +110,7 @@ Public Class frmLicenseUtilities
 
             Dim infoletter As String() = {"We were unable to deactivate your license due to internet connection errors.", _
                         "We have created a manual deactivation request."}
-            Dim infoEnterBefore As String() = {myCompanySerialNumberLicense.MG(myCompanySerialNumberLicense.QC), _
+            Dim infoEnterBefore As String() = {myCompanySerialNumberLicense.GetLicenseCodeHash(myCompanySerialNumberLicense.SerialNumber), _
                             ""}
         End If
         If saveSerialNumber Then
@@ -177,7 +177,7 @@ Public Class frmLicenseUtilities
         Try
             If myLicense.JC() Then
                 myDir = "Dir Exists: " + dirtoget
-                myLicense.QC = ""
+                myLicense.SerialNumber = ""
                 Dim lic As Boolean = myLicense.IC
             Else
                 myDir = "Dir " + dirtoget + " Does not exist"
@@ -190,9 +190,9 @@ Public Class frmLicenseUtilities
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         Dim myDirectories As String = ""
         ' Runs the same check once per storage mode. ZF is left set to ToRegistry afterwards.
-        myLicense.ZF = LogicNP.CryptoLicensing.LicenseStorageMode.ToFile
+        myLicense.LicenseStorageMode = LogicNP.CryptoLicensing.LicenseStorageMode.ToFile
         myDirectories = getDir("Program Directory ")
-        myLicense.ZF = LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry
+        myLicense.LicenseStorageMode = LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry
         myDirectories += getDir("Registry Directory")
         Dim saveResult As DialogResult = MessageBox.Show(myDirectories, Me.Text)
     End Sub
@@ -201,7 +201,7 @@ Public Class frmLicenseUtilities
     ''' </summary>
     Private Sub btnLocalTransferDeactivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLocalTransferDeactivate.Click
         DeactivationCodeTextBox.Text = myLicense.GH
-        MachineCodeTextBox.Text = myLicense.RE
+        MachineCodeTextBox.Text = myLicense.GetMachineCode
     End Sub
     Private Sub btnDisableInService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisableInService.Click
         If myLicense.DH Then

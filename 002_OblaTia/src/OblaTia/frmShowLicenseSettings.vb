@@ -94,7 +94,7 @@ Public Class frmShowLicenseSettings
         If License.HostAssemblyLicenseCode IsNot Nothing Then
             TxtExplicitRunTimeLicenseCode.Text = License.HostAssemblyLicenseCode.ToString
         End If
-        TxtFileStoragePath.Text = License.FileStoragePath
+        TxtFileStoragePath.Text = License.LicenseStoragePath
         TxtFloatingLeasePeriod.Text = License.FloatingLeasePeriod.ToString
         CkHasAllowedDomain.Checked = License.HasAllowedDomain
         CkHasDateExpires.Checked = License.HasDateExpires
@@ -116,7 +116,7 @@ Public Class frmShowLicenseSettings
         TxtLicenseCode.Text = License.SerialNumber.ToString
         TxtLicenseServiceSettingsFilePath.Text = License.LicenseServiceSettingsFilePath.ToString
         TxtLicenseServiceURL.Text = License.LicenseServiceURL.ToString
-        TxtMachineCode.Text = License.MachineCode
+        TxtMachineCode.Text = License.GetMachineCode()
         TxtMaxActivations.Text = License.MaxActivations.ToString
         TxtMaxCumulativeRuntime.Text = License.MaxCumulativeRuntime.ToString
         TxtMaxExecutions.Text = License.MaxExecutions.ToString
@@ -137,7 +137,7 @@ Public Class frmShowLicenseSettings
         TxtServiceParamEncryptionMode.Text = License.ServiceParameterEncryptionMode.ToString
         ' This is a fixed prompt. The real status is read only when Get Status is pressed.
         TxtStatus.Text = "Check Licens"
-        TxtStorageMode.Text = License.StorageMode.ToString
+        TxtStorageMode.Text = License.LicenseStorageMode.ToString
         CkUseHashedMachineCode.Checked = License.UseHashedMachineCode
         TxtUserData.Text = License.UserData.ToString
         CkValidAtDesignTime2.Checked = License.ValidAtDesignTime
@@ -162,10 +162,10 @@ Public Class frmShowLicenseSettings
         ' The same user profile stores the licence as a file under roaming AppData. Any other
         ' profile stores it in the registry, and no folder is created.
         If App.SetupHelper.IsSameUserProfile() Then
-            License.StorageMode = LicenseStorageMode.ToFile
-            License.FileStoragePath = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-            License.FileStoragePath = _
-                License.FileStoragePath & _
+            License.LicenseStorageMode = LicenseStorageMode.ToFile
+            License.LicenseStoragePath = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+            License.LicenseStoragePath = _
+                License.LicenseStoragePath & _
                 OblaTiaPath & OblaTiaLicenseName
 
             If Directory.Exists(sOblaTiaAppPath) = False Then
@@ -177,7 +177,7 @@ Public Class frmShowLicenseSettings
                 End If
             End If
         Else
-            License.StorageMode = LicenseStorageMode.ToRegistry
+            License.LicenseStorageMode = LicenseStorageMode.ToRegistry
         End If
 
     End Sub
@@ -206,7 +206,7 @@ Public Class frmShowLicenseSettings
                 ""
 
             Dim bSerialNumberResult As App.ConnectionState
-            bSerialNumberResult = MyLicense.VerifySerialNumberChecksum(SerialNumber, sUserDetails)
+            bSerialNumberResult = MyLicense.ActivateLicense(SerialNumber, sUserDetails)
 
             ' Rejected ends the attempt. Updated stores the entered serial. Unchanged keeps the
             ' serial the licence already holds.
@@ -233,7 +233,7 @@ Public Class frmShowLicenseSettings
                 ' count.
                 iActivationsAvailable = MyLicense.NumberOfActivationsAvailable()
 
-                Dim exActivation As Exception = MyLicense.LastExceptionSegregated(LicenseStatus.ActivationFailed)
+                Dim exActivation As Exception = MyLicense.GetStatusException(LicenseStatus.ActivationFailed)
                 If exActivation IsNot Nothing Then
                     Dim m As DialogResult = MessageBox.Show(exActivation.ToString, Me.Text)
                 End If

@@ -201,7 +201,7 @@ Namespace OblaTia.OblaTia
         Public Property CalendarItem() As CalLib.CalendarItem
             Get
                 If _CalendarItem Is Nothing Then
-                    _CalendarItem = New CalLib.CalendarItem(DataAccess.DataHost.MainForm.CalendarView)
+                    _CalendarItem = New CalLib.CalendarItem(DataAccess.DataHost.MainForm.MainCalendar)
 
                 End If
                 Return _CalendarItem

@@ -25,6 +25,8 @@ Partial Public Class frmOblaTia
         ' The company setup is loaded using the user setup, so the user setup must be loaded
         ' first.
         MyCompanySettings = SetupHelper.LoadCompanySetup(MyUserSettings)
+        ' The ProForm database the company set up is the settings file the user provides.
+        SetupHelper.SettingsFilePath = MyCompanySettings.ProFormDatabaseName
         Me.MyCustomDisplay = MyCompanySettings.CustomDisplay
 
         SetupHelper.RestoreWindowState(Me)
@@ -33,16 +35,16 @@ Partial Public Class frmOblaTia
         ' loaded before this line.
         SettingsAccessor.Settings.SetUserOverride(StringTable.B(17330), StringTable.B(199) & MyCompanySettings.SharedDirectory & StringTable.B(17377))
         '***** Setup TemplateView
-        Me.EmailTemplateCombo.DataSource = Nothing
+        Me.ThemeCombo.DataSource = Nothing
         Dim MessagesData As New MessagesBLL
         ' Two separate GetAll results keep the email and appointment template combos from sharing
         ' one binding position, so picking in one does not change the other.
         Dim MyMessages As MyMessagesCollection = MessagesData.GetAll
         Dim MyMessages2 As MyMessagesCollection = MessagesData.GetAll
-        Me.EmailTemplateCombo.DataSource = MyMessages
-        Me.EmailTemplateCombo.DisplayMember = StringTable.B(9819)
-        Me.AppointmentTemplateCombo.DataSource = MyMessages2
-        Me.AppointmentTemplateCombo.DisplayMember = StringTable.B(9819)
+        Me.ThemeCombo.DataSource = MyMessages
+        Me.ThemeCombo.DisplayMember = StringTable.B(9819)
+        Me.OutputFontCombo.DataSource = MyMessages2
+        Me.OutputFontCombo.DisplayMember = StringTable.B(9819)
 
         '-----scrollcontrol-----\\
         MainCalendar.VerticalScroll.Visible = False
@@ -60,13 +62,13 @@ Partial Public Class frmOblaTia
         With MyCompanySettings
             'Setup Defaults
             If Not .FileAttachPath Is Nothing Then
-                Me.FileAttachPathBox.Text = .FileAttachPath
+                Me.AnswerOneBox.Text = .FileAttachPath
             End If
             If Not .ProformPath Is Nothing Then
-                Me.ProformPathBox.Text = .ProformPath
+                Me.AnswerTwoBox.Text = .ProformPath
             End If
             If Not .NewItemColor Is Nothing Then
-                NewItemColorCombo.Text = .NewItemColor
+                DialogCombo.Text = .NewItemColor
             End If
 
 
@@ -74,10 +76,10 @@ Partial Public Class frmOblaTia
             If MyCompanySettings.EmailSetupCompany IsNot Nothing Then
                 With ES
                     If Not .SmtpFromAddress Is Nothing Then
-                        SmtpFromAddressBox.Text = .SmtpFromAddress
+                        FunctionDefinitionBox.Text = .SmtpFromAddress
                     End If
                     If Not .SmtpFromName Is Nothing Then
-                        SmtpFromNameBox.Text = .SmtpFromName
+                        FunctionNameBox.Text = .SmtpFromName
                     End If
                     If .SmtpIsSSL = True Then
                         SmtpSslCheckBox.Checked = True
@@ -103,7 +105,7 @@ Partial Public Class frmOblaTia
         ApplyUserSettings()
         Me.RoomLabel.Visible = True
 
-        Me.StartupTimer.Enabled = True
+        Me.PollTimer.Enabled = True
 
         With CalendarView
             .SelectionStart = Today.Date
@@ -170,12 +172,12 @@ Partial Public Class frmOblaTia
         'filter the listbox for what isn't there
         NoMatchItems = R(NoMatchListBox)
         '***** Initialize the Ignore fieldcombo box
-        Me.AvailableStatusList.DataSource = NoMatchItems
+        Me.PrimaryFunctionsList.DataSource = NoMatchItems
 
         ' IgnoredStatusList is bound to the same NoMatchListBox list that LoadProFormDataRange
         ' passes as ExcludedList, so changing the ignored statuses changes what later date-range
         ' loads exclude.
-        Me.IgnoredStatusList.DataSource = (NoMatchListBox)
+        Me.SecondaryFunctionsList.DataSource = (NoMatchListBox)
 
         With Me.LicenseOblaTia
             .SerialNumber = MyCompanySettings.SerialNumber
@@ -188,7 +190,7 @@ Partial Public Class frmOblaTia
                 Me.GridSearchBox.Text = .Results
 
                 If .IsEvalMode = True Then
-                    Me.EvalModeLabel.Visible = .IsEvalMode
+                    Me.PlottingLabel.Visible = .IsEvalMode
                     ' The remaining trial days are TrialDays minus DaysUsed. For example, 30 - 12
                     ' shows 18.
                     Me.GridSearchBox.Text = StringTable.B(17559) & MyLicense.TrialDays - MyLicense.DaysUsed & StringTable.B(17598)
@@ -222,7 +224,7 @@ Partial Public Class frmOblaTia
         '' End Calendar
         '' local user defaults where company default fails
         If UserSettings.FileAttachPath > "" Then
-            Me.FileAttachPathBox.Text = UserSettings.FileAttachPath
+            Me.AnswerOneBox.Text = UserSettings.FileAttachPath
         Else
             ' When the user has no path, the company path is copied into the user settings object.
             ' The box already shows it from the load.
@@ -230,21 +232,21 @@ Partial Public Class frmOblaTia
         End If
 
         If UserSettings.ProformPath > "" Then
-            Me.ProformPathBox.Text = UserSettings.ProformPath
+            Me.AnswerTwoBox.Text = UserSettings.ProformPath
         End If
 
         If UserSettings.NewItemColor IsNot Nothing Then
-            NewItemColorCombo.Text = UserSettings.NewItemColor
+            DialogCombo.Text = UserSettings.NewItemColor
         End If
 
         Dim ES As EmailSetup = UserSettings.EmailSetupUser
         If MyUserSettings.EmailSetupUser IsNot Nothing Then
             With ES
                 If .SmtpFromAddress > "" Then
-                    Me.SmtpFromAddressBox.Text = .SmtpFromAddress
+                    Me.FunctionDefinitionBox.Text = .SmtpFromAddress
                 End If
                 If .SmtpFromName > "" Then
-                    Me.SmtpFromNameBox.Text = .SmtpFromName
+                    Me.FunctionNameBox.Text = .SmtpFromName
                 End If
                 ' SSL is only ever switched on here, never off, so a company SSL setting stays
                 ' checked even if the user value is False.
@@ -266,27 +268,27 @@ Partial Public Class frmOblaTia
             End With
         End If
         If UserSettings.EmailTemplate > "" Then
-            Me.EmailTemplateCombo.Text = UserSettings.EmailTemplate
+            Me.ThemeCombo.Text = UserSettings.EmailTemplate
         Else
             ' With no saved template, both combos are left with no selection rather than the first
             ' template.
-            Me.EmailTemplateCombo.SelectedIndex = -1
+            Me.ThemeCombo.SelectedIndex = -1
         End If
 
         If UserSettings.AppointmentTemplate > "" Then
-            Me.AppointmentTemplateCombo.Text = UserSettings.AppointmentTemplate
+            Me.OutputFontCombo.Text = UserSettings.AppointmentTemplate
         Else
-            Me.AppointmentTemplateCombo.SelectedIndex = -1
+            Me.OutputFontCombo.SelectedIndex = -1
         End If
 
         If UserSettings.RefreshRate > 0 Then
             ' RefreshRate is in minutes, and the timer takes milliseconds: 5 minutes gives 300000.
             ' Zero or less keeps the designer interval.
-            Me.RefreshIntervalTimer.Interval = UserSettings.RefreshRate * 60000
-            Me.RefreshRateUpDown.Value = UserSettings.RefreshRate
+            Me.AutoTimer.Interval = UserSettings.RefreshRate * 60000
+            Me.UpperIncrementsUpDown.Value = UserSettings.RefreshRate
         End If
         If UserSettings.SpeedWheel > 0 Then
-            Me.SpeedWheelUpDown.Value = UserSettings.SpeedWheel
+            Me.LowerIncrementsUpDown.Value = UserSettings.SpeedWheel
         End If
         If UserSettings.SelectionMode > "" Then
             Me.CategoryCombo.Text = UserSettings.SelectionMode
@@ -317,7 +319,7 @@ Partial Public Class frmOblaTia
         Me.ViewCombo.DataSource = System.Enum.GetValues(GetType(CalendarScale))
         Me.CategoryCombo.DataSource = System.Enum.GetValues(GetType(SelectionMode))
 
-        NewItemColorCombo = SetupHelper.FillColorComboBox(NewItemColorCombo)
+        DialogCombo = SetupHelper.FillColorComboBox(DialogCombo)
 
         ' These defaults apply only until ApplyUserSettings replaces them with saved values.
         ViewCombo.SelectedItem = CalendarScale.Half_Hour
@@ -331,12 +333,12 @@ Partial Public Class frmOblaTia
         SetupHelper.SaveWindowState(Me)
     End Sub
 
-    Private Sub RefreshCalendarData(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshCalendarData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
         ' StartupTimer is turned off before loading so it does not fire again while this runs.
-        Me.StartupTimer.Enabled = False
+        Me.PollTimer.Enabled = False
         Me.RoomLabel.Visible = True
         Me.Refresh()
-        Dim IA As New PfPxNewBLL
+        Dim IA As New ProFormDataLayer
 
         ' The first load spans 5 days back to 7 days ahead. The FormatDate values are passed as
         ' Integers, and LoadProFormDataRange widens the cached range by plain integer comparison,
@@ -375,10 +377,10 @@ Partial Public Class frmOblaTia
         Me.LocationBox.Text = ""
         Me.TitleBox.Text = ""
         Me.StartTimeBox.Text = ""
-        Me.SettlementStatusBox.Text = ""
+        Me.CodeBox.Text = ""
         Me.EndTimeBox.Text = ""
         Me.AddressBox.Text = ""
-        Me.EscrowerBox.Text = ""
+        Me.ContactBox.Text = ""
         Me.WebsiteBox.Text = ""
         Me.GridFilterBox.Text = ""
         MyTrackingItems.Clear()
@@ -408,10 +410,10 @@ Partial Public Class frmOblaTia
                     Me.LocationBox.Text = OneMySftPro.MktSourc
                     Me.TitleBox.Text = OneMySftPro.LastModBy
                     Me.StartTimeBox.Text = OneMySftPro.ProdCode
-                    Me.SettlementStatusBox.Text = OneMySftPro.SettStat
+                    Me.CodeBox.Text = OneMySftPro.SettStat
                     Me.EndTimeBox.Text = OneMySftPro.PurcRefi
                     Me.AddressBox.Text = OneMySftPro.Closer
-                    Me.EscrowerBox.Text = OneMySftPro.Escrower
+                    Me.ContactBox.Text = OneMySftPro.Escrower
                     Me.WebsiteBox.Text = OneMySftPro.FirmFile
                     Me.GridFilterBox.Text = OneMySftPro.Office
 
@@ -458,15 +460,15 @@ Partial Public Class frmOblaTia
                 ClearDetailFields()
             End If
             Me.EventGrid.Refresh()
-            Me.ItemStartBox.Text = item.StartDate.ToShortTimeString()
-            Me.ItemEndBox.Text = item.EndDate.ToShortTimeString()
+            Me.FromBox.Text = item.StartDate.ToShortTimeString()
+            Me.ToBox.Text = item.EndDate.ToShortTimeString()
 
             Me.GridSearchBox.Text = item.Text
         End If
     End Sub
 
     Public Sub GetMoreOblaTiaData(ByVal StartDate As Date, ByVal EndDate As Date)
-        Dim IA As New PfPxNewBLL
+        Dim IA As New ProFormDataLayer
         Dim ID As New OblaTiaCalendarDataBll
         Dim CalendarItems As MyCalendarDataCollection = ID.GetByDateRange(StartDate, EndDate)
         Dim Result As MySoftProData = New MySoftProData
@@ -493,7 +495,7 @@ Partial Public Class frmOblaTia
                 If Not Result Is Nothing Then
                     SetupHelper.ConvertCalendarItem(ItemOblaTia, Result)
 
-                    Dim MySoftProDataXX As New PfPxNewBLL
+                    Dim MySoftProDataXX As New ProFormDataLayer
                     Result.Entities = MySoftProDataXX.GetEntitiesbyVersion(Result, MyCompanySettings.ProFormVersion)
 
                 Else
@@ -526,7 +528,7 @@ Partial Public Class frmOblaTia
         End If
         Me.RoomLabel.Visible = False
         Dim TE As DateTime = Now
-        Dim IA As New PfPxNewBLL
+        Dim IA As New ProFormDataLayer
         Dim IB As New MySoftProDataCollection
 
         Dim C As New SettlementStatusClass
@@ -607,7 +609,7 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Public Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoTimer.Tick
         ' The selection is saved first and put back after PlaceItems, so the user stays on the
         ' same days across a refresh.
         Dim SStart As System.DateTime = CalendarView.SelectionStart
@@ -639,8 +641,7 @@ Partial Public Class frmOblaTia
 #Region "Combo Box shows the colors"
 
 
-    Private Sub DrawColorComboItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
-
+    Private Sub DrawColorComboItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles DialogCombo.DrawItem
         ' Make a reference to a Graphics object.
         Dim G As Graphics = e.Graphics
         Dim Area As Rectangle = e.Bounds

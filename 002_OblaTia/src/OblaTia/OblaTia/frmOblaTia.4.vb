@@ -105,8 +105,8 @@ Partial Public Class frmOblaTia
                 ll = Me.Location
                 ll.Offset(60, 60)
 
-                frmSendAppt.FromAddressBox.Text = FromAddressBox.Text
-                frmSendAppt.FromNameBox.Text = FromNameBox.Text
+                frmSendAppt.FromAddressBox.Text = FunctionDefinitionBox.Text
+                frmSendAppt.FromNameBox.Text = FunctionNameBox.Text
 
                 frmSendAppt.item = GrabItem
                 frmSendAppt.Show()
@@ -365,11 +365,11 @@ Partial Public Class frmOblaTia
         MainCalendar.SetViewRange(CalendarView.SelectionStart, CalendarView.SelectionEnd)
     End Sub
 
-    Private Sub OnContextOpening(ByVal sender As Object, ByVal e As CancelEventArgs)
-        _selectedCalItem = MainCalendar.ItemAt(ItemContextMenu.Bounds.Location)
+    Private Sub OnContextOpening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles GraphMenu.Opening
+        _selectedCalItem = MainCalendar.ItemAt(GraphMenu.Bounds.Location)
     End Sub
 
-    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenderMenuItem.Click
         MainCalendar.ActivateEditMode()
     End Sub
 
@@ -396,7 +396,7 @@ Partial Public Class frmOblaTia
         Next
     End Sub
 
-    Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParameterAreaMenuItem.Click
         Dim SelItem As CalendarItem
         Dim MousePos As System.Drawing.Point = Control.MousePosition
         SelItem = MainCalendar.GetSelectedItems().First()
@@ -410,34 +410,34 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Private Sub SendSelectedAsAppointment(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SendSelectedAsAppointment(ByVal sender As Object, ByVal e As System.EventArgs) Handles AreaUnderCurveMenuItem.Click
         ' Guards the First() call in SendSelectedItem, which would throw on an empty selection.
         If MainCalendar.GetSelectedItems().Count() > 0 Then
             SendSelectedItem(False)
         End If
     End Sub
 
-    Private Sub SendSelectedAsEmail(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SendSelectedAsEmail(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParametricMenuItem.Click
         If MainCalendar.GetSelectedItems().Count() > 0 Then
             SendSelectedItem(True)
         End If
     End Sub
 
-    Private Sub ShowAboutBox(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowAboutBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddToCalendarMenuItem.Click
         Dim About As New AboutBox1
         About.ShowDialog()
     End Sub
 
-    Private Sub BrowseProformPath(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BrowseProformPath(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTwoButton.Click
         Dim InitDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & ""
-        ProformPathBox.Text = BrowseFile("", "", InitDir, ProformPathBox.Text)
+        AnswerTwoBox.Text = BrowseFile("", "", InitDir, AnswerTwoBox.Text)
     End Sub
 
     Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs)
         Close()
     End Sub
 
-    Private Sub OnSettingsSaved(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveSettingsButton.Click
+    Private Sub OnSettingsSaved(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' Changes made in the boxes below go into MyUserSettings straight away but reach storage
         ' only here.
         App.SetupHelper.SaveUserOverrides(MyUserSettings, MyCompanySettings)
@@ -446,11 +446,11 @@ Partial Public Class frmOblaTia
         End If
         ' The timer limits how long the saved notice shows; HideSettingsControls hides the notice
         ' labels and turns the timer off again.
-        NoticeTimer.Enabled = True
-        SavedNoticeLabel.Visible = True
+        RefreshTimer.Enabled = True
+        GraphWarningLabel.Visible = True
     End Sub
 
-    Private Sub IncreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles IncreaseOffsetButton.Click
+    Private Sub IncreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         ' The offset is never raised above zero, which is the top of the scrollable range.
         If MainCalendar.TimeUnitsOffset < 0 Then
             MainCalendar.TimeUnitsOffset += 1
@@ -465,7 +465,7 @@ Partial Public Class frmOblaTia
         MyUserSettings.TimeOffset = CStr(MainCalendar.TimeUnitsOffset)
     End Sub
 
-    Private Sub DecreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles DecreaseOffsetButton.Click
+    Private Sub DecreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         ' The offset is never lowered past -ScrollBar.Maximum, so the scrollbar can always show
         ' its negation.
         If Math.Abs(MainCalendar.TimeUnitsOffset) < ScrollBar.Maximum Then
@@ -479,29 +479,29 @@ Partial Public Class frmOblaTia
         MyUserSettings.TimeOffset = CStr(MainCalendar.TimeUnitsOffset)
     End Sub
 
-    Private Sub HideNoMatchPanel(ByVal sender As Object, ByVal e As System.EventArgs)
-        NoMatchPanel.Visible = False
+    Private Sub HideNoMatchPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles StdPhysButton.Click
+        FunctionsWarningLabel.Visible = False
         ' Runs the refresh tick directly, so the calendar reloads at once instead of waiting for
         ' the next interval.
         TimerRefresh_Tick(Nothing, Nothing)
     End Sub
 
-    Private Sub OnSettingsOkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetupResetButton.Click
         OnSettingsSaved(sender, e)
         ' Shows the notice that some saved settings take effect only after a restart.
-        RestartNoticeLabel.Visible = True
+        SetupWarningLabel.Visible = True
     End Sub
 
-    Private Sub OnSettingsApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionsResetButton.Click
         OnSettingsSaved(sender, e)
-        RestartNoticeLabel.Visible = True
+        SetupWarningLabel.Visible = True
     End Sub
 
-    Private Sub BrowseAttachFolder(ByVal sender As Object, ByVal e As System.EventArgs)
-        AttachPathBox.Text = CStr(BrowseFolder("", Environment.SpecialFolder.MyComputer, AttachPathBox.Text))
+    Private Sub BrowseAttachFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerOneButton.Click
+        AnswerOneBox.Text = CStr(BrowseFolder("", Environment.SpecialFolder.MyComputer, AnswerOneBox.Text))
     End Sub
 
-    Private Sub OpenPrintReport(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenPrintReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParametersButton.Click
         Dim Report As New PrintReport
         ' The report opens on the range selected in the month view and uses the same data object
         ' as this form.
@@ -513,119 +513,119 @@ Partial Public Class frmOblaTia
         Report.Location = Location
     End Sub
 
-    Private Sub ShowSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs)
-        SettingsGroup.Location = New System.Drawing.Point(5, 5)
-        SettingsGroup.Size = OptionsTab.Size
+    Private Sub ShowSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertFunctionButton.Click
+        PasswordGroup.Location = New System.Drawing.Point(5, 5)
+        PasswordGroup.Size = SetupTab.Size
         ' Fills the options tab with a 10 px margin in each dimension; this replaces the size set
         ' just above.
-        SettingsGroup.Size = System.Drawing.Size.Subtract(OptionsTab.Size, New System.Drawing.Size(10, 10))
-        SettingsGroup.Visible = True
-        DisplayGroup.Visible = False
-        AccountGroup.Visible = False
-        ServerGroup.Visible = False
-        OptionsOkButton.Visible = False
+        PasswordGroup.Size = System.Drawing.Size.Subtract(SetupTab.Size, New System.Drawing.Size(10, 10))
+        PasswordGroup.Visible = True
+        ThemeGroup.Visible = False
+        UserFunctionGroup.Visible = False
+        ValidateGroup.Visible = False
+        SetupResetButton.Visible = False
     End Sub
 
-    Private Sub HideSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HideSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles PasswordSetButton.Click
         ' Restores the group's docked position.
-        SettingsGroup.Location = New System.Drawing.Point(6, 189)
-        SettingsGroup.Visible = False
-        OptionsOkButton.Visible = True
-        DisplayGroup.Visible = True
-        AccountGroup.Visible = True
-        ServerGroup.Visible = True
-        SettingsGroup.Location = New System.Drawing.Point(6, 189)
+        PasswordGroup.Location = New System.Drawing.Point(6, 189)
+        PasswordGroup.Visible = False
+        SetupResetButton.Visible = True
+        ThemeGroup.Visible = True
+        UserFunctionGroup.Visible = True
+        ValidateGroup.Visible = True
+        PasswordGroup.Location = New System.Drawing.Point(6, 189)
     End Sub
 
-    Private Sub SuppressKeyPress01(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SuppressKeyPress01(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NoteBox.KeyDown
         ' The key never reaches the box, so its text cannot be changed from the keyboard.
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SuppressKeyPress02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TitleBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox03.KeyDown
+    Private Sub SuppressKeyPress03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LocationBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox04.KeyDown
+    Private Sub SuppressKeyPress04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StartTimeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox05.KeyDown
+    Private Sub SuppressKeyPress05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EndTimeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox06.KeyDown
+    Private Sub SuppressKeyPress06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AttendeesBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox07.KeyDown
+    Private Sub SuppressKeyPress07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReminderBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox08.KeyDown
+    Private Sub SuppressKeyPress08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RecurrenceBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress09(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox09.KeyDown
+    Private Sub SuppressKeyPress09(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CategoryBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress10(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox10.KeyDown
+    Private Sub SuppressKeyPress10(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PriorityBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox11.KeyDown
+    Private Sub SuppressKeyPress11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SubjectBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress12(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox12.KeyDown
+    Private Sub SuppressKeyPress12(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ContactBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress13(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox13.KeyDown
+    Private Sub SuppressKeyPress13(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridFilterBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress14(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox14.KeyDown
+    Private Sub SuppressKeyPress14(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CodeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress15(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox15.KeyDown
+    Private Sub SuppressKeyPress15(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WebsiteBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress16(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox16.KeyDown
+    Private Sub SuppressKeyPress16(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AddressBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress17(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox17.KeyDown
+    Private Sub SuppressKeyPress17(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress18(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SuppressKeyPress18(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FilterBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress19(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SuppressKeyPress19(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SortBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress20(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox20.KeyDown
+    Private Sub SuppressKeyPress20(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DetailBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub OnKeyPressIgnored(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EditableBox.KeyDown
+    Private Sub OnKeyPressIgnored(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridSearchBox.KeyDown
     End Sub
 
-    Private Sub SuppressKeyPress21(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox21.KeyDown
+    Private Sub SuppressKeyPress21(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FromBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress22(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReadOnlyBox22.KeyDown
+    Private Sub SuppressKeyPress22(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 #End Region
@@ -647,25 +647,25 @@ Partial Public Class frmOblaTia
     ''' Each handler writes the box value into MyUserSettings on every change; nothing is persisted
     ''' until the settings are saved.
     ''' </summary>
-    Private Sub OnEmailTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.EmailTemplate = EmailTemplateBox.Text
+    Private Sub OnEmailTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThemeCombo.SelectedIndexChanged
+        MyUserSettings.EmailTemplate = ThemeCombo.Text
     End Sub
 
-    Private Sub OnAppointmentTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.AppointmentTemplate = AppointmentTemplateBox.Text
+    Private Sub OnAppointmentTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputFontCombo.SelectedIndexChanged
+        MyUserSettings.AppointmentTemplate = OutputFontCombo.Text
     End Sub
 
 
-    Private Sub OnSmtpFromAddressChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.EmailSetupUser.SmtpFromAddress = FromAddressBox.Text
+    Private Sub OnSmtpFromAddressChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionDefinitionBox.TextChanged
+        MyUserSettings.EmailSetupUser.SmtpFromAddress = FunctionDefinitionBox.Text
     End Sub
 
-    Private Sub OnSmtpFromNameChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.EmailSetupUser.SmtpFromName = FromNameBox.Text
+    Private Sub OnSmtpFromNameChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionNameBox.TextChanged
+        MyUserSettings.EmailSetupUser.SmtpFromName = FunctionNameBox.Text
     End Sub
 
-    Private Sub OnAttachPathChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.FileAttachPath = AttachPathBox.Text
+    Private Sub OnAttachPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerOneBox.TextChanged
+        MyUserSettings.FileAttachPath = AnswerOneBox.Text
     End Sub
 
     Private Sub OnSmtpPortChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SmtpPortBox.TextChanged
@@ -684,53 +684,53 @@ Partial Public Class frmOblaTia
         MyUserSettings.EmailSetupUser.SmtpIsSSL = SmtpSslCheckBox.Checked
     End Sub
 
-    Private Sub OnProformPathChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.ProformPath = ProformPathBox.Text
+    Private Sub OnProformPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTwoBox.TextChanged
+        MyUserSettings.ProformPath = AnswerTwoBox.Text
     End Sub
 
 
-    Private Sub OnNewItemColorChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.NewItemColor = NewItemColorBox.Text
+    Private Sub OnNewItemColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DialogCombo.SelectedIndexChanged
+        MyUserSettings.NewItemColor = DialogCombo.Text
     End Sub
 
-    Private Sub OnRefreshRateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpperIncrementsUpDown.ValueChanged
         ' Convert.ToInt32 rounds a fractional value half to even, so the stored rate can differ
         ' from the interval computed below, which uses the exact value.
-        MyUserSettings.RefreshRate = Convert.ToInt32(RefreshRateUpDown.Value)
+        MyUserSettings.RefreshRate = Convert.ToInt32(UpperIncrementsUpDown.Value)
         ' The setting is in minutes and Interval is in milliseconds, so 15 becomes 900000.
         ' Timer.Interval rejects values below 1, so a rate of 0 throws here.
-        RefreshTimer.Interval = Convert.ToInt32(RefreshRateUpDown.Value * 60000)
-        If (RefreshRateUpDown.Value < 15) Then
-            RefreshRateWarningLabel.Visible = True
+        AutoTimer.Interval = Convert.ToInt32(UpperIncrementsUpDown.Value * 60000)
+        If (UpperIncrementsUpDown.Value < 15) Then
+            RightIncrementsLabel.Visible = True
         Else
-            RefreshRateWarningLabel.Visible = False
+            RightIncrementsLabel.Visible = False
         End If
     End Sub
 
-    Private Sub OnSpeedWheelChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyUserSettings.SpeedWheel = Convert.ToInt32(SpeedWheelUpDown.Value)
+    Private Sub OnSpeedWheelChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LowerIncrementsUpDown.ValueChanged
+        MyUserSettings.SpeedWheel = Convert.ToInt32(LowerIncrementsUpDown.Value)
     End Sub
 
 
-    Private Sub HideSettingsControls(ByVal sender As Object, ByVal e As System.EventArgs)
-        SavedNoticeLabel.Visible = False
-        RestartNoticeLabel.Visible = False
-        NoticeTimer.Enabled = False
+    Private Sub HideSettingsControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
+        GraphWarningLabel.Visible = False
+        SetupWarningLabel.Visible = False
+        RefreshTimer.Enabled = False
     End Sub
 
-    Private Sub ExcludeSelectedMatch(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not MatchListBox.SelectedItem Is Nothing Then
+    Private Sub ExcludeSelectedMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrimaryFunctionsList.DoubleClick
+        If Not PrimaryFunctionsList.SelectedItem Is Nothing Then
             ' Moves the selected entry from NoMatchItems into the NoMatchListBox list; the item is
             ' added to the other list before it is removed from this one.
-            NoMatchListBox.Add(MatchListBox.SelectedItem)
+            NoMatchListBox.Add(PrimaryFunctionsList.SelectedItem)
             RefreshNoMatchList()
             Dim xx As Boolean
             ' Remove must run before RefreshMatchList, because rebinding MatchListBox changes its
             ' SelectedItem and the wrong entry would be removed.
-            xx = NoMatchItems.Remove(MatchListBox.SelectedItem)
+            xx = NoMatchItems.Remove(PrimaryFunctionsList.SelectedItem)
             RefreshMatchList()
 
-            NoMatchPanel.Visible = True
+            FunctionsWarningLabel.Visible = True
         End If
 
     End Sub
@@ -739,36 +739,36 @@ Partial Public Class frmOblaTia
     Private Sub OnNoMatchListClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub IncludeSelectedNoMatch(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not UnmatchedListBox.SelectedItem Is Nothing Then
-            NoMatchItems.Add(UnmatchedListBox.SelectedItem)
+    Private Sub IncludeSelectedNoMatch(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryFunctionsList.DoubleClick
+        If Not SecondaryFunctionsList.SelectedItem Is Nothing Then
+            NoMatchItems.Add(SecondaryFunctionsList.SelectedItem)
             RefreshMatchList()
             Dim xx As Boolean
             ' Removal happens before RefreshNoMatchList for the same reason: rebinding
             ' UnmatchedListBox changes its SelectedItem.
-            xx = NoMatchListBox.Remove(UnmatchedListBox.SelectedItem)
+            xx = NoMatchListBox.Remove(SecondaryFunctionsList.SelectedItem)
             RefreshNoMatchList()
 
-            NoMatchPanel.Visible = True
+            FunctionsWarningLabel.Visible = True
         End If
     End Sub
 
     Private Sub RefreshMatchList()
-        MatchListBox.SuspendLayout()
+        PrimaryFunctionsList.SuspendLayout()
         ' Assigning the same list again is ignored by the ListBox, so the source is cleared first
         ' to force a rebind and show the list's current contents.
-        MatchListBox.DataSource = Nothing
-        MatchListBox.DataSource = NoMatchItems
-        MatchListBox.ResumeLayout()
+        PrimaryFunctionsList.DataSource = Nothing
+        PrimaryFunctionsList.DataSource = NoMatchItems
+        PrimaryFunctionsList.ResumeLayout()
     End Sub
 
     Private Sub RefreshNoMatchList()
-        UnmatchedListBox.SuspendLayout()
+        SecondaryFunctionsList.SuspendLayout()
         ' Cleared first for the same reason as in RefreshMatchList; the list raises no change
         ' events of its own.
-        UnmatchedListBox.DataSource = Nothing
-        UnmatchedListBox.DataSource = NoMatchListBox
-        UnmatchedListBox.ResumeLayout()
+        SecondaryFunctionsList.DataSource = Nothing
+        SecondaryFunctionsList.DataSource = NoMatchListBox
+        SecondaryFunctionsList.ResumeLayout()
     End Sub
 #End Region
 

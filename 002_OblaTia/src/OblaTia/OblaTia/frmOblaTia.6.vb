@@ -87,6 +87,70 @@ Partial Public Class frmOblaTia
     Friend WithEvents GridCaption As System.Windows.Forms.Label
     Friend WithEvents GridFooter As System.Windows.Forms.Label
     Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DaysModeButton As New System.Windows.Forms.Button
+    Friend WithEvents NavButton As New System.Windows.Forms.Button
+    Friend WithEvents ContactBox As System.Windows.Forms.TextBox
+    Friend WithEvents CodeLabel As System.Windows.Forms.Label
+    Friend WithEvents CodeBox As System.Windows.Forms.TextBox
+    Friend WithEvents FunctionsTab As System.Windows.Forms.TabPage
+    Friend WithEvents FunctionsWarningLabel As System.Windows.Forms.Label
+    Friend WithEvents FunctionsResetButton As System.Windows.Forms.Button
+    Friend WithEvents FunctionsGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents FunctionsHintLabel As System.Windows.Forms.Label
+    Friend WithEvents SecondaryFunctionsLabel As System.Windows.Forms.Label
+    Friend WithEvents PrimaryFunctionsLabel As System.Windows.Forms.Label
+    Friend WithEvents PrimaryFunctionsList As System.Windows.Forms.ListBox
+    Friend WithEvents SecondaryFunctionsList As System.Windows.Forms.ListBox
+    Friend WithEvents UpperIncrementsLabel As System.Windows.Forms.Label
+    Friend WithEvents UpperIncrementsUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RightIncrementsLabel As System.Windows.Forms.Label
+    Friend WithEvents LowerIncrementsLabel As System.Windows.Forms.Label
+    Friend WithEvents LowerIncrementsUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GraphWarningLabel As System.Windows.Forms.Label
+    Friend WithEvents InputFunctionsGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents SetupTab As System.Windows.Forms.TabPage
+    Friend WithEvents SetupWarningLabel As System.Windows.Forms.Label
+    Friend WithEvents SetupResetButton As System.Windows.Forms.Button
+    Friend WithEvents PasswordGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents PasswordResetButton As System.Windows.Forms.Button
+    Friend WithEvents SecurityAnswerHintLabel As System.Windows.Forms.Label
+    Friend WithEvents SecurityQuestionLabel As System.Windows.Forms.Label
+    Friend WithEvents PasswordSetButton As System.Windows.Forms.Button
+    Friend WithEvents ValidateGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents AnswerTwoButton As System.Windows.Forms.Button
+    Friend WithEvents AnswerTwoBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerTwoLabel As System.Windows.Forms.Label
+    Friend WithEvents AnswerOneBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerOneLabel As System.Windows.Forms.Label
+    Friend WithEvents AnswerOneButton As System.Windows.Forms.Button
+    Friend WithEvents UserFunctionGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents InsertFunctionButton As System.Windows.Forms.Button
+    Friend WithEvents FunctionDefinitionLabel As System.Windows.Forms.Label
+    Friend WithEvents FunctionNameLabel As System.Windows.Forms.Label
+    Friend WithEvents FunctionDefinitionBox As System.Windows.Forms.TextBox
+    Friend WithEvents FunctionNameBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThemeGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents DialogCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents DialogLabel As System.Windows.Forms.Label
+    Friend WithEvents OutputFontCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents OutputTextLabel As System.Windows.Forms.Label
+    Friend WithEvents ThemeLabel As System.Windows.Forms.Label
+    Friend WithEvents ThemeCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents GraphMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RenderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParametricMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AreaUnderCurveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParameterAreaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddToCalendarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParametersButton As System.Windows.Forms.Button
+    Friend WithEvents FromBox As System.Windows.Forms.TextBox
+    Friend WithEvents ToBox As System.Windows.Forms.TextBox
+    Friend WithEvents PollTimer As System.Windows.Forms.Timer
+    Friend WithEvents StdPhysButton As System.Windows.Forms.Button
+    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
+    Friend WithEvents AutoTimer As System.Windows.Forms.Timer
+    Friend WithEvents MainToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents PlottingLabel As System.Windows.Forms.Label
 
 End Class
 End Namespace

@@ -427,6 +427,9 @@ Public Enum ConnectionState
     Disabled
     Enabled
     Pending
+    Unchanged = Disabled
+    Rejected = Enabled
+    Updated = Pending
 End Enum
 
 ''' <summary>
@@ -526,6 +529,14 @@ End Enum
 End Namespace
 
 Namespace LogicNP.CryptoLicensing
+''' <summary>Valid is 0, as ResultCode.Success is: the licensing core compares the two.</summary>
+Public Enum LicenseStatus
+    Valid = 0
+    NotValidated
+    ActivationFailed
+    Deactivated
+End Enum
+
 ''' <summary>
 ''' The values are explicit, so reordering members leaves their numbers unchanged.
 ''' </summary>
