@@ -32,6 +32,33 @@ Friend Module Helpers
         Return main
     End Function
 
+    ''' <summary>The main window with its settings loaded as Load loads them, showing today.</summary>
+    Friend Function NewLoadedMainWindow() As frmOblaTia
+        Dim main As frmOblaTia = NewMainWindow()
+        main.MyUserSettings = App.SetupHelper.LoadUserSetup()
+        main.MyCompanySettings = App.SetupHelper.LoadCompanySetup(main.MyUserSettings)
+        App.SetupHelper.SettingsFilePath = main.MyCompanySettings.ProFormDatabaseName
+        main.CalendarView.SelectionStart = Date.Today
+        main.CalendarView.SelectionEnd = Date.Today
+        Return main
+    End Function
+
+    ''' <summary>A closing of the test's making, kept in OblaTia's data as an all-day item today.</summary>
+    Friend Function NewClosing(ByVal main As frmOblaTia) As MySoftProData
+        Dim closing As New MySoftProData With {.FirmFile = "F-100", .ByrName = "Bea Buyer", .SlrName = "Sam Seller", .Closer = "Carol", .County = "Kent"}
+        closing.CalendarItem.Text = "F-100 closing"
+        closing.CalendarItem.StartDate = Date.Today
+        closing.CalendarItem.EndDate = Date.Today.AddDays(1).AddMinutes(-1)
+        closing.CalendarItem.BackgroundColor = Drawing.Color.Orange
+        main.MySpData.Add(closing)
+        Return closing
+    End Function
+
+    ''' <summary>Raises a control's protected On... event method, as the user's mouse or keys would.</summary>
+    Friend Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
     ''' <summary>
     ''' Closes each dialog that opens while it runs (other than the given windows), noting the text
     ''' of its labels and its title, as a user who reads and dismisses them.

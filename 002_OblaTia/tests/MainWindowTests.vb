@@ -39,6 +39,74 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ClosingsInTheViewArePlacedOnTheCalendar()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        NewClosing(main)
+        main.CalendarView.SelectionStart = Date.Today.AddDays(-1)
+        Dim placed As System.Windows.Forms.Calendar.CalendarItem = Assert.Single(main.MainCalendar.Items)
+        Assert.Equal("F-100 closing", placed.Text)
+        Assert.Equal(Drawing.Color.Orange, placed.BackgroundColor)
+        main.CalendarView.SelectionStart = Date.Today.AddDays(2)
+        Assert.Empty(main.MainCalendar.Items)
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAnItemFillsTheDetailBoxes()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        NewClosing(main)
+        main.PlaceItems()
+        Raise(main.MainCalendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 120, 0))
+        Assert.Equal("Bea Buyer", main.AttendeesBox.Text)
+        Assert.Equal("Sam Seller", main.ReminderBox.Text)
+        Assert.Equal("F-100", main.WebsiteBox.Text)
+        Assert.Equal("F-100 closing", main.GridSearchBox.Text)
+        Assert.Null(main.EventGrid.DataSource)
+    End Sub
+
+    <Fact>
+    Public Sub OffsetButtonsMoveTheCalendarHoursAndKeepThemForTheUser()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.MainCalendar.TimeUnitsOffset = -5
+        Raise(main.ApplyButton, "OnClick", EventArgs.Empty)
+        Assert.Equal(-4, main.MainCalendar.TimeUnitsOffset)
+        Assert.Equal(4, main.ScrollBar.Value)
+        Raise(main.CancelButton, "OnClick", EventArgs.Empty)
+        Raise(main.CancelButton, "OnClick", EventArgs.Empty)
+        Assert.Equal(-6, main.MainCalendar.TimeUnitsOffset)
+        Assert.Equal("-6", main.MyUserSettings.TimeOffset)
+        main.MainCalendar.TimeUnitsOffset = 0
+        Raise(main.ApplyButton, "OnClick", EventArgs.Empty)
+        Assert.Equal(0, main.MainCalendar.TimeUnitsOffset)
+    End Sub
+
+    <Fact>
+    Public Sub StatusListsMoveStatusesAndSavingKeepsTheIgnoredOnes()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.NoMatchListBox.Add("Pending")
+        main.PrimaryFunctionsList.DataSource = New List(Of String) From {"CLOSED", "SCHEDULED"}
+        main.GetType().GetProperty("NoMatchItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, main.PrimaryFunctionsList.DataSource)
+        main.PrimaryFunctionsList.SelectedItem = "CLOSED"
+        Raise(main.PrimaryFunctionsList, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"SCHEDULED"}, main.PrimaryFunctionsList.Items.Cast(Of String)())
+        Assert.Equal({"Pending", "CLOSED"}, main.SecondaryFunctionsList.Items.Cast(Of String)())
+
+        main.SecondaryFunctionsList.SelectedItem = "Pending"
+        Raise(main.SecondaryFunctionsList, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"CLOSED"}, main.NoMatchListBox)
+
+        main.MyUserSettings.WorkWeekStart = "Tuesday"
+        Raise(main.OkButton, "OnClick", EventArgs.Empty)
+        Dim saved As Global.OblaTia.UserSetup = App.SetupHelper.LoadUserSetup()
+        Assert.Equal("Tuesday", saved.WorkWeekStart)
+        Assert.Equal({"CLOSED"}, saved.NoMatchList)
+        Assert.True(main.RefreshTimer.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub EmbeddedExpressionsAreEvaluated()
         Assert.Equal("Due 3 days", App.SetupHelper.EvaluateEmbeddedExpression("Due [[1+2]] days"))
         Assert.Equal("no expression", App.SetupHelper.EvaluateEmbeddedExpression("no expression"))

@@ -181,10 +181,10 @@ Module SetupHelper
                 If _list1 = _list2 Then _i2 += 1
             Next
         Next
-        ' Saves only when the company list count differs from the number of box entries found in
-        ' it and the two match counts agree. Example: box A,C and company A,B give counts of 1 and
-        ' 1 against a company count of 2, so "A|C" is stored. Identical lists cause no write.
-        If Not company.NoMatchList.Count = _i1 And _i1 = _i2 Then
+        ' Saves only when the box holds entries that the company list lacks and the two match
+        ' counts agree. Example: box A,C and company A,B give counts of 1 and 1 against a box count
+        ' of 2, so "A|C" is stored. Identical lists cause no write.
+        If Not MainForm.NoMatchListBox.Count = _i1 And _i1 = _i2 Then
             ' they wrote things in the list -
             ' just need to store it into the regKey
             Dim _str As String = ""

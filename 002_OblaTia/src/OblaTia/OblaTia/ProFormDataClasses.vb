@@ -194,7 +194,7 @@ Namespace OblaTia.OblaTia
         End Property
 
         ''' <summary>
-        ''' Created on first read and bound to the main form's CalendarView, so
+        ''' Created on first read and bound to the main form's MainCalendar, so
         ''' DataAccess.DataHost.MainForm must already exist. Later reads return the same item until
         ''' it is replaced.
         ''' </summary>
