@@ -3,6 +3,9 @@ Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports OblaTia.OblaTia
 
+' The window tests share one UI thread's worth of WinForms and GDI+ state: run them one at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>Sets OblaTia up as its start does, on a shared directory of the test's making.</summary>
 Friend Module Helpers
     Friend Function NewFolder() As String
@@ -81,7 +84,7 @@ Friend Module Helpers
                 If _keep.Contains(open) OrElse Not open.Visible OrElse Not open.IsHandleCreated Then Continue For
                 ' A message box draws its text rather than holding it in a control.
                 Dim message As Reflection.FieldInfo = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Seen.Add(open.Text & ": " & If(message Is Nothing, String.Join(" | ", AllText(open)), CStr(message.GetValue(open))))
+                Seen.Add(open.GetType().Name & " " & open.Text & ": " & If(message Is Nothing, String.Join(" | ", AllText(open)), CStr(message.GetValue(open))))
                 If Action IsNot Nothing Then
                     Dim act As Action(Of Form) = Action
                     Action = Nothing

@@ -18,14 +18,12 @@ Namespace Microsoft.Reporting.WinForms
         Public ReadOnly Property DataSources As New Collection(Of ReportDataSource)
         Public Property ReportEmbeddedResource As String
 
-        ''' <summary>The DataField names of the embedded report definition, or Nothing.</summary>
-        Friend Function Fields() As List(Of String)
+        ''' <summary>The embedded report definition, or Nothing.</summary>
+        Friend Function Definition() As XDocument
             For Each asm As Assembly In AppDomain.CurrentDomain.GetAssemblies()
                 If asm.IsDynamic OrElse ReportEmbeddedResource Is Nothing Then Continue For
                 Using stream As IO.Stream = asm.GetManifestResourceStream(ReportEmbeddedResource)
-                    If stream IsNot Nothing Then
-                        Return XDocument.Load(stream).Descendants().Where(Function(x) x.Name.LocalName = "DataField").Select(Function(x) x.Value).ToList()
-                    End If
+                    If stream IsNot Nothing Then Return XDocument.Load(stream)
                 End Using
             Next
             Return Nothing
@@ -59,12 +57,19 @@ Namespace Microsoft.Reporting.WinForms
             _text.Clear()
         End Sub
 
+        ''' <summary>Shows the rows, in the order of the definition's first sort expression.</summary>
         Public Sub RefreshReport()
-            Dim fields As List(Of String) = LocalReport.Fields()
+            Dim report As XDocument = LocalReport.Definition()
+            Dim fields As List(Of String) = Nothing, sortBy As String = Nothing
+            If report IsNot Nothing Then
+                fields = report.Descendants().Where(Function(x) x.Name.LocalName = "DataField").Select(Function(x) x.Value).ToList()
+                sortBy = report.Descendants().Where(Function(x) x.Name.LocalName = "SortExpression").Select(Function(x) x.Value.Replace("=Fields!", "").Replace(".Value", "").Trim()).FirstOrDefault()
+            End If
             Dim lines As New List(Of String)
             For Each source As ReportDataSource In LocalReport.DataSources
-                Dim rows As IEnumerable = TryCast(source.Value, IEnumerable)
+                Dim rows As IEnumerable(Of Object) = TryCast(source.Value, IEnumerable)?.Cast(Of Object)()
                 If rows Is Nothing Then Continue For
+                If sortBy IsNot Nothing Then rows = rows.OrderBy(Function(r) TypeDescriptor.GetProperties(r)(sortBy)?.GetValue(r))
                 For Each row As Object In rows
                     Dim props As PropertyDescriptorCollection = TypeDescriptor.GetProperties(row)
                     Dim names As List(Of String) = If(fields, props.Cast(Of PropertyDescriptor)().Select(Function(p) p.Name).ToList())

@@ -20,7 +20,7 @@ Public Class frmEditClosingTime
         Dim BLL As New ClosingTimeChangeBLL
         ' The change is saved before the item's end time is updated, with the current Windows user
         ' name.
-        BLL.InsertRecord(CStr(TheCalendarItem.Tag.IDKALENDER), TheCalendarItem.StartDate, CInt(_nudTimeDelta.Value), False, System.Environment.UserName)
+        BLL.InsertRecord(CStr(TheCalendarItem.Tag.FirmFile), TheCalendarItem.StartDate, CInt(_nudTimeDelta.Value), False, System.Environment.UserName)
         TheCalendarItem.EndDate = TheCalendarItem.StartDate.AddMinutes(_nudTimeDelta.Value)
         Me.Close()
         ' The main view refresh runs after this form has closed.

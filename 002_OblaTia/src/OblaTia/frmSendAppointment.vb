@@ -30,6 +30,14 @@ Public Class frmSendAppointment
         Controls.AddRange(New Control() {FromAddressBox, FromNameBox, ToAddressBox, TemplateBox, TemplateButton, SendAsEmailCheckBox, SendButton})
     End Sub
 
+    Private Sub OnLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' The closing's contacts with an e-mail address are the recipients.
+        Dim data As OblaTia.MySoftProData = TryCast(item.Tag, OblaTia.MySoftProData)
+        If data IsNot Nothing AndAlso data.Entities IsNot Nothing Then
+            ToAddressBox.Text = String.Join("; ", data.Entities.Cast(Of aEntity)().Select(Function(x) x.EntEmail).Where(Function(x) x > ""))
+        End If
+    End Sub
+
     Private Sub OnPickTemplate(ByVal sender As Object, ByVal e As EventArgs) Handles TemplateButton.Click
         Using lookup As New frmLookupMessages
             lookup.mylocation = Location
@@ -58,7 +66,7 @@ Public Class frmSendAppointment
         Dim smtp As EmailSetup = MyUserSettings.EmailSetupUser
         Dim mail As New App.ReportMailer With {
             .SenderAddress = New MailAddress(FromAddressBox.Text, FromNameBox.Text),
-            .ToAddresses = New List(Of MailAddress) From {New MailAddress(ToAddressBox.Text)},
+            .ToAddresses = ToAddressBox.Text.Split(";"c).Where(Function(x) x.Trim() > "").Select(Function(x) New MailAddress(x.Trim())).ToList(),
             .Subject = subject, .Body = body,
             .SmtpHost = smtp.SmtpServer, .SmtpPort = smtp.SmtpPort, .EnableSsl = CStr(smtp.SmtpIsSSL),
             .UserName = If(smtp.SmtpUser, ""), .Password = smtp.SmtpPassword,

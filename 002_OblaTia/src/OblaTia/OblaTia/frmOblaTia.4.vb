@@ -98,9 +98,9 @@ Partial Public Class frmOblaTia
         ' calling this.
         GrabItem = MainCalendar.GetSelectedItems().First()
         If Not GrabItem.Tag Is Nothing Then
-            ' The Tag is late bound; only items whose Tag gives a non-null GetDetailFields can be
-            ' sent, and other items get a message instead.
-            If Not GrabItem.Tag.GetDetailFields Is Nothing Then
+            ' The Tag is late bound; only items whose Tag holds the ProForm file's contacts
+            ' (Entities) can be sent, and other items get a message instead.
+            If Not GrabItem.Tag.Entities Is Nothing Then
                 Dim ll As System.Drawing.Point
                 ll = Me.Location
                 ll.Offset(60, 60)

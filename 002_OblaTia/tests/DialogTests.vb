@@ -1,0 +1,123 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports OblaTia.OblaTia
+Imports Xunit
+
+Public Class DialogTests
+    ''' <summary>The main window with a closing selected on its calendar.</summary>
+    Private Shared Function WindowWithSelectedClosing(ByRef closing As MySoftProData) As frmOblaTia
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        closing = NewClosing(main)
+        main.PlaceItems()
+        Raise(main.MainCalendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 120, 0))
+        Return main
+    End Function
+
+    Private Shared Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    <Fact>
+    Public Sub SendCommandsDeliverTheClosingAsMailAndAsAppointment()
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        Dim mailDir As String = NewFolder()
+        Dim sink As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SmtpSink.exe") & """ " & port & " """ & mailDir & """") With {.UseShellExecute = False})
+        Try
+            Dim closing As MySoftProData = Nothing
+            Dim main As frmOblaTia = WindowWithSelectedClosing(closing)
+            closing.Entities = New Global.OblaTia.aEntityCollection
+            closing.Entities.Add(New Global.OblaTia.aEntity With {.EntEmail = "bea@example.com"})
+            main.MyUserSettings.EmailSetupUser.SmtpServer = "127.0.0.1"
+            main.MyUserSettings.EmailSetupUser.SmtpPort = CStr(port)
+            main.FunctionDefinitionBox.Text = "office@example.com"
+            main.FunctionNameBox.Text = "Title Office"
+            Threading.Thread.Sleep(1500)
+
+            main.ParametricMenuItem.PerformClick()
+            Dim mail As Global.OblaTia.frmSendAppointment = OpenForm(Of Global.OblaTia.frmSendAppointment)()
+            Assert.True(mail.SendAsEmailCheckBox.Checked)
+            Assert.Equal("bea@example.com", mail.ToAddressBox.Text)
+            Raise(mail.SendButton, "OnClick", EventArgs.Empty)
+
+            main.AreaUnderCurveMenuItem.PerformClick()
+            Dim appointment As Global.OblaTia.frmSendAppointment = OpenForm(Of Global.OblaTia.frmSendAppointment)()
+            Assert.False(appointment.SendAsEmailCheckBox.Checked)
+            Raise(appointment.SendButton, "OnClick", EventArgs.Empty)
+
+            Dim sent As String() = {}
+            For i As Integer = 1 To 50
+                sent = Directory.GetFiles(mailDir).OrderBy(Function(f) f).ToArray()
+                If sent.Length = 2 Then Exit For
+                Threading.Thread.Sleep(200)
+            Next
+            Assert.Equal(2, sent.Length)
+            Dim first As String = File.ReadAllText(sent(0)), second As String = File.ReadAllText(sent(1))
+            Assert.Contains("RCPT TO:<bea@example.com>", first)
+            Assert.Contains("Subject: F-100 closing", first)
+            Assert.DoesNotContain("text/calendar", first)
+            Assert.Contains("text/calendar", second)
+            Assert.Contains("BEGIN:VCALENDAR", second)
+        Finally
+            sink.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintButtonReportsTheClosingsOfTheDaysInTimeOrder()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        Dim key As Integer = CInt(Date.Today.ToString("yyyyMMdd"))
+        main.MySpData.Add(New MySoftProData With {.FirmFile = "F-2", .ByrName = "Late", .SettDate = key, .SettTime = "2:00 PM"})
+        main.MySpData.Add(New MySoftProData With {.FirmFile = "F-1", .ByrName = "Early", .SettDate = key, .SettTime = "9:30 AM"})
+        main.MySpData.Add(New MySoftProData With {.FirmFile = "F-3", .ByrName = "Tomorrow", .SettDate = CInt(Date.Today.AddDays(1).ToString("yyyyMMdd")), .SettTime = "8:00 AM"})
+        Raise(main.ParametersButton, "OnClick", EventArgs.Empty)
+        Dim report As Global.OblaTia.PrintReport = OpenForm(Of Global.OblaTia.PrintReport)()
+        Dim rows As String() = report.ReportViewerControl.Text.Split({Environment.NewLine}, StringSplitOptions.None)
+        report.Close()
+        Assert.Equal(3, rows.Length)
+        Assert.Contains("9:30 AM" & vbTab & "F-1 Early 6", rows(1))
+        Assert.Contains("2:00 PM" & vbTab & "F-2 Late 6", rows(2))
+    End Sub
+
+    <Fact>
+    Public Sub AboutCommandOpensTheAboutBox()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        Using closer As New DialogCloser(main)
+            main.AddToCalendarMenuItem.PerformClick()
+            Assert.Contains(closer.Seen, Function(s) s.StartsWith("AboutBox1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LicenceUtilitiesAnswerAsARefusedLicence()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        Dim utilities As New Global.OblaTia.frmLicenseUtilities With {.myLicense = New Global.OblaTia.CustomCryptoLicense}
+        Using closer As New DialogCloser(main, utilities)
+            utilities.Show()
+            utilities.Controls.Find("txtLicenseSerialNumber", True)(0).Text = "ABC-123"
+            Raise(utilities.ActivateLicenseButton, "OnClick", EventArgs.Empty)
+            Assert.Contains(closer.Seen, Function(s) s.Contains("Process Call failed. ActivationFailed"))
+            Assert.Contains(closer.Seen, Function(s) s.Contains("refused the request for serial number ABC-123"))
+            Assert.Equal(LogicNP.CryptoLicensing.LicenseStatus.ActivationFailed, utilities.myLicense.LicenseStatus)
+
+            Raise(utilities.DeactivateLicenseButton, "OnClick", EventArgs.Empty)
+            Assert.Contains(closer.Seen, Function(s) s.Contains("No serial Number, Trial Mode in effect"))
+
+            Raise(utilities.Controls.Find("btnLocalTransferDeactivate", True)(0), "OnClick", EventArgs.Empty)
+            Assert.Equal(utilities.myLicense.GetMachineCode(), utilities.MachineCodeTextBox.Text)
+            Assert.Equal("", utilities.DeactivationCodeTextBox.Text)
+
+            Raise(utilities.Controls.Find("lblCoSerialNumber", True)(0), "OnDoubleClick", EventArgs.Empty)
+            Assert.Contains(closer.Seen, Function(s) s.StartsWith("frmShowLicenseSettings"))
+            utilities.Close()
+        End Using
+    End Sub
+End Class
