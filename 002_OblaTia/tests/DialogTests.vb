@@ -69,6 +69,36 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub TemplateLookupTestsAFormulaOnTheClosing()
+        Dim closing As MySoftProData = Nothing
+        Dim main As frmOblaTia = WindowWithSelectedClosing(closing)
+        main.MyCompanySettings.OblaTiaDatabaseType = ""
+        Dim send As New Global.OblaTia.frmSendAppointment With {.item = main.MainCalendar.GetSelectedItems().First(), .MyUserSettings = main.MyUserSettings}
+        Using closer As New DialogCloser(main, send)
+            closer.Handle = Function(dialog)
+                                Dim lookup As Global.OblaTia.frmLookupMessages = TryCast(dialog, Global.OblaTia.frmLookupMessages)
+                                If lookup Is Nothing Then Return False
+                                closer.Handle = Nothing
+                                ' After this tick, so that the closer can dismiss the test's message.
+                                lookup.BeginInvoke(Sub()
+                                                       lookup.SubjectBox.Text = "Closing <FileNumb> for <ByrName>"
+                                                       lookup.MessageBox.Text = "Due in [[2+5]] days"
+                                                       Raise(lookup.FormulaTestButton, "OnClick", EventArgs.Empty)
+                                                       Raise(lookup.UseButton, "OnClick", EventArgs.Empty)
+                                                   End Sub)
+                                Return True
+                            End Function
+            send.Show()
+            Raise(send.TemplateButton, "OnClick", EventArgs.Empty)
+            Assert.Contains(closer.Seen, Function(s) s.Contains("Subject = Closing F-100 for Bea Buyer") AndAlso s.Contains("Message = Due in 7 days"))
+        End Using
+        Assert.Equal("Closing <FileNumb> for <ByrName>", send.Template.EmailSubject)
+        send.FromAddressBox.Text = "office@example.com"
+        Assert.Equal("Closing F-100 for Bea Buyer", send.BuildMail().Subject)
+        send.Close()
+    End Sub
+
+    <Fact>
     Public Sub PrintButtonReportsTheClosingsOfTheDaysInTimeOrder()
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()

@@ -71,7 +71,8 @@ Friend Module Helpers
         Public ReadOnly Seen As New List(Of String)
         Private ReadOnly _keep As Form()
         Private ReadOnly _timer As New Timer With {.Interval = 100}
-        Public Action As Action(Of Form)
+        ''' <summary>Acts on a dialog instead of closing it when it returns True.</summary>
+        Public Handle As Func(Of Form, Boolean)
 
         Public Sub New(ByVal ParamArray keep As Form())
             _keep = keep
@@ -85,10 +86,8 @@ Friend Module Helpers
                 ' A message box draws its text rather than holding it in a control.
                 Dim message As Reflection.FieldInfo = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Seen.Add(open.GetType().Name & " " & open.Text & ": " & If(message Is Nothing, String.Join(" | ", AllText(open)), CStr(message.GetValue(open))))
-                If Action IsNot Nothing Then
-                    Dim act As Action(Of Form) = Action
-                    Action = Nothing
-                    act(open)
+                If Handle IsNot Nothing AndAlso Handle(open) Then
+                    Continue For
                 ElseIf open.Modal Then
                     open.DialogResult = DialogResult.Cancel
                 Else

@@ -1,0 +1,55 @@
+Imports System.IO
+Imports OblaTia.OblaTia
+Imports Xunit
+
+Public Class RulesTests
+    <Fact>
+    Public Sub TemplatesFillTagsStripTheFirmFileAndShowDateKeys()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.FunctionNameBox.Text = "Ann"
+        Dim data As New MySoftProData With {.FirmFile = "TX-1234-B", .ByrName = "Bea", .SettDate = 20240115, .OrdDate = 10101}
+        Dim template As String = "<FileNumb>|<FirmFile>|<Name>|<ByrName>|<SettDate>|<OrdDate>"
+
+        main.MyCompanySettings.FirmFilePrefix = "TX-"
+        main.MyCompanySettings.FirmFileSuffix = "-B"
+        Dim filled As String() = App.SetupHelper.FillTemplate(template, data).Split("|"c)
+        Assert.Equal({"TX-1234-B", "1234", "Ann", "Bea", CDate("01/15/2024").ToShortDateString(), ""}, filled)
+        ' Only the exact spelling asks for the stripped file number.
+        Assert.Equal("<firmfile>", App.SetupHelper.FillTemplate("<firmfile>", data))
+
+        ' Digits count characters cut from the start and the end.
+        main.MyCompanySettings.FirmFilePrefix = "3"
+        main.MyCompanySettings.FirmFileSuffix = "2"
+        Assert.Equal("1234", App.SetupHelper.FillTemplate("<FirmFile>", data))
+        main.MyCompanySettings.FirmFilePrefix = "20"
+        Assert.Equal("TX-1234", App.SetupHelper.FillTemplate("<FirmFile>", data))
+    End Sub
+
+    <Fact>
+    Public Sub StoredLicencesAreKeptRemovedAndNeverValid()
+        For Each mode As LogicNP.CryptoLicensing.LicenseStorageMode In {LogicNP.CryptoLicensing.LicenseStorageMode.ToFile, LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry}
+            Dim license As New Global.OblaTia.CustomCryptoLicense("key") With {.LicenseStorageMode = mode, .LicenseStoragePath = Path.Combine(NewFolder(), "OblaTia"), .RegistryStoragePath = "Software\OblaTia\Test" & Path.GetRandomFileName()}
+            Assert.False(license.JC())
+            Assert.False(license.Activate())
+            Assert.Equal(LogicNP.CryptoLicensing.LicenseStatus.NotValidated, license.LicenseStatus)
+
+            license.SerialNumber = "ABC-123"
+            Assert.True(license.IC())
+            Dim again As New Global.OblaTia.CustomCryptoLicense("key") With {.LicenseStorageMode = mode, .LicenseStoragePath = license.LicenseStoragePath, .RegistryStoragePath = license.RegistryStoragePath}
+            Assert.True(again.JC())
+            Assert.False(again.Activate())
+            Assert.Equal("ABC-123", again.SerialNumber)
+            Assert.Equal(LogicNP.CryptoLicensing.LicenseStatus.ActivationFailed, again.LicenseStatus)
+            Assert.True(again.IsInEvalMode())
+            Assert.False(again.OH())
+
+            Assert.Equal(App.ConnectionState.Unchanged, again.ActivateLicense("ABC-123", "data"))
+            Assert.Contains("refused", again.GetStatusException(LogicNP.CryptoLicensing.LicenseStatus.ActivationFailed).Message)
+            Assert.Null(again.GetStatusException(LogicNP.CryptoLicensing.LicenseStatus.Deactivated))
+
+            Assert.True(again.PH())
+            Assert.False(again.JC())
+        Next
+    End Sub
+End Class
