@@ -116,6 +116,26 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub OpeningAClosingStartsProFormWithItsFile()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        Dim proform As String = Path.Combine(NewFolder(), "ProForm.exe")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ProForm.exe"), proform)
+        main.MyUserSettings.ProformPath = proform
+        Dim before As Integer() = Process.GetProcessesByName("mono").Select(Function(p) p.Id).ToArray()
+        Global.OblaTia.ProFormOperations.Main("/data/closings/F-100.pfm")
+        Dim log As String = Path.Combine(Path.GetDirectoryName(proform), "proform.log")
+        For i As Integer = 1 To 50
+            If File.Exists(log) Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        For Each started As Process In Process.GetProcessesByName("mono").Where(Function(p) Not before.Contains(p.Id))
+            started.Kill()
+        Next
+        Assert.Equal("/data/closings/F-100.pfm", File.ReadAllText(log).Trim())
+    End Sub
+
+    <Fact>
     Public Sub AboutCommandOpensTheAboutBox()
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()

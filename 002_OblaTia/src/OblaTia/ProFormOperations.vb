@@ -31,8 +31,9 @@ Public Class ProFormOperations
             proform.WaitForInputIdle(10000)
             App.SetupHelper.ShowWindow(proform.MainWindowHandle, RestoreWindow)
             App.SetupHelper.SetWindowPos(proform.MainWindowHandle, IntPtr.Zero, 0, 0, 0, 0, KeepSizeAndPosition)
-        Catch ex As DllNotFoundException
-            ' No user32 on this system: ProForm runs with the file, its window stays where it opened.
+        Catch ex As TypeLoadException
+            ' No user32 (or no such entry) on this system: ProForm runs with the file, its window
+            ' stays where it opened.
         End Try
     End Sub
 End Class
