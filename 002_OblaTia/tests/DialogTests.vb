@@ -136,6 +136,19 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickOnFreeTimeOpensTheItemEditorAtThatTime()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.MainCalendar.TimeUnitsOffset = -18
+        Raise(main.MainCalendar, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 300, 25, 0))
+        Dim editor As Global.OblaTia.frmAddEditItem = OpenForm(Of Global.OblaTia.frmAddEditItem)()
+        editor.Close()
+        Assert.Equal(Date.Today.AddHours(9), editor.StartDatePicker.Value.Date + editor.StartTimePicker.Value.TimeOfDay)
+        Assert.Equal(Date.Today.AddHours(9.5), editor.EndDatePicker.Value.Date + editor.EndTimePicker.Value.TimeOfDay)
+        Assert.Empty(main.MainCalendar.Items)
+    End Sub
+
+    <Fact>
     Public Sub AboutCommandOpensTheAboutBox()
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
