@@ -10,7 +10,7 @@ public class InstallerTests
     [Fact]
     public void StartRecordsTheSharedDirectoryAndStartsSetup()
     {
-        string here = AppDomain.CurrentDomain.BaseDirectory;
+        string here = Path.GetDirectoryName(typeof(InstallerTests).Assembly.Location);
         string start = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Client Setup");
         Directory.CreateDirectory(start);
         foreach (string file in new[] { "OblaTiaClientInstaller.exe", "setup.exe" })

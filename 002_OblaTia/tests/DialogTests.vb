@@ -27,7 +27,7 @@ Public Class DialogTests
         Dim port As Integer = CType(free.LocalEndpoint, IPEndPoint).Port
         free.Stop()
         Dim mailDir As String = NewFolder()
-        Dim sink As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SmtpSink.exe") & """ " & port & " """ & mailDir & """") With {.UseShellExecute = False})
+        Dim sink As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Path.GetDirectoryName(GetType(DialogTests).Assembly.Location), "SmtpSink.exe") & """ " & port & " """ & mailDir & """") With {.UseShellExecute = False})
         Try
             Dim closing As MySoftProData = Nothing
             Dim main As frmOblaTia = WindowWithSelectedClosing(closing)
@@ -120,17 +120,21 @@ Public Class DialogTests
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
         Dim proform As String = Path.Combine(NewFolder(), "ProForm.exe")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ProForm.exe"), proform)
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(DialogTests).Assembly.Location), "ProForm.exe"), proform)
         main.MyUserSettings.ProformPath = proform
-        Dim before As Integer() = Process.GetProcessesByName("mono").Select(Function(p) p.Id).ToArray()
+        Dim before As Integer() = Process.GetProcesses().Select(Function(p) p.Id).ToArray()
         Global.OblaTia.ProFormOperations.Main("/data/closings/F-100.pfm")
         Dim log As String = Path.Combine(Path.GetDirectoryName(proform), "proform.log")
         For i As Integer = 1 To 50
             If File.Exists(log) Then Exit For
             Threading.Thread.Sleep(200)
         Next
-        For Each started As Process In Process.GetProcessesByName("mono").Where(Function(p) Not before.Contains(p.Id))
-            started.Kill()
+        ' The ProForm stand-in keeps its window open: end what this test started.
+        For Each started As Process In Process.GetProcesses().Where(Function(p) Not before.Contains(p.Id))
+            Try
+                started.Kill()
+            Catch ex As InvalidOperationException
+            End Try
         Next
         Assert.Equal("/data/closings/F-100.pfm", File.ReadAllText(log).Trim())
     End Sub

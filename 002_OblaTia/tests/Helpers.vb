@@ -21,7 +21,7 @@ Friend Module Helpers
             "<CompanySetup><TimePurchaseDelta>60</TimePurchaseDelta><TimeRefiDelta>30</TimeRefiDelta>" &
             "<SharedDirectory>" & dir & "</SharedDirectory><ProFormDatabaseName>" & dir & "/ProForm.mdb</ProFormDatabaseName>" &
             "<ItemText>File &lt;FileNumb&gt;</ItemText><ReportText>&lt;FileNumb&gt; &lt;ByrName&gt; [[2*3]]</ReportText>" & extra & "</CompanySetup>")
-        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\OblaTia")
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\" & Application.ProductName)
             key.SetValue("SharedDirectory", dir)
         End Using
         Return dir

@@ -7,7 +7,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub StartLoadsTheSettingsThenTheRefusedLicenceClosesTheWindow()
         Dim dir As String = NewSharedDirectory()
-        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\OblaTia\RegKey")
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\" & Application.ProductName & "\RegKey")
             key.SetValue("frmOblaTia_Left", "40")
             key.SetValue("frmOblaTia_Top", "30")
         End Using
