@@ -12,9 +12,10 @@ namespace OblaTia_Client_Installer
         private void btnNext_Click(object sender, EventArgs e)
         {
             string StartupDir = StartupPath;
-            // Removes every "\Client Setup", case-sensitive, so "D:\OblaTia\Client Setup" becomes
-            // "D:\OblaTia".
-            string SharedDir = StartupDir.Replace(@"\Client Setup", "");
+            // Removes every "Client Setup" behind the platform's directory separator, case-sensitive,
+            // so "D:\OblaTia\Client Setup" becomes "D:\OblaTia", and "/srv/OblaTia/Client Setup"
+            // becomes "/srv/OblaTia".
+            string SharedDir = StartupDir.Replace(System.IO.Path.DirectorySeparatorChar + "Client Setup", "");
             SaveSetting("OblaTia", "SharedDirectory", SharedDir);
             System.Diagnostics.Process.Start(StartupDir + @"\setup.exe");
             Close();

@@ -23,8 +23,6 @@ public class InstallerTests
         for (int i = 0; i < 100 && !File.Exists(log); i++) Thread.Sleep(200);
         Assert.True(File.Exists(log), "setup.exe was not started");
         using (RegistryKey key = Registry.CurrentUser.OpenSubKey(@"SOFTWARE\OblaTia"))
-            // Mono gives the start folder with '/' separators, so the Windows "\Client Setup"
-            // has nothing to strip here and the whole start folder is recorded.
-            Assert.Equal(start, key.GetValue("SharedDirectory"));
+            Assert.Equal(Path.GetDirectoryName(start), key.GetValue("SharedDirectory"));
     }
 }

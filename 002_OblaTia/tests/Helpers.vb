@@ -14,12 +14,16 @@ Friend Module Helpers
         Return dir
     End Function
 
-    ''' <summary>A shared directory holding company settings, recorded for the user as OblaTia reads it.</summary>
+    ''' <summary>
+    ''' A shared directory holding company settings shaped as OblaTiaConfig writes them where ProForm
+    ''' has no registry record (no ProForm database named), recorded for the user as OblaTia reads it.
+    ''' </summary>
     Friend Function NewSharedDirectory(Optional ByVal extra As String = "") As String
         Dim dir As String = NewFolder()
         File.WriteAllText(Path.Combine(dir, "OblaTiaSetup.xml"),
-            "<CompanySetup><TimePurchaseDelta>60</TimePurchaseDelta><TimeRefiDelta>30</TimeRefiDelta>" &
-            "<SharedDirectory>" & dir & "</SharedDirectory><ProFormDatabaseName>" & dir & "/ProForm.mdb</ProFormDatabaseName>" &
+            "<?xml version=""1.0"" encoding=""utf-8""?><CompanySetup xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">" &
+            "<TimePurchaseDelta>60</TimePurchaseDelta><TimeRefiDelta>30</TimeRefiDelta>" &
+            "<SharedDirectory>" & dir & "</SharedDirectory><ProFormDbServer /><ProFormDatabaseName /><SerialNumber />" &
             "<ItemText>File &lt;FileNumb&gt;</ItemText><ReportText>&lt;FileNumb&gt; &lt;ByrName&gt; [[2*3]]</ReportText>" & extra & "</CompanySetup>")
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\" & Application.ProductName)
             key.SetValue("SharedDirectory", dir)

@@ -5,7 +5,7 @@ Imports Xunit
 
 Public Class MainWindowTests
     <Fact>
-    Public Sub StartLoadsTheSettingsThenTheRefusedLicenceClosesTheWindow()
+    Public Sub StartLoadsTheSettingsThenOpensTheLicenceDialog()
         Dim dir As String = NewSharedDirectory()
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\" & Application.ProductName & "\RegKey")
             key.SetValue("frmOblaTia_Left", "40")
@@ -18,7 +18,8 @@ Public Class MainWindowTests
             Assert.Equal(New Drawing.Point(40, 30), main.Location)
             Assert.Equal(7, main.ReminderCombo.Items.Count)
             Assert.True(main.DialogCombo.Items.Count > 0)
-            ' The licence dialog came up, and after it the window closed.
+            ' The licence dialog came up. While it was open, the first load of closings stopped at
+            ' the hidden time strings, and Mono's handler of that exception closed the window.
             Assert.Contains(closer.Seen, Function(s) s.Contains("OblaTia is not currently licensed"))
             Application.DoEvents()
         End Using

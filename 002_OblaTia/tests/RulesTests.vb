@@ -27,6 +27,31 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub WithNoSharedDirectoryTheChosenSettingsFilesFolderIsLoadedAndRecorded()
+        Dim dir As String = NewSharedDirectory()
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\" & Windows.Forms.Application.ProductName, True)
+            key.DeleteValue("SharedDirectory")
+        End Using
+        Dim company As Global.OblaTia.CompanySetup
+        Using closer As New DialogCloser()
+            ' The user types the settings file's path into the file dialog and presses Open.
+            closer.Handle = Function(dialog)
+                                Dim controls As List(Of Windows.Forms.Control) = AllControls(dialog).ToList()
+                                controls.OfType(Of Windows.Forms.ComboBox)().First(Function(c) c.DropDownStyle = Windows.Forms.ComboBoxStyle.DropDown).Text = Path.Combine(dir, "OblaTiaSetup.xml")
+                                controls.OfType(Of Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                Return True
+                            End Function
+            company = App.SetupHelper.LoadCompanySetup(App.SetupHelper.LoadUserSetup())
+        End Using
+        Assert.Equal(dir, company.SharedDirectory)
+        Assert.Equal(dir, App.SetupHelper.LoadUserSetup().SharedDirectory)
+    End Sub
+
+    Private Function AllControls(ByVal parent As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
+        Return parent.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    <Fact>
     Public Sub StoredLicencesAreKeptRemovedAndNeverValid()
         For Each mode As LogicNP.CryptoLicensing.LicenseStorageMode In {LogicNP.CryptoLicensing.LicenseStorageMode.ToFile, LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry}
             Dim license As New Global.OblaTia.CustomCryptoLicense("key") With {.LicenseStorageMode = mode, .LicenseStoragePath = Path.Combine(NewFolder(), "OblaTia"), .RegistryStoragePath = "Software\OblaTia\Test" & Path.GetRandomFileName()}

@@ -30,6 +30,15 @@ Public Class Setup
         If Settings.CustomDisplay Is Nothing OrElse Settings.CustomDisplay.Count = 0 Then
             Settings.CustomDisplay = Tools.NewSetupData
         End If
+        ' The ProForm database comes from ProForm's own registry record when the settings name none.
+        If Settings.ProFormDatabaseName = "" Then
+            If ProFormDatabaseInformation.IsProFormSQLorMDB = "MDB" Then
+                Settings.ProFormDatabaseName = ProFormDatabaseInformation.ProFormMDBPath
+            Else
+                Settings.ProFormDatabaseName = ProFormDatabaseInformation.ProFormDatabase
+            End If
+            Settings.ProFormDbServer = ProFormDatabaseInformation.ProFormServer
+        End If
         Tools.SaveXML(Settings)
     End Sub
 End Class

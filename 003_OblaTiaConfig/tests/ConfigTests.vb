@@ -52,15 +52,39 @@ Public Class ConfigTests
         Assert.True(File.Exists(Path.Combine(target, "ImageAttachments", "CreditMasks.png")))
     End Sub
 
-    <Fact>
-    Public Sub ProFormDatabaseLocationComesFromTheRegistry()
-        SetValue("Software\Solvotia_ProForm\WindowsConnectionBox", "DBPath", "")
-        Assert.Equal("SQL", ProFormDatabaseInformation.IsProFormSQLorMDB)
-        SetValue("Software\Solvotia_ProForm\WindowsConnectionBox", "DBPath", "/data/ProForm.mdb")
-        SetValue("Software\Solvotia_ProForm\WindowsConnectionBox", "Server", "PFSERVER")
-        Assert.Equal("MDB", ProFormDatabaseInformation.IsProFormSQLorMDB)
-        Assert.Equal("PFSERVER", ProFormDatabaseInformation.ProFormServer)
+    ''' <summary>Saves through the Setup window into a new shared folder, or into the given one.</summary>
+    Private Shared Function SaveFromTheWindow(Optional ByVal sharedDir As String = Nothing) As CompanySetup
+        If sharedDir Is Nothing Then sharedDir = NewFolder()
+        SetValue("SOFTWARE\Solvotia_OblaTia", "SharedDirectory", sharedDir)
+        Using form As New Setup
+            form.Show()
+            form.SaveButton.PerformClick()
+        End Using
+        Return New SetupTools().GetCustomSettings(New CompanySetup With {.SharedDirectory = sharedDir})
+    End Function
 
+    <Fact>
+    Public Sub SaveNamesTheProFormDatabaseFromProFormsRegistryRecord()
+        Const record As String = "Software\Solvotia_ProForm\WindowsConnectionBox"
+        Registry.CurrentUser.DeleteSubKeyTree(record, False)
+        Dim co As CompanySetup = SaveFromTheWindow()
+        Assert.Equal("", co.ProFormDatabaseName)
+
+        SetValue(record, "DBPath", "/data/ProForm.mdb")
+        SetValue(record, "Database", "ProFormDB")
+        SetValue(record, "Server", "PFSERVER")
+        co = SaveFromTheWindow(co.SharedDirectory)
+        Assert.Equal("/data/ProForm.mdb", co.ProFormDatabaseName)
+        Assert.Equal("PFSERVER", co.ProFormDbServer)
+
+        ' A database the settings name already is kept; without a DBPath ProForm runs on SQL Server.
+        SetValue(record, "DBPath", "")
+        Assert.Equal("/data/ProForm.mdb", SaveFromTheWindow(co.SharedDirectory).ProFormDatabaseName)
+        Assert.Equal("ProFormDB", SaveFromTheWindow().ProFormDatabaseName)
+    End Sub
+
+    <Fact>
+    Public Sub ProFormReportsDatabaseIsFoundBesideTheProgram()
         Dim proform As String = NewFolder() & "/PF/"
         Directory.CreateDirectory(proform)
         File.WriteAllText(proform & "ProForm.exe", "")

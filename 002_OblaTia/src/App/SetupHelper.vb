@@ -385,7 +385,7 @@ Module SetupHelper
                     ' Only the folder of the chosen file is kept; the file looked up is always
                     ' "OblaTiaSetup.xml". Cancelling leaves the directory empty, so the lookup becomes
                     ' "\OblaTiaSetup.xml".
-                    _directory = _opened.FileName.Substring(0, _opened.FileName.LastIndexOf("\"))
+                    _directory = _opened.FileName.Substring(0, _opened.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar))
                     _directory_changed = True
                 End If
             End Using
