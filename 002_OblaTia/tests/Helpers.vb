@@ -66,6 +66,11 @@ Friend Module Helpers
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
+    ''' <summary>Every control inside parent, each before the controls it holds.</summary>
+    Friend Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
     ''' <summary>
     ''' Closes each dialog that opens while it runs (other than the given windows), noting the text
     ''' of its labels and its title, as a user who reads and dismisses them.
@@ -101,7 +106,7 @@ Friend Module Helpers
         End Sub
 
         Private Shared Function AllText(ByVal parent As Control) As IEnumerable(Of String)
-            Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c.Text}.Concat(AllText(c))).Where(Function(t) t > "")
+            Return AllControls(parent).Select(Function(c) c.Text).Where(Function(t) t > "")
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose

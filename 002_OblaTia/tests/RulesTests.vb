@@ -47,10 +47,6 @@ Public Class RulesTests
         Assert.Equal(dir, App.SetupHelper.LoadUserSetup().SharedDirectory)
     End Sub
 
-    Private Function AllControls(ByVal parent As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
-        Return parent.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     <Fact>
     Public Sub StoredLicencesAreKeptRemovedAndNeverValid()
         For Each mode As LogicNP.CryptoLicensing.LicenseStorageMode In {LogicNP.CryptoLicensing.LicenseStorageMode.ToFile, LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry}

@@ -16,18 +16,26 @@ Public Class ConfigTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub StartShowsSharedDirectoryAndSaveWritesSettingsThatLoadBack()
-        Dim sharedDir As String = NewFolder()
+    ''' <summary>
+    ''' Starts the Setup window on a new shared folder, or on the given one, which it shows; saves
+    ''' there and loads the saved settings back.
+    ''' </summary>
+    Private Shared Function SaveFromTheWindow(Optional ByVal sharedDir As String = Nothing) As CompanySetup
+        If sharedDir Is Nothing Then sharedDir = NewFolder()
         SetValue("SOFTWARE\Solvotia_OblaTia", "SharedDirectory", sharedDir)
         Using form As New Setup
             form.Show()
             Assert.Equal(sharedDir, form.SH.Text)
             form.SaveButton.PerformClick()
         End Using
-        Assert.True(File.Exists(Path.Combine(sharedDir, "OblaTiaSetup.xml")))
+        Return New SetupTools().GetCustomSettings(New CompanySetup With {.SharedDirectory = sharedDir})
+    End Function
 
-        Dim co As CompanySetup = New SetupTools().GetCustomSettings(New CompanySetup With {.SharedDirectory = sharedDir})
+    <Fact>
+    Public Sub StartShowsSharedDirectoryAndSaveWritesSettingsThatLoadBack()
+        Dim sharedDir As String = NewFolder()
+        Dim co As CompanySetup = SaveFromTheWindow(sharedDir)
+        Assert.True(File.Exists(Path.Combine(sharedDir, "OblaTiaSetup.xml")))
         Assert.Equal(sharedDir, co.SharedDirectory)
         Assert.Equal(60, co.TimePurchaseDelta)
         Assert.Equal("25", co.EmailSetupCompany.SmtpPort)
@@ -51,17 +59,6 @@ Public Class ConfigTests
         Assert.Equal("Reports\HUDItems.xml", File.ReadAllText(Path.Combine(target, "Reports", "HUDItems.xml")))
         Assert.True(File.Exists(Path.Combine(target, "ImageAttachments", "CreditMasks.png")))
     End Sub
-
-    ''' <summary>Saves through the Setup window into a new shared folder, or into the given one.</summary>
-    Private Shared Function SaveFromTheWindow(Optional ByVal sharedDir As String = Nothing) As CompanySetup
-        If sharedDir Is Nothing Then sharedDir = NewFolder()
-        SetValue("SOFTWARE\Solvotia_OblaTia", "SharedDirectory", sharedDir)
-        Using form As New Setup
-            form.Show()
-            form.SaveButton.PerformClick()
-        End Using
-        Return New SetupTools().GetCustomSettings(New CompanySetup With {.SharedDirectory = sharedDir})
-    End Function
 
     <Fact>
     Public Sub SaveNamesTheProFormDatabaseFromProFormsRegistryRecord()
