@@ -60,7 +60,10 @@ Public Class MatchValueListCollection
     End Property
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim newobject As MatchValueListCollection = CType(Me.MemberwiseClone, MatchValueListCollection)
+        Dim newobject As New MatchValueListCollection
+        For Each mv As MatchValueList In List
+            newobject.Add(CType(mv.Clone, MatchValueList))
+        Next
         Return newobject
     End Function
 End Class

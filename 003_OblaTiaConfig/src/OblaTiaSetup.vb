@@ -285,6 +285,7 @@ Public Class SetupTools
         ' Serialize text to a file.
         x.Serialize(myStreamWriter, theXML)
         myStreamWriter.Close()
+        success = True
         Return success
     End Function
 

@@ -42,6 +42,7 @@ Public Class ConfigTests
         Assert.Contains("<FileNumb>", co.ReportText)
         Assert.Equal(2, co.CustomDisplay.Count)
         Assert.Equal("Refinance", co.CustomDisplay(0).UpdateItems(1).MatchValue)
+        Assert.True(New SetupTools().SaveXML(co))
     End Sub
 
     <Fact>
@@ -106,6 +107,11 @@ Public Class ConfigTests
         Assert.Equal(2, rules.Count)
         rules.RemoveOne("Transaction Type", "cbTransType")
         Assert.Equal(2, rules.Count)
+        Assert.Equal(2, rules(0).UpdateItems.Count)
+
+        ' A clone's match values are its own: removing from it leaves the rule as it was.
+        Dim copy As MatchValueListCollection = CType(rules(0).UpdateItems.Clone(), MatchValueListCollection)
+        copy.Remove(0)
         Assert.Equal(2, rules(0).UpdateItems.Count)
     End Sub
 
