@@ -48,21 +48,36 @@ Public Class DialogTests
             main.AreaUnderCurveMenuItem.PerformClick()
             Dim appointment As Global.OblaTia.frmSendAppointment = OpenForm(Of Global.OblaTia.frmSendAppointment)()
             Assert.False(appointment.SendAsEmailCheckBox.Checked)
+            appointment.Template = New MyMessages With {.EmailMessage = "Line one" & vbCrLf & "Line two"}
             Raise(appointment.SendButton, "OnClick", EventArgs.Empty)
+            Assert.Contains("DESCRIPTION:Line one\nLine two" & Environment.NewLine, File.ReadAllText("ICSInvite.ics"))
+
+            ' A test send goes to the sender alone, its body opened by a whole tag listing the
+            ' recipients; the attachment added to the mailer goes with it, and no user name is needed.
+            Dim attachment As String = Path.Combine(NewFolder(), "notes.txt")
+            File.WriteAllText(attachment, "notes")
+            Dim test As New App.ReportMailer With {.TestMode = True, .SenderAddress = New Mail.MailAddress("office@example.com"),
+                .ToAddresses = New List(Of Mail.MailAddress) From {New Mail.MailAddress("bea@example.com")}, .Subject = "Test", .Body = "Hi",
+                .SmtpHost = "127.0.0.1", .SmtpPort = CStr(port), .EnableSsl = "False"}
+            test.AttachmentPaths.Add(attachment)
+            test.Send()
 
             Dim sent As String() = {}
             For i As Integer = 1 To 50
                 sent = Directory.GetFiles(mailDir).OrderBy(Function(f) f).ToArray()
-                If sent.Length = 2 Then Exit For
+                If sent.Length = 3 Then Exit For
                 Threading.Thread.Sleep(200)
             Next
-            Assert.Equal(2, sent.Length)
-            Dim first As String = File.ReadAllText(sent(0)), second As String = File.ReadAllText(sent(1))
+            Assert.Equal(3, sent.Length)
+            Dim first As String = File.ReadAllText(sent(0)), second As String = File.ReadAllText(sent(1)), third As String = File.ReadAllText(sent(2))
             Assert.Contains("RCPT TO:<bea@example.com>", first)
             Assert.Contains("Subject: F-100 closing", first)
             Assert.DoesNotContain("text/calendar", first)
             Assert.Contains("text/calendar", second)
             Assert.Contains("BEGIN:VCALENDAR", second)
+            Assert.Contains("RCPT TO:<office@example.com>", third)
+            Assert.Contains("notes.txt", third)
+            Assert.Contains("#FFFFFF; ""><input value=""<bea@example.com>"">Hi", third)
         Finally
             sink.Kill()
         End Try
@@ -122,6 +137,8 @@ Public Class DialogTests
         Dim proform As String = Path.Combine(NewFolder(), "ProForm.exe")
         File.Copy(Path.Combine(Path.GetDirectoryName(GetType(DialogTests).Assembly.Location), "ProForm.exe"), proform)
         main.MyUserSettings.ProformPath = proform
+        ' With nothing selected on the calendar, opening in ProForm does nothing.
+        main.ParameterAreaMenuItem.PerformClick()
         Dim before As Integer() = Process.GetProcesses().Select(Function(p) p.Id).ToArray()
         Global.OblaTia.ProFormOperations.Main("/data/closings/F-100.pfm")
         Dim log As String = Path.Combine(Path.GetDirectoryName(proform), "proform.log")

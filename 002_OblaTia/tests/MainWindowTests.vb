@@ -81,6 +81,23 @@ Public Class MainWindowTests
         main.MainCalendar.TimeUnitsOffset = 0
         Raise(main.ApplyButton, "OnClick", EventArgs.Empty)
         Assert.Equal(0, main.MainCalendar.TimeUnitsOffset)
+
+        ' A calendar scrolled past the bar's range leaves the bar where it is.
+        main.MainCalendar.TimeUnitsOffset = -(main.ScrollBar.Maximum + 8)
+        Raise(main.MainCalendar, "OnScroll", New ScrollEventArgs(ScrollEventType.EndScroll, 0))
+        Assert.Equal(0, main.ScrollBar.Value)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedLoadOfLaterClosingsIsShown()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.MySpDataEndDate = CInt(Date.Today.ToString("yyyyMMdd"))
+        Using closer As New DialogCloser(main)
+            ' Here the closings cannot be loaded, so scrolling past the loaded days fails.
+            main.CalendarCheckForMoreData(Date.Today, Date.Today, Date.Today, Date.Today.AddDays(3))
+            Assert.NotEmpty(closer.Seen)
+        End Using
     End Sub
 
     <Fact>

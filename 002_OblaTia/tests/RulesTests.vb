@@ -48,6 +48,44 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub StoredItemsAreQueriedMonthFirstAndKeepTheirPatternColour()
+        NewSharedDirectory()
+        Dim main As frmOblaTia = NewLoadedMainWindow()
+        main.MyCompanySettings.OblaTiaDatabaseType = "Jet"
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Assert.Equal("WHERE Storage.[EndDate] Between #01/15/2024 00:00:00# And #02/03/2024 09:30:00#",
+                         New Global.OblaTia.OblaTiaCalendarDataBll().SetWhereByDateRange(#1/15/2024#, #2/3/2024 9:30:00 AM#))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+
+        Dim item As MySoftProData = Nothing
+        App.SetupHelper.ConvertCalendarItem(New MyCalendarData With {.ItemText = "Stored", .Color = "Orange",
+            .Pattern = CStr(CInt(Drawing.Drawing2D.HatchStyle.DiagonalCross)), .PatternColor = CStr(Drawing.Color.Red.ToArgb())}, item)
+        Assert.Equal(Drawing.Drawing2D.HatchStyle.DiagonalCross, item.CalendarItem.Pattern)
+        Assert.Equal(Drawing.Color.Red.ToArgb(), item.CalendarItem.PatternColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub KeyBlobsExportAndReadTheirOwnExponents()
+        Dim key As App.PrivateKeyBlob = CType(App.BlockCipher.GenerateKeyPair(512).Target, App.PrivateKeyBlob)
+        Dim message As Byte() = {1, 2, 3, 4}
+        ' What the public export locks, the private export opens.
+        Assert.Equal(message, App.BlockCipher.Decrypt(App.BlockCipher.Encrypt(message, key.ExportPublic()), key.ExportPrivate()))
+        Dim read As App.PrivateKeyBlob = App.PrivateKeyBlob.ParsePublic(key.ExportPrivate())
+        Assert.Equal(key.PublicExponent.ZC(), read.PublicExponent.ZC())
+        Assert.Equal(key.Exponent.ZC(), read.Exponent.ZC())
+
+        ' A private key blob read from inside a larger buffer keeps its private exponent.
+        Using rsa As New Security.Cryptography.RSACryptoServiceProvider(512)
+            Dim blob As Byte() = New Byte() {9}.Concat(rsa.ExportCspBlob(True)).ToArray()
+            Assert.Equal(New App.BigNumber(1, rsa.ExportParameters(True).D).ZC(), App.PrivateKeyBlob.FromBlob(blob, 1).Exponent.ZC())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StoredLicencesAreKeptRemovedAndNeverValid()
         For Each mode As LogicNP.CryptoLicensing.LicenseStorageMode In {LogicNP.CryptoLicensing.LicenseStorageMode.ToFile, LogicNP.CryptoLicensing.LicenseStorageMode.ToRegistry}
             Dim license As New Global.OblaTia.CustomCryptoLicense("key") With {.LicenseStorageMode = mode, .LicenseStoragePath = Path.Combine(NewFolder(), "OblaTia"), .RegistryStoragePath = "Software\OblaTia\Test" & Path.GetRandomFileName()}

@@ -141,7 +141,8 @@ Friend Class CodecHelper
         nfo.Verb = StringTable.B(54562)
         nfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Maximized
 
-        System.Diagnostics.Process.Start(nfo)
+        Dim started As System.Diagnostics.Process = System.Diagnostics.Process.Start(nfo)
+        If started IsNot Nothing Then started.Dispose()
     End Sub
 
     Friend Shared Function IsEmptyOrNull(ByVal v As System.Array) As Boolean

@@ -88,7 +88,7 @@ Friend Class PrivateKeyBlob
 
     Friend Function ExportPublic() As Byte()
         Dim modulusBytes As Byte() = Me.ModulusValue.ZC()
-        Dim exponentBytes As Byte() = Me.ExponentValue.ZC()
+        Dim exponentBytes As Byte() = Me.mPublicExponent.ZC()
         Dim blob As Byte() = New Byte(modulusBytes.Length + exponentBytes.Length + 7 - 1) {}
         blob(0) = 0
         Dim bitLengthBytes As Byte() = BitConverter.GetBytes(CShort(Me.mPrimeQ.JB))
@@ -103,8 +103,8 @@ Friend Class PrivateKeyBlob
         Dim offset As Integer = 3
 
         Dim modulusBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
-        Dim publicExponentBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
         Dim exponentBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
+        Dim publicExponentBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
         Dim primePBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
         Dim primeQBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
         Dim dpBytes As Byte() = PublicKeyBlob.ReadField(data, offset)
@@ -190,7 +190,7 @@ Friend Class PrivateKeyBlob
 
             offset += halfLength
             Dim exponentBytes As Byte() = New Byte(modulusLength - 1) {}
-            If offset + modulusLength + startIndex <= blob.Length Then
+            If offset + modulusLength <= blob.Length Then
                 Buffer.BlockCopy(blob, offset, exponentBytes, 0, modulusLength)
                 Array.Reverse(exponentBytes)
 

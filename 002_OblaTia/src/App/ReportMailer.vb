@@ -32,8 +32,8 @@ Friend Class ReportMailer
 
     Public Property AttachmentPaths As List(Of String)
         Get
-            ' The empty list is not stored, so items added to it through this getter are lost.
-            If _AttachmentPaths Is Nothing Then Return New List(Of String)
+            ' The empty list is stored, so items added to it through this getter are sent.
+            If _AttachmentPaths Is Nothing Then _AttachmentPaths = New List(Of String)
             Return _AttachmentPaths
         End Get
         Set(ByVal value As List(Of String))
@@ -228,37 +228,38 @@ Friend Class ReportMailer
         mail.Subject = Me.Subject
 
         ' Write the body
+        Dim originalBody As String = Body
         If Me.TestMode Then
-            ' The body is rewritten in place through the property, so the recipient listing stays
-            ' in Body after Send, and a second Send in test mode adds it again.
+            ' The body is rewritten in place through the property and put back once it is in the
+            ' message, so a second Send in test mode starts from the same body.
             Me.Body = Body.Insert(0, "<html><body style="" background-color: #FFFFFF; """)
-            Me.Body = Body.Insert(53, ">")
+            Me.Body = Body.Insert(48, ">")
 
             If Me.BccAddresses IsNot Nothing Then
                 For Each _rec As System.Net.Mail.MailAddress In Me.BccAddresses
-                    ' Every entry goes in at the same offset 53, so later inserts land before
-                    ' earlier ones. The To entries therefore come first, then Cc, then Bcc, each
-                    ' list in reverse order. The original body must be long enough for index 53 to
-                    ' exist, or Insert throws.
-                    Me.Body = Body.Insert(53, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">")
+                    ' Every entry goes in at the same offset 49, just after the body tag, so later
+                    ' inserts land before earlier ones. The To entries therefore come first, then
+                    ' Cc, then Bcc, each list in reverse order.
+                    Me.Body = Body.Insert(49, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">"">")
                 Next
             End If
 
             If Me.CcAddresses IsNot Nothing Then
                 For Each _rec As System.Net.Mail.MailAddress In Me.CcAddresses
-                    Me.Body = Body.Insert(53, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">")
+                    Me.Body = Body.Insert(49, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">"">")
                 Next
             End If
 
             If Me.ToAddresses IsNot Nothing Then
                 For Each _rec As System.Net.Mail.MailAddress In Me.ToAddresses
-                    Me.Body = Body.Insert(53, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">")
+                    Me.Body = Body.Insert(49, "<input value=""" & _rec.DisplayName & "<" & _rec.Address & ">"">")
                 Next
             End If
         End If
 
         ' Set HTML Body before adding the ICAL
         mail.Body = Body
+        Me.Body = originalBody
 
         ' This flag controls both the text/calendar view and the file copy. BuildCalendarEntry
         ' reads mail.To.Item(0), so at least one To recipient is required here, or it throws.
@@ -291,9 +292,8 @@ Friend Class ReportMailer
         client.EnableSsl = CBool(Me.EnableSsl)
         client.Port = CInt(Me.SmtpPort)
 
-        ' Credentials are set only for names of two or more characters. UserName must not be
-        ' Nothing here.
-        If Me.UserName.Length > 1 Then
+        ' Credentials are set only for names of two or more characters; Nothing counts as none.
+        If Len(Me.UserName) > 1 Then
             client.Credentials = New System.Net.NetworkCredential(Me.UserName, Me.Password)
         End If
 
@@ -307,6 +307,8 @@ Friend Class ReportMailer
             mail.To.Add(mail.From)
             client.Send(mail)
         End If
+        mail.Dispose()
+        client.Dispose()
     End Sub
 
     Private Function BuildCalendarEntry(ByVal mailMsg As MailMessage) As System.Text.StringBuilder
@@ -326,8 +328,8 @@ Friend Class ReportMailer
         ' A fresh UID on every call makes each invitation a separate event rather than an update
         ' of an earlier one.
         icalStringBuilder.AppendLine(String.Format("UID:{0}", System.Guid.NewGuid))
-        icalStringBuilder.AppendLine(String.Format("DESCRIPTION:{0}", mailMsg.Body))
-        icalStringBuilder.AppendLine(String.Format("X-ALT-DESC;FMTTYPE=text/html:{0}", mailMsg.Body))
+        icalStringBuilder.AppendLine(String.Format("DESCRIPTION:{0}", mailMsg.Body.Replace(vbCr, "").Replace(vbLf, "\n")))
+        icalStringBuilder.AppendLine(String.Format("X-ALT-DESC;FMTTYPE=text/html:{0}", mailMsg.Body.Replace(vbCr, "").Replace(vbLf, "\n")))
         icalStringBuilder.AppendLine(String.Format("SUMMARY:{0}", mailMsg.Subject))
         icalStringBuilder.AppendLine(String.Format("ORGANIZER;CN={0}:MAILTO:{1}", Me.SenderAddress.DisplayName, Me.SenderAddress.Address))
         ' The attendee is the first To recipient, read before test mode clears the list.

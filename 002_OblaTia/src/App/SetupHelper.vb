@@ -154,17 +154,17 @@ Module SetupHelper
         SaveUserValue(user, "RefreshRate", user.RefreshRate)
         SaveUserValue(user, "SpeedWheel", user.SpeedWheel)
         ' These values are written only when they differ from the company value. When they are
-        ' equal, an earlier user override stays in the registry.
-        If Not user.ProformPath = company.ProformPath Then SaveUserValue(user, "ProformPath", user.ProformPath)
-        If Not user.FileAttachPath = company.FileAttachPath Then SaveUserValue(user, "FileAttachPath", user.FileAttachPath)
+        ' equal, an earlier user override is deleted, so the company value loads again.
+        SaveUserValue(user, "ProformPath", If(user.ProformPath = company.ProformPath, "", user.ProformPath))
+        SaveUserValue(user, "FileAttachPath", If(user.FileAttachPath = company.FileAttachPath, "", user.FileAttachPath))
         With user.EmailSetupUser
-            If Not .SmtpFromAddress = company.EmailSetupCompany.SmtpFromAddress Then SaveUserValue(user, "SmtpFromAddress", .SmtpFromAddress)
-            If Not .SmtpFromName = company.EmailSetupCompany.SmtpFromName Then SaveUserValue(user, "SmtpFromName", .SmtpFromName)
-            If Not .SmtpIsSSL = company.EmailSetupCompany.SmtpIsSSL Then SaveUserValue(user, "SmtpIsSSL", .SmtpIsSSL)
-            If Not .SmtpPort = company.EmailSetupCompany.SmtpPort Then SaveUserValue(user, "SmtpPort", .SmtpPort)
-            If Not .SmtpServer = company.EmailSetupCompany.SmtpServer Then SaveUserValue(user, "SmtpServer", .SmtpServer)
-            If Not .SmtpUser = company.EmailSetupCompany.SmtpUser Then SaveUserValue(user, "SmtpUser", .SmtpUser)
-            If Not .SmtpPassword = company.EmailSetupCompany.SmtpPassword Then SaveUserValue(user, "SmtpPassword", .SmtpPassword)
+            SaveUserValue(user, "SmtpFromAddress", If(.SmtpFromAddress = company.EmailSetupCompany.SmtpFromAddress, "", .SmtpFromAddress))
+            SaveUserValue(user, "SmtpFromName", If(.SmtpFromName = company.EmailSetupCompany.SmtpFromName, "", .SmtpFromName))
+            SaveUserValue(user, "SmtpIsSSL", If(.SmtpIsSSL = company.EmailSetupCompany.SmtpIsSSL, "", .SmtpIsSSL))
+            SaveUserValue(user, "SmtpPort", If(.SmtpPort = company.EmailSetupCompany.SmtpPort, "", .SmtpPort))
+            SaveUserValue(user, "SmtpServer", If(.SmtpServer = company.EmailSetupCompany.SmtpServer, "", .SmtpServer))
+            SaveUserValue(user, "SmtpUser", If(.SmtpUser = company.EmailSetupCompany.SmtpUser, "", .SmtpUser))
+            SaveUserValue(user, "SmtpPassword", If(.SmtpPassword = company.EmailSetupCompany.SmtpPassword, "", .SmtpPassword))
         End With
 
         ' store NoMatchList
@@ -260,9 +260,9 @@ Module SetupHelper
         Dim _registry As Microsoft.Win32.RegistryKey
 
         Try
-            ' A missing key or value makes this return False rather than throw.
+            ' A missing key makes this return False rather than throw; a missing value is no error.
             _registry = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\" & appName, True)
-            _registry.DeleteValue(valueName)
+            _registry.DeleteValue(valueName, False)
             _registry.Close()
             Return True
         Catch _ex As Exception
@@ -355,7 +355,7 @@ Module SetupHelper
     Public Function ToShortDateFromKey(ByVal dateKey As Integer) As String
 
         ' Keys of 10101 and below count as no date. Other keys must have 8 digits, or Substring
-        ' throws. Example: 20240115 becomes "01/15/2024" for CDate, then is shown as a short date.
+        ' throws. Example: 20240115 becomes "01/15/2024", read month first, then is shown as a short date.
         If dateKey <= 10101 Then Return ""
 
         Dim _month As String
@@ -367,7 +367,7 @@ Module SetupHelper
         _day = _all.Substring(6, 2)
 
         If _year = "1900" Then Return ""
-        Return CDate(_month & "/" & _day & "/" & _year).ToShortDateString
+        Return Date.Parse(_month & "/" & _day & "/" & _year, Globalization.CultureInfo.InvariantCulture).ToShortDateString
     End Function
 
     Public Function LoadCompanySetup(ByRef user As UserSetup) As CompanySetup
@@ -399,10 +399,10 @@ Module SetupHelper
         End If
 
         If (IO.File.Exists(_directory) = True) Then
-            Dim _reader As New StreamReader(_directory)
-            Dim _x As New XmlSerializer(_company.GetType())
-            _company = CType(_x.Deserialize(_reader), CompanySetup)
-            _reader.Close()
+            Using _reader As New StreamReader(_directory)
+                Dim _x As New XmlSerializer(_company.GetType())
+                _company = CType(_x.Deserialize(_reader), CompanySetup)
+            End Using
 
             ' The chosen folder is stored only after the file deserializes, so a failed choice is
             ' asked for again at the next start.
@@ -458,6 +458,7 @@ Module SetupHelper
            ' Items are KnownColor values, not Color or brushes, in the order set by
            ' BrushColorComparer.
            combo.Items.Add(_item.Color.ToKnownColor)
+           _item.Dispose()
         Next
 
         Return combo
@@ -737,11 +738,10 @@ Module SetupHelper
     Public Function TrimAfterDelimiter(ByVal text As String) As String
 
         ' find index of first delimeter from the list of delimetrs
-        Dim _index1 As Integer = text.IndexOf("|") - 1
-        ' Each index is one less than the delimiter position, so the character just before the
-        ' delimiter is cut too. Example: "Smith |12" is cut at 5, giving "Smith". A delimiter at
-        ' position 0 or 1 gives an index of 0 or less and is ignored.
-        Dim _index2 As Integer = text.IndexOf("><") - 1 ' this is due to popup that may truncate string from calendar invite
+        Dim _index1 As Integer = text.IndexOf("|")
+        ' Each index is the delimiter position, so the text is cut just before it and trimmed.
+        ' Example: "Smith |12" is cut at 6, giving "Smith". A delimiter at position 0 is ignored.
+        Dim _index2 As Integer = text.IndexOf("><") ' this is due to popup that may truncate string from calendar invite
 
         ' When both delimiters are present, the earlier one wins.
         If text > "" Then
@@ -798,19 +798,19 @@ Module SetupHelper
             target.ItemImage = source.Image
         End If
 
-        ' Only "Left" and "Right" change the alignment, mapping to East and South. Any other value
+        ' Only "Left" and "Right" change the alignment, mapping to West and East. Any other value
         ' keeps the item's default.
         Select Case source.ImageAllign
             Case "Left"
-                target.CalendarItem.ImageAlign = CalendarItemImageAlign.East
+                target.CalendarItem.ImageAlign = CalendarItemImageAlign.West
             Case "Right"
-                target.CalendarItem.ImageAlign = CalendarItemImageAlign.South
+                target.CalendarItem.ImageAlign = CalendarItemImageAlign.East
         End Select
         If Not source.Pattern Is Nothing Then
             If source.Pattern.Length > 0 Then
                 target.CalendarItem.Pattern = CType(CInt(source.Pattern), System.Drawing.Drawing2D.HatchStyle)
                 If source.PatternColor.Length > 0 Then
-                    target.CalendarItem.Pattern = CType(CInt(source.PatternColor), System.Drawing.Drawing2D.HatchStyle)
+                    target.CalendarItem.PatternColor = System.Drawing.Color.FromArgb(CInt(source.PatternColor))
                 End If
             End If
         End If

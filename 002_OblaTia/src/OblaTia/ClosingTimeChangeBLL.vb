@@ -40,10 +40,10 @@ Public Class ClosingTimeChangeBLL
         Dim BSWbyDRrslt As String = ""
         Select Case OblaTiaType.ToUpper
             Case StringTable.B(8638)
-                BSWbyDRrslt = StringTable.B(10026) & StartDate & StringTable.B(10069) & EndDate & StringTable.B(10116)
+                BSWbyDRrslt = StringTable.B(10026) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10069) & EndDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10116)
 
             Case StringTable.B(8645)
-                BSWbyDRrslt = StringTable.B(10121) & StartDate & StringTable.B(10164) & EndDate & StringTable.B(621)
+                BSWbyDRrslt = StringTable.B(10121) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10164) & EndDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(621)
 
         End Select
 
@@ -83,12 +83,12 @@ Public Class ClosingTimeChangeBLL
                 Qry &= StringTable.B(9587)
                 Select Case OblaTiaType.ToUpper
                     Case StringTable.B(8638)
-                        Qry &= StringTable.B(9600) & FirmFile & StringTable.B(10533) & StartDate & StringTable.B(10540) & ClosingTimeDuration & StringTable.B(10545) & LastLockedBy & StringTable.B(621)
+                        Qry &= StringTable.B(9600) & FirmFile & StringTable.B(10533) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10540) & ClosingTimeDuration & StringTable.B(10545) & LastLockedBy & StringTable.B(621)
 
                     Case StringTable.B(8645)
                         Dim gds As Guid = System.Guid.NewGuid()
                         Dim TempId As String = gds.ToString
-                        Qry &= StringTable.B(9600) & TempId & StringTable.B(9605) & FirmFile & StringTable.B(9605) & StartDate & StringTable.B(10550) & ClosingTimeDuration & StringTable.B(10545) & False & StringTable.B(9605) & LastLockedBy & StringTable.B(621)
+                        Qry &= StringTable.B(9600) & TempId & StringTable.B(9605) & FirmFile & StringTable.B(9605) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10550) & ClosingTimeDuration & StringTable.B(10545) & False & StringTable.B(9605) & LastLockedBy & StringTable.B(621)
 
                 End Select
 
@@ -101,10 +101,10 @@ Public Class ClosingTimeChangeBLL
                 Qry &= StringTable.B(10614) & FirmFile & StringTable.B(9156)
                 Select Case OblaTiaType.ToUpper
                     Case StringTable.B(8638)
-                        Qry &= StringTable.B(10639) & StartDate & StringTable.B(10666)
+                        Qry &= StringTable.B(10639) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(10666)
 
                     Case StringTable.B(8645)
-                        Qry &= StringTable.B(10673) & StartDate & StringTable.B(9156)
+                        Qry &= StringTable.B(10673) & StartDate.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.B(9156)
 
                 End Select
 

@@ -82,6 +82,7 @@ Public Class MessagesBLL
 
         Dim coll As New MyMessagesCollection
         coll = Exec(Qry)
+        If coll.Count = 0 Then Return False
         Return coll(0).Islocked
     End Function
 

@@ -48,6 +48,11 @@ Public Class OblaTiaCalendarDataBll
         Return CStr(Val(Value))
     End Function
 
+    Private Function SqlDate(ByVal Value As Date) As String
+        ' Month first whatever the current culture, as Jet's # literals and the quoted dates expect.
+        Return Value.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function SetWhereByDateRange(ByVal StartDate As Date, ByVal EndDate As Date) As String
         Dim strWhere As String
         strWhere = ""
@@ -56,9 +61,9 @@ Public Class OblaTiaCalendarDataBll
                 ' Between is inclusive at both ends, and only EndDate is tested, so entries are
                 ' picked by the date they end on. For example, an entry from the 1st to the 5th is
                 ' returned for a range of the 5th to the 10th.
-                strWhere = "WHERE Storage.[EndDate] Between #" & StartDate & "# And #" & EndDate & "#"
+                strWhere = "WHERE Storage.[EndDate] Between #" & SqlDate(StartDate) & "# And #" & SqlDate(EndDate) & "#"
             Case "SQLSERVER"
-                strWhere = "WHERE Storage.[EndDate] Between '" & StartDate & "' And '" & EndDate & "'"
+                strWhere = "WHERE Storage.[EndDate] Between '" & SqlDate(StartDate) & "' And '" & SqlDate(EndDate) & "'"
         End Select
         Return strWhere
     End Function
@@ -175,7 +180,7 @@ Public Class OblaTiaCalendarDataBll
                 strSql = strSql & "WHERE Storage.[ID] = '" & SqlText(ID) & "';"
         End Select
         objCalendarCollection = GetByRecord(strSql)
-        If Not objCalendarCollection Is Nothing Then
+        If objCalendarCollection.Count > 0 Then
             objCalendar = objCalendarCollection(0)
         End If
         Return objCalendar
@@ -218,8 +223,8 @@ Public Class OblaTiaCalendarDataBll
             Case "JET"
                 ' Dates are written as text between # delimiters for Jet and between quotes for
                 ' SQL Server, matching SetWhereByDateRange.
-                strInsert = strInsert & "#" & StartDate & "# "
-                strInsert = strInsert & ", #" & EndDate & "#"
+                strInsert = strInsert & "#" & SqlDate(StartDate) & "# "
+                strInsert = strInsert & ", #" & SqlDate(EndDate) & "#"
                 strInsert = strInsert & ", '" & SqlText(ItemText) & "'"
                 strInsert = strInsert & ", '" & SqlText(FirmFile) & "'"
                 strInsert = strInsert & ", '" & SqlText(sImage) & "'"
@@ -229,8 +234,8 @@ Public Class OblaTiaCalendarDataBll
                 strInsert = strInsert & ", '" & SqlText(Color) & "');"
             Case "SQLSERVER"
                 strInsert = strInsert & "" & MyGuid.ToString & "'"
-                strInsert = strInsert & ", '" & StartDate & "'"
-                strInsert = strInsert & ", '" & EndDate & "'"
+                strInsert = strInsert & ", '" & SqlDate(StartDate) & "'"
+                strInsert = strInsert & ", '" & SqlDate(EndDate) & "'"
                 strInsert = strInsert & ", '" & SqlText(ItemText) & "'"
                 strInsert = strInsert & ", '" & SqlText(FirmFile) & "'"
                 strInsert = strInsert & ", '" & SqlText(sImage) & "'"
@@ -291,12 +296,12 @@ Public Class OblaTiaCalendarDataBll
         strUpdate = "UPDATE Storage SET "
         Select Case OblaTiaType.ToUpper
             Case "JET"
-                strUpdate = strUpdate & "[StartDate] = #" & StartDate & "# ,"
-                strUpdate = strUpdate & "[EndDate] = #" & EndDate & "# ,"
+                strUpdate = strUpdate & "[StartDate] = #" & SqlDate(StartDate) & "# ,"
+                strUpdate = strUpdate & "[EndDate] = #" & SqlDate(EndDate) & "# ,"
 
             Case "SQLSERVER"
-                strUpdate = strUpdate & "[StartDate] = '" & StartDate & "' ,"
-                strUpdate = strUpdate & "[EndDate] = '" & EndDate & "' ,"
+                strUpdate = strUpdate & "[StartDate] = '" & SqlDate(StartDate) & "' ,"
+                strUpdate = strUpdate & "[EndDate] = '" & SqlDate(EndDate) & "' ,"
         End Select
         strUpdate = strUpdate & "[ItemText] = '" & SqlText(ItemText) & "' ,"
         strUpdate = strUpdate & "[FirmFile] = '" & SqlText(FirmFile) & "' ,"

@@ -77,8 +77,8 @@ Public Class ProFormDataLayer
         Dim ssss As Integer = da.Fill(dt)
         ' Only the first mapped row is returned. Any further rows with the same FirmFile are still
         ' mapped, each with its own tracking-item query, and then dropped. When nothing matches,
-        ' the collection is empty and has no element 0.
-        MySoftProDataToReturn = MapToObject(cnn, dt, ProFormVersion)(0)
+        ' Nothing is returned.
+        MySoftProDataToReturn = MapToObject(cnn, dt, ProFormVersion).Cast(Of MySoftProData)().FirstOrDefault()
         dt = Nothing
         ' Closed only after mapping, because the tracking-item queries inside MapToObject reuse
         ' this connection.

@@ -45,8 +45,10 @@ Public Class frmEditClosingTime
     End Sub
 
     Private Sub btnTimeSpeedUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _btnTimeSpeedUp.Click
-        ' The result must stay at or below the designer maximum of 200000.
-        _nudTimeDelta.Value += Global.App.DataAccess.DataHost.MainForm.MyUserSettings.SpeedWheel
+        ' The step is applied only while the result stays at or below the designer maximum of 200000.
+        If _nudTimeDelta.Value + Global.App.DataAccess.DataHost.MainForm.MyUserSettings.SpeedWheel <= _nudTimeDelta.Maximum Then
+            _nudTimeDelta.Value += Global.App.DataAccess.DataHost.MainForm.MyUserSettings.SpeedWheel
+        End If
     End Sub
 End Class
 End Namespace

@@ -59,7 +59,7 @@ Public Class frmLookupMessages
         ' Runs after ReloadData because binding the list selects an entry, and
         ' SelectedIndexChanged copies it into the boxes; in the other order NewItem's values would
         ' be overwritten.
-        If Not NewItem Is Nothing Then
+        If Not _NewItem Is Nothing Then
             LookupValueBox.Text = NewItem.LookupValue
             MessageBox.Text = NewItem.EmailMessage
             SubjectBox.Text = NewItem.EmailSubject
@@ -184,7 +184,7 @@ Public Class frmLookupMessages
 
     Private Sub FormulaTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormulaTestButton.Click
         Dim myFilePath, PxPath As String
-        Dim mysoftpro As New MySoftProData
+        Dim mysoftpro As MySoftProData = Nothing
         myFilePath = ""
         PxPath = ""
         Dim myPfPx As New ProFormDataLayer

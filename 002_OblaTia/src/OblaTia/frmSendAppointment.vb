@@ -69,8 +69,7 @@ Public Class frmSendAppointment
             .ToAddresses = ToAddressBox.Text.Split(";"c).Where(Function(x) x.Trim() > "").Select(Function(x) New MailAddress(x.Trim())).ToList(),
             .Subject = subject, .Body = body,
             .SmtpHost = smtp.SmtpServer, .SmtpPort = smtp.SmtpPort, .EnableSsl = CStr(smtp.SmtpIsSSL),
-            .UserName = If(smtp.SmtpUser, ""), .Password = smtp.SmtpPassword,
-            .AttachmentPaths = New List(Of String),
+            .UserName = smtp.SmtpUser, .Password = smtp.SmtpPassword,
             .SaveCopyToFile = Not SendAsEmailCheckBox.Checked,
             .SubmittedAt = item.StartDate, .ScheduledAt = item.EndDate,
             .ReportId = If(data Is Nothing, "", data.FirmFile)}

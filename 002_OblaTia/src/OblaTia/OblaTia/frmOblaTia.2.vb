@@ -138,7 +138,7 @@ Partial Public Class frmOblaTia
                     ' DayOfWeek counts Sunday as 0, so 6 - mydow is the number of days left up to
                     ' Saturday. On a Wednesday (3) the selection ends 3 days later.
                     .SelectionEnd = Today.Date.AddDays(6 - mydow)
-                    .SelectionStart = Today.Date.AddDays(ReminderCombo.SelectedItem - mydow)
+                    .SelectionStart = Today.Date
                 End With
             Case Else
                 With CalendarView
@@ -584,6 +584,8 @@ Partial Public Class frmOblaTia
                     LoadProFormDataRange(FormatDate(MyNewStartDate), FormatDate(MyNewEndDate))
                     GetMoreOblaTiaData(MyNewStartDate, MyNewEndDate)
                 Catch ex As Exception
+                    Me.RoomLabel.Visible = False
+                    MsgBox(ex.Message)
                 End Try
 
                 Me.Refresh()
@@ -603,6 +605,8 @@ Partial Public Class frmOblaTia
                     LoadProFormDataRange(FormatDate(MyNewStartDate), FormatDate(MyNewEndDate))
                     GetMoreOblaTiaData(MyNewStartDate, MyNewEndDate)
                 Catch ex As Exception
+                    Me.RoomLabel.Visible = False
+                    MsgBox(ex.Message)
                 End Try
                 Me.Refresh()
             End If
@@ -668,6 +672,8 @@ Partial Public Class frmOblaTia
 
             ' Draw the color in the Combo Box.
             G.FillRectangle(ColorBrush, Area.X, Area.Y, Area.Width, Area.Height)
+            ColorBrush.Dispose()
+            CboFont.Dispose()
         End If
     End Sub
 

@@ -331,7 +331,7 @@ NextSoftProData:
     Private Shared Sub ApplyFillField(ByVal field As CustomFillFields, ByVal item As CalendarItem, ByVal locked As Boolean, ByVal data As MySoftProData, ByVal display As CustomDisplay, ByVal match As MatchValueList)
         Select Case field
             Case CustomFillFields.Closer
-                TryApplyMatch(data.Closer.ToUpper, item, locked, data, display, match)
+                If data.Closer IsNot Nothing Then TryApplyMatch(data.Closer.ToUpper, item, locked, data, display, match)
             Case CustomFillFields.County
                 If data.County IsNot Nothing Then TryApplyMatch(data.County.ToUpper, item, locked, data, display, match)
             Case CustomFillFields.Escrower
@@ -459,7 +459,7 @@ NextSoftProData:
     ''' <summary>
     ''' ValIn must have eight digits: the first four are the year, the next two the month, the last
     ''' two the day. Zero or a negative value returns Nothing. The text is built month first and
-    ''' parsed by CDate, which uses the current culture.
+    ''' parsed as such whatever the current culture.
     ''' </summary>
     Public Function ProFormDatetoDate(ByVal ValIn As Integer, ByVal TimeIn As String) As DateTime
 
@@ -469,7 +469,7 @@ NextSoftProData:
             Dim SPYear As String = SpYearstring.Substring(0, 4)
             Dim SPMonth As String = SpYearstring.Substring(4, 2)
             Dim SPDate As String = SpYearstring.Substring(6, 2)
-            Return CDate(SPMonth & My.Resources.ResString74 & SPDate & My.Resources.ResString74 & SPYear & My.Resources.ResString75 & NormalizeTimeText(TimeIn))
+            Return Date.Parse(SPMonth & My.Resources.ResString74 & SPDate & My.Resources.ResString74 & SPYear & My.Resources.ResString75 & NormalizeTimeText(TimeIn), Globalization.CultureInfo.InvariantCulture)
         Else
             Return Nothing
         End If

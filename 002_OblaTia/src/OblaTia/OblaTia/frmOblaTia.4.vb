@@ -223,7 +223,9 @@ Partial Public Class frmOblaTia
     End Sub
 
     Private Sub OnSliderScrolled(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles MainCalendar.Scroll
-        ScrollBar.Value = -MainCalendar.TimeUnitsOffset
+        If -MainCalendar.TimeUnitsOffset <= ScrollBar.Maximum And -MainCalendar.TimeUnitsOffset >= ScrollBar.Minimum Then
+            ScrollBar.Value = -MainCalendar.TimeUnitsOffset
+        End If
     End Sub
 
     ''' <summary>
@@ -399,7 +401,7 @@ Partial Public Class frmOblaTia
     Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParameterAreaMenuItem.Click
         Dim SelItem As CalendarItem
         Dim MousePos As System.Drawing.Point = Control.MousePosition
-        SelItem = MainCalendar.GetSelectedItems().First()
+        SelItem = MainCalendar.GetSelectedItems().FirstOrDefault()
         If Not SelItem Is Nothing Then
             If Not SelItem.Tag Is Nothing Then
                 If Not CallByName(SelItem.Tag, "", CallType.Get) Is Nothing Then
@@ -456,7 +458,7 @@ Partial Public Class frmOblaTia
             MainCalendar.TimeUnitsOffset += 1
         End If
         MainCalendar.Refresh()
-        If Math.Abs(MainCalendar.TimeUnitsOffset) > ScrollBar.Minimum Then
+        If Math.Abs(MainCalendar.TimeUnitsOffset) >= ScrollBar.Minimum Then
             ScrollBar.Value = -MainCalendar.TimeUnitsOffset
             ScrollBar.Refresh()
         End If
