@@ -328,8 +328,9 @@ Friend Class ReportMailer
         ' A fresh UID on every call makes each invitation a separate event rather than an update
         ' of an earlier one.
         icalStringBuilder.AppendLine(String.Format("UID:{0}", System.Guid.NewGuid))
-        icalStringBuilder.AppendLine(String.Format("DESCRIPTION:{0}", mailMsg.Body.Replace(vbCr, "").Replace(vbLf, "\n")))
-        icalStringBuilder.AppendLine(String.Format("X-ALT-DESC;FMTTYPE=text/html:{0}", mailMsg.Body.Replace(vbCr, "").Replace(vbLf, "\n")))
+        Dim bodyText As String = mailMsg.Body.Replace(vbCr, "").Replace(vbLf, "\n")
+        icalStringBuilder.AppendLine(String.Format("DESCRIPTION:{0}", bodyText))
+        icalStringBuilder.AppendLine(String.Format("X-ALT-DESC;FMTTYPE=text/html:{0}", bodyText))
         icalStringBuilder.AppendLine(String.Format("SUMMARY:{0}", mailMsg.Subject))
         icalStringBuilder.AppendLine(String.Format("ORGANIZER;CN={0}:MAILTO:{1}", Me.SenderAddress.DisplayName, Me.SenderAddress.Address))
         ' The attendee is the first To recipient, read before test mode clears the list.
