@@ -1,9 +1,5 @@
-using System.Runtime.CompilerServices;
-using Microsoft.VisualBasic.CompilerServices;
-
 namespace OblaTia_Client_Installer
 {
-    [global::Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
     public partial class frmClientSetup : global::System.Windows.Forms.Form
     {
 
@@ -96,6 +92,7 @@ namespace OblaTia_Client_Installer
             btnNext.TabIndex = 3;
             btnNext.Text = "Next >";
             btnNext.UseVisualStyleBackColor = true;
+            btnNext.Click += new global::System.EventHandler(btnNext_Click);
             // 
             // Panel2
             // 
@@ -136,126 +133,12 @@ namespace OblaTia_Client_Installer
             PerformLayout();
         }
 
-        private global::System.Windows.Forms.Panel _Panel1;
-
-        internal virtual global::System.Windows.Forms.Panel Panel1
-        {
-            get
-            {
-                return _Panel1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Panel1 = value;
-            }
-        }
-
-        private global::System.Windows.Forms.Label _Label3;
-
-        internal virtual global::System.Windows.Forms.Label Label3
-        {
-            get
-            {
-                return _Label3;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label3 = value;
-            }
-        }
-
-        private global::System.Windows.Forms.Label _Label1;
-
-        internal virtual global::System.Windows.Forms.Label Label1
-        {
-            get
-            {
-                return _Label1;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label1 = value;
-            }
-        }
-
-        private global::System.Windows.Forms.Button _btnCancel;
-
-        internal virtual global::System.Windows.Forms.Button btnCancel
-        {
-            get
-            {
-                return _btnCancel;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _btnCancel = value;
-            }
-        }
-
-        private global::System.Windows.Forms.Button _btnNext;
-
-        internal virtual global::System.Windows.Forms.Button btnNext
-        {
-            get
-            {
-                return _btnNext;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                global::System.EventHandler obj = btnNext_Click;
-                if (_btnNext is not null)
-                {
-                    _btnNext.Click -= obj;
-                }
-
-                _btnNext = value;
-                if (_btnNext is not null)
-                {
-                    _btnNext.Click += obj;
-                }
-            }
-        }
-
-        private global::System.Windows.Forms.Panel _Panel2;
-
-        internal virtual global::System.Windows.Forms.Panel Panel2
-        {
-            get
-            {
-                return _Panel2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Panel2 = value;
-            }
-        }
-
-        private global::System.Windows.Forms.Label _Label2;
-
-        internal virtual global::System.Windows.Forms.Label Label2
-        {
-            get
-            {
-                return _Label2;
-            }
-
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _Label2 = value;
-            }
-        }
+        private global::System.Windows.Forms.Panel Panel1;
+        private global::System.Windows.Forms.Label Label3;
+        private global::System.Windows.Forms.Label Label1;
+        private global::System.Windows.Forms.Button btnCancel;
+        private global::System.Windows.Forms.Button btnNext;
+        private global::System.Windows.Forms.Panel Panel2;
+        private global::System.Windows.Forms.Label Label2;
     }
 }

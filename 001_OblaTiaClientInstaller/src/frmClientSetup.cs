@@ -1,9 +1,6 @@
 using System;
-using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
+using System.Windows.Forms;
 using Microsoft.Win32;
-using static System.Windows.Forms.Application;
-using static Microsoft.Win32.Registry;
 
 namespace OblaTia_Client_Installer
 {
@@ -11,7 +8,7 @@ namespace OblaTia_Client_Installer
     {
         private void btnNext_Click(object sender, EventArgs e)
         {
-            string StartupDir = StartupPath;
+            string StartupDir = Application.StartupPath;
             // Removes every "Client Setup" behind the platform's directory separator, case-sensitive,
             // so "D:\OblaTia\Client Setup" becomes "D:\OblaTia", and "/srv/OblaTia/Client Setup"
             // becomes "/srv/OblaTia".
@@ -32,24 +29,19 @@ namespace OblaTia_Client_Installer
 
         private bool SaveSetting(string ProductName, string KeyName, string KeyValue)
         {
-            RegistryKey softWare;
-
             // The trailing backslash makes the key SOFTWARE\OblaTia\ under the current user.
             AddSlashIfMissing(ref ProductName);
 
             string KeyFolderName = @"SOFTWARE\" + ProductName;
             try
             {
-                softWare = CurrentUser;
-                var newSubKey = softWare.CreateSubKey(KeyFolderName);
+                var newSubKey = Registry.CurrentUser.CreateSubKey(KeyFolderName);
                 newSubKey.SetValue(KeyName, KeyValue);
                 newSubKey.Close();
-                softWare.Close();
+                Registry.CurrentUser.Close();
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
                 // Any registry failure returns false, and setup still starts.
                 return false;
             }
