@@ -14,7 +14,7 @@ Public Class SetupTools
         bFormatter.Serialize(mStream, obj)
         ' Rewinding is required, because Deserialize reads from the current position, which is the
         ' end after writing.
-        Dim lStreamsize As Long = mStream.Seek(0, System.IO.SeekOrigin.Begin)
+        mStream.Seek(0, System.IO.SeekOrigin.Begin)
         ' Create an independent (deep copy) object
         Dim returnobject As Object = bFormatter.Deserialize(mStream)
         mStream.Close()
@@ -23,21 +23,19 @@ Public Class SetupTools
     End Function
 
     ''' <summary>
-    ''' Copies from the program folder to setup.SH.Text when the program folder's OblaTiaSetup.xml is
-    ''' newer. A missing shared copy reports a very early fixed time, so it always counts as older.
+    ''' Copies from the program folder to setup.SharedDirectoryBox.Text when the program folder's
+    ''' OblaTiaSetup.xml is newer. A missing shared copy reports a very early fixed time, so it always counts as older.
     ''' When the shared setup file already exists, only the report and image files are refreshed.
     ''' </summary>
     Public Sub CheckForUpdate(ByVal setup As Setup)
-        Dim NewDeployDir As String = ""
-        NewDeployDir = Application.ExecutablePath
-        NewDeployDir = System.IO.Path.GetDirectoryName(NewDeployDir)
+        Dim NewDeployDir As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         If Not NewDeployDir.EndsWith("\") Then
             NewDeployDir &= "\"
         End If
         If System.IO.File.Exists(NewDeployDir & "OblaTiaSetup.xml") Then
-            If System.IO.File.GetLastWriteTime(NewDeployDir & "OblaTiaSetup.xml") > System.IO.File.GetLastWriteTime(setup.SH.Text & "\OblaTiaSetup.xml") Then
-                If setup.SH.Text > "" Then
-                    CopySharedFiles(NewDeployDir, setup.SH.Text)
+            If System.IO.File.GetLastWriteTime(NewDeployDir & "OblaTiaSetup.xml") > System.IO.File.GetLastWriteTime(setup.SharedDirectoryBox.Text & "\OblaTiaSetup.xml") Then
+                If setup.SharedDirectoryBox.Text > "" Then
+                    CopySharedFiles(NewDeployDir, setup.SharedDirectoryBox.Text)
                 End If
             End If
         End If
@@ -45,26 +43,26 @@ Public Class SetupTools
 
     ''' <summary>
     ''' CreateDirectory also succeeds when the folder already exists, so repeat calls are harmless.
-    ''' success is set to True only when the folder is still missing afterwards, and callers show
+    ''' failed is set to True only when the folder is still missing afterwards, and callers show
     ''' msg only then.
     ''' </summary>
-    Private Shared Sub CreateDirPath(ByVal path As String, ByVal NewDir As String, ByRef msg As String, ByRef success As Boolean)
-        Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(path & NewDir)
+    Private Shared Sub CreateDirPath(ByVal path As String, ByVal NewDir As String, ByRef msg As String, ByRef failed As Boolean)
+        System.IO.Directory.CreateDirectory(path & NewDir)
 
         If Not System.IO.Directory.Exists(path & NewDir) Then
             msg &= vbLf & "Directory not created: " & NewDir & " on " & path
-            success = True
+            failed = True
         End If
     End Sub
 
     ''' <summary>
-    ''' CopyFile takes the source first, so files go from OldDir to NewDir. Any failure sets success
+    ''' CopyFile takes the source first, so files go from OldDir to NewDir. Any failure sets failed
     ''' to True and adds a line to msg.
     ''' </summary>
-    Private Sub CopyFileType(ByVal FileName As String, ByRef msg As String, ByRef success As Boolean, ByVal NewDir As String, ByVal OldDir As String)
+    Private Sub CopyFileType(ByVal FileName As String, ByRef msg As String, ByRef failed As Boolean, ByVal NewDir As String, ByVal OldDir As String)
         If CopyFile(OldDir, NewDir, FileName) = False Then
             msg &= vbLf & FileName & " not copied" & " which is in " & NewDir & " to " & OldDir
-            success = True
+            failed = True
         End If
     End Sub
 
@@ -77,10 +75,10 @@ Public Class SetupTools
         ' Both paths are required. A trailing backslash is added to each so file names can be
         ' appended directly.
         If String.IsNullOrEmpty(OldDir) Then
-            Throw New ArgumentException("Argument is null or empty", "target")
+            Throw New ArgumentException("Argument is null or empty", "OldDir")
         End If
         If String.IsNullOrEmpty(NewDir) Then
-            Throw New ArgumentException("Argument is null or empty", "target")
+            Throw New ArgumentException("Argument is null or empty", "NewDir")
         End If
         Dim OldDirectory, NewDirectory As String
         OldDirectory = OldDir
@@ -91,43 +89,43 @@ Public Class SetupTools
         Dim filetocreate As String = "OblaTiaSetup.xml"
         Try
             Dim msg As String = ""
-            Dim success As Boolean = False
+            Dim failed As Boolean = False
             If Not System.IO.File.Exists(NewDirectory & filetocreate) Then
-                CopyFileType(filetocreate, msg, success, NewDirectory, OldDirectory)
+                CopyFileType(filetocreate, msg, failed, NewDirectory, OldDirectory)
                 filetocreate = "TitleDB"
-                CreateDirPath(NewDirectory, filetocreate, msg, success) 'Create New Directory
+                CreateDirPath(NewDirectory, filetocreate, msg, failed) 'Create New Directory
                 filetocreate = "TitleDB\DefaultView.xml"
-                CopyFileType(filetocreate, msg, success, NewDirectory, OldDirectory) 'From Default to Shared
+                CopyFileType(filetocreate, msg, failed, NewDirectory, OldDirectory) 'From Default to Shared
             Else
                 MsgBox("The " & NewDirectory & " file exist.  The Software will continue to run using this file", MsgBoxStyle.OkOnly, "Shared Files")
             End If
             filetocreate = "Reports"
-            CreateDirPath(NewDirectory, filetocreate, msg, success)
+            CreateDirPath(NewDirectory, filetocreate, msg, failed)
             'Old folder to new folder copy missing files
-            Dim localdirectory As String = NewDirectory & filetocreate & "\"
-            Dim localdirectory1 As String
+            Dim localreportdirectory As String = NewDirectory & filetocreate & "\"
+            Dim localimagedirectory As String
             Dim remotedirectory As String = OldDirectory & "Reports\"
 
             filetocreate = "HUDduplicatedItems.xml"
-            CopyFileType(filetocreate, msg, success, localdirectory, remotedirectory)
+            CopyFileType(filetocreate, msg, failed, localreportdirectory, remotedirectory)
             filetocreate = "HUDItems.xml"
-            CopyFileType(filetocreate, msg, success, localdirectory, remotedirectory)
+            CopyFileType(filetocreate, msg, failed, localreportdirectory, remotedirectory)
             filetocreate = "HUDItemSeller.xml"
-            CopyFileType(filetocreate, msg, success, localdirectory, remotedirectory)
+            CopyFileType(filetocreate, msg, failed, localreportdirectory, remotedirectory)
 
             filetocreate = "ImageAttachments"
-            CreateDirPath(NewDirectory, filetocreate, msg, success)
+            CreateDirPath(NewDirectory, filetocreate, msg, failed)
 
             'Old folder to new folder copy missing files
 
-            localdirectory1 = NewDirectory & filetocreate & "\"
+            localimagedirectory = NewDirectory & filetocreate & "\"
             remotedirectory = OldDirectory & "ImageAttachments\"
             filetocreate = "hud_combined.png" 'Images
-            CopyFileType(filetocreate, msg, success, localdirectory1, remotedirectory)
+            CopyFileType(filetocreate, msg, failed, localimagedirectory, remotedirectory)
             filetocreate = "CreditMasks.png"
-            CopyFileType(filetocreate, msg, success, localdirectory1, remotedirectory)
+            CopyFileType(filetocreate, msg, failed, localimagedirectory, remotedirectory)
             ' All failures are collected in msg and shown together in one box.
-            If success Then
+            If failed Then
                 msg = msg.Insert(0, "There was a problem copying shared files.  Check the permissions and that all files are present in the FB (Or Remote) folder:" & vbLf)
                 MsgBox(msg)
             End If
@@ -157,26 +155,23 @@ Public Class SetupTools
         Return folderResult
     End Function
 
-    Private Sub CheckLastBS(ByRef SharedDir As String)
-        If Not SharedDir.EndsWith("\") Then SharedDir &= "\"
+    Private Sub AddSlashIfMissing(ByRef KeyName As String)
+        If Not KeyName.EndsWith("\") Then KeyName &= "\"
     End Sub
 
     ''' <summary>
     ''' Writes under HKEY_CURRENT_USER\SOFTWARE\MainKey\ and creates the key if needed. Any
     ''' exception makes it return False.
     ''' </summary>
-    Private Function SaveMe(ByVal MainKey As String, ByVal Name As String, ByVal Value As String) As Boolean
-        Dim RegKey As Microsoft.Win32.RegistryKey
-        Dim Msg As String = ""
-        CheckLastBS(MainKey)
+    Private Function SaveRegistryValue(ByVal MainKey As String, ByVal Name As String, ByVal Value As String) As Boolean
+        AddSlashIfMissing(MainKey)
 
         Dim SubKeyCurrent As String = "SOFTWARE\" & MainKey
         Try
-            RegKey = Microsoft.Win32.Registry.CurrentUser
-            Dim srk As Microsoft.Win32.RegistryKey = RegKey.CreateSubKey(SubKeyCurrent)
+            Dim srk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(SubKeyCurrent)
             srk.SetValue(Name, Value)
             srk.Close()
-            RegKey.Close()
+            Microsoft.Win32.Registry.CurrentUser.Close()
         Catch ex As Exception
             Return False
         End Try
@@ -187,21 +182,19 @@ Public Class SetupTools
     ''' Returns "" when the key or the value is missing. The exception from a missing key is
     ''' swallowed, so this never returns Nothing.
     ''' </summary>
-    Private Function GetMe(ByVal MainKey As String, ByVal Name As String) As String
-        Dim RegKey As Microsoft.Win32.RegistryKey
-        Dim Msg As String = ""
-        CheckLastBS(MainKey)
+    Private Function GetRegistryValue(ByVal MainKey As String, ByVal Name As String) As String
+        Dim Value As String = ""
+        AddSlashIfMissing(MainKey)
         Dim SubKeyCurrent As String = "SOFTWARE\" & MainKey
         Try
-            RegKey = Microsoft.Win32.Registry.CurrentUser
-            Dim srk As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey(SubKeyCurrent)
-            Msg = srk.GetValue(Name)
+            Dim srk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SubKeyCurrent)
+            Value = srk.GetValue(Name)
             srk.Close()
-            RegKey.Close()
+            Microsoft.Win32.Registry.CurrentUser.Close()
         Catch ex As Exception
         End Try
-        If Msg <> "" Then
-            Return Msg
+        If Value <> "" Then
+            Return Value
         Else
             Return ""
         End If
@@ -216,9 +209,9 @@ Public Class SetupTools
         Dim co As New CompanySetup
         Dim LocalCustomSettings As String = cosetup.SharedDirectory
         If LocalCustomSettings Is Nothing Then
-            LocalCustomSettings = GetMe("Solvotia_OblaTia", "SharedDirectory")
-            ' GetMe never returns Nothing, so this branch runs when the registry value is empty.
-            If LocalCustomSettings Is Nothing = True Or LocalCustomSettings = "" Then
+            LocalCustomSettings = GetRegistryValue("Solvotia_OblaTia", "SharedDirectory")
+            ' GetRegistryValue never returns Nothing, so this branch runs when the registry value is empty.
+            If LocalCustomSettings Is Nothing Or LocalCustomSettings = "" Then
                 Dim oldlocal As String = LocalCustomSettings
                 Dim Description As String = "Choose a location for your shared install directory that will have the settings/images/and other files that need to be shared:"
                 Description &= vbCrLf & "1. This should be a shared drive that is used in your network configuration."
@@ -228,10 +221,8 @@ Public Class SetupTools
                 ' that case nothing is saved or copied, and the function ends with the
                 ' missing-file message.
                 If LocalCustomSettings <> oldlocal Then
-                    Dim result As Boolean = SaveMe("Solvotia_OblaTia", "SharedDirectory", LocalCustomSettings)
-                    Dim TheDirectory As String = Application.ExecutablePath
-                    TheDirectory = System.IO.Path.GetDirectoryName(TheDirectory)
-                    CopySharedFiles(TheDirectory, LocalCustomSettings)
+                    SaveRegistryValue("Solvotia_OblaTia", "SharedDirectory", LocalCustomSettings)
+                    CopySharedFiles(System.IO.Path.GetDirectoryName(Application.ExecutablePath), LocalCustomSettings)
                 End If
             End If
         End If
@@ -243,10 +234,10 @@ Public Class SetupTools
             End If
             If System.IO.File.Exists(LocalCustomSettings) Then
                 Dim myStreamReader As New System.IO.StreamReader(LocalCustomSettings)
-                Dim x As New System.Xml.Serialization.XmlSerializer(co.GetType)
+                Dim serializer As New System.Xml.Serialization.XmlSerializer(co.GetType)
                 ' A corrupt file shows a message and returns the blank CompanySetup created above.
                 Try
-                    co = CType(x.Deserialize(myStreamReader), CompanySetup)
+                    co = CType(serializer.Deserialize(myStreamReader), CompanySetup)
                 Catch ex As Exception
                     MsgBox("The Oblatia Setup file is corrupt:" + ex.Message)
                 End Try
@@ -272,8 +263,7 @@ Public Class SetupTools
     ''' SharedDirectory must not be Nothing. Write errors are not caught and reach the caller.
     ''' </summary>
     Public Function SaveXML(ByVal theXML As CompanySetup) As Boolean
-        SaveMe("Solvotia_OblaTia", "SharedDirectory", theXML.SharedDirectory)
-        Dim success As Boolean = False
+        SaveRegistryValue("Solvotia_OblaTia", "SharedDirectory", theXML.SharedDirectory)
         Dim LocalCustomSettings As String = theXML.SharedDirectory
         If LocalCustomSettings.EndsWith("\") Then
             LocalCustomSettings &= "OblaTiaSetup.xml"
@@ -281,12 +271,11 @@ Public Class SetupTools
             LocalCustomSettings &= "\OblaTiaSetup.xml"
         End If
         Dim myStreamWriter As New System.IO.StreamWriter(LocalCustomSettings)
-        Dim x As New System.Xml.Serialization.XmlSerializer(theXML.GetType)
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(theXML.GetType)
         ' Serialize text to a file.
-        x.Serialize(myStreamWriter, theXML)
+        serializer.Serialize(myStreamWriter, theXML)
         myStreamWriter.Close()
-        success = True
-        Return success
+        Return True
     End Function
 
     ''' <summary>
@@ -357,9 +346,9 @@ Public Class SetupTools
     Public Function GetProFormPath() As String
         Dim ProFormPath As String = ""
         Try
-            Dim proformsql As String = "C:\ProForm\ProForm.mdb"
-            If System.IO.File.Exists(proformsql) Then
-                ProFormPath = proformsql.Substring(0, proformsql.LastIndexOf("\") + 1)
+            Dim proformmdb As String = "C:\ProForm\ProForm.mdb"
+            If System.IO.File.Exists(proformmdb) Then
+                ProFormPath = proformmdb.Substring(0, proformmdb.LastIndexOf("\") + 1)
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\ProForm\ProForm.exe") Then
                 ProFormPath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\ProForm\"
             ElseIf System.IO.File.Exists(GetFromRegistry("ProFormSQL") & "ProForm.exe") Then
@@ -377,19 +366,16 @@ Public Class SetupTools
     ''' </summary>
     Private Shared Function GetFromRegistry(ByVal ExtType As String) As String
         'http://support.microsoft.com/kb/307024
-        Dim RegKey As Microsoft.Win32.RegistryKey
-        Dim Msg As String = ""
-        Dim ReturnMe As String = ""
+        Dim Value As String = ""
         Try
-            RegKey = Microsoft.Win32.Registry.CurrentUser
-            Dim srk As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("Software\Classes\" & ExtType)
-            Msg = srk.GetValue("", "")
+            Dim srk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Classes\" & ExtType)
+            Value = srk.GetValue("", "")
             srk.Close()
-            RegKey.Close()
+            Microsoft.Win32.Registry.CurrentUser.Close()
         Catch ex As Exception
         End Try
-        If Msg <> "" Then
-            Return Msg
+        If Value <> "" Then
+            Return Value
         Else
             Return ""
         End If
@@ -415,7 +401,7 @@ Public Class ProFormDatabaseInformation
     Public Shared ReadOnly Property ProFormDatabase() As String
         Get
             Try
-                Return GetmeDatabase("Database")
+                Return GetConnectionBoxValue("Database")
             Catch ex As Exception
                 Return ""
             End Try
@@ -424,7 +410,7 @@ Public Class ProFormDatabaseInformation
     Public Shared ReadOnly Property ProFormServer() As String
         Get
             Try
-                Return GetmeDatabase("Server")
+                Return GetConnectionBoxValue("Server")
             Catch ex As Exception
                 Return ""
             End Try
@@ -433,7 +419,7 @@ Public Class ProFormDatabaseInformation
     Public Shared ReadOnly Property ProFormMDBPath() As String
         Get
             Try
-                Return GetmeDatabase("DBPath")
+                Return GetConnectionBoxValue("DBPath")
             Catch ex As Exception
                 Return ""
             End Try
@@ -443,16 +429,14 @@ Public Class ProFormDatabaseInformation
     ''' A missing key is swallowed and gives "". A missing value gives Nothing, which VB string
     ''' comparisons treat as "".
     ''' </summary>
-    Private Shared Function GetmeDatabase(ByVal prop As String) As String
+    Private Shared Function GetConnectionBoxValue(ByVal prop As String) As String
 
         Dim ReturnMe As String = ""
         Try
-            Dim RegKey As Microsoft.Win32.RegistryKey = Nothing
-            RegKey = Microsoft.Win32.Registry.CurrentUser
-            Dim srk As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("Software\Solvotia_ProForm\WindowsConnectionBox")
+            Dim srk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Solvotia_ProForm\WindowsConnectionBox")
             ReturnMe = srk.GetValue(prop)
             srk.Close()
-            RegKey.Close()
+            Microsoft.Win32.Registry.CurrentUser.Close()
         Catch ex As Exception
 
         End Try
@@ -466,12 +450,10 @@ Public Class ProFormDatabaseInformation
     Public Shared Function IsEntOrSTD() As String
         Dim ReturnMe As String = ""
         Try
-            Dim RegKey As Microsoft.Win32.RegistryKey = Nothing
-            RegKey = Microsoft.Win32.Registry.CurrentUser
-            Dim srk As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("Software\ACTControl")
+            Dim srk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ACTControl")
             ReturnMe = srk.GetValue("Database")
             srk.Close()
-            RegKey.Close()
+            Microsoft.Win32.Registry.CurrentUser.Close()
             If ReturnMe.Length > 3 Then
                 ReturnMe = "ENT"
             Else

@@ -1,17 +1,17 @@
 ''' <summary>
-''' The company setup window: SH holds the shared directory that the company settings live in.
+''' The company setup window: SharedDirectoryBox holds the shared directory that the company settings live in.
 ''' </summary>
 Public Class Setup
     Inherits Form
-    Friend WithEvents SH As TextBox
+    Friend WithEvents SharedDirectoryBox As TextBox
     Friend WithEvents SaveButton As Button
     Private Tools As New SetupTools
     Private Settings As CompanySetup
 
     Public Sub New()
-        SH = New TextBox With {.Location = New Point(12, 12), .Width = 360, .ReadOnly = True}
+        SharedDirectoryBox = New TextBox With {.Location = New Point(12, 12), .Width = 360, .ReadOnly = True}
         SaveButton = New Button With {.Location = New Point(12, 44), .Width = 120, .Text = "Save"}
-        Controls.AddRange(New Control() {SH, SaveButton})
+        Controls.AddRange(New Control() {SharedDirectoryBox, SaveButton})
         ClientSize = New Size(384, 80)
         Text = "OblaTia Setup"
     End Sub
@@ -22,7 +22,7 @@ Public Class Setup
             Close()
             Return
         End If
-        SH.Text = Settings.SharedDirectory
+        SharedDirectoryBox.Text = Settings.SharedDirectory
         Tools.CheckForUpdate(Me)
     End Sub
 

@@ -25,7 +25,7 @@ Public Class ConfigTests
         SetValue("SOFTWARE\Solvotia_OblaTia", "SharedDirectory", sharedDir)
         Using form As New Setup
             form.Show()
-            Assert.Equal(sharedDir, form.SH.Text)
+            Assert.Equal(sharedDir, form.SharedDirectoryBox.Text)
             form.SaveButton.PerformClick()
         End Using
         Return New SetupTools().GetCustomSettings(New CompanySetup With {.SharedDirectory = sharedDir})
