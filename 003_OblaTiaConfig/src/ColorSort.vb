@@ -1,6 +1,3 @@
-Imports System.Drawing.Color
-Imports System.Drawing.SolidBrush
-
 ''' <summary>
 ''' Orders SolidBrush objects only; any other type fails the cast below. Grays have hue 0 and
 ''' saturation 0, so they sort ahead of every red and among themselves by brightness.

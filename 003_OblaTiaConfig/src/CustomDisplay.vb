@@ -18,12 +18,7 @@ Public Class MatchValueList
     End Property
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim newobject As New MatchValueList
-        newobject.HatchColor = HatchColor
-        newobject.ImageAlignment = Me.ImageAlignment
-        newobject.MatchValue = MatchValue
-        newobject.PropertyToApply = PropertyToApply
-        Return DirectCast(Me.MemberwiseClone, MatchValueList)
+        Return MemberwiseClone()
     End Function
 End Class
 
@@ -113,14 +108,14 @@ Public Class ImageAlignmentCollection
     End Property
 End Class
 Public Class CustomDisplay
-    Private _master, _controltoproperty As String
+    Private _master, _propertytocontrol As String
     Private _updateitems As MatchValueListCollection
     Public Property PropertyToControl() As String
         Get
-            Return _controltoproperty
+            Return _propertytocontrol
         End Get
         Set(ByVal value As String)
-            _controltoproperty = value
+            _propertytocontrol = value
         End Set
     End Property
     Public Property Master() As String
@@ -139,8 +134,6 @@ Public Class CustomDisplay
         Get
             If _updateitems Is Nothing Then
                 _updateitems = New MatchValueListCollection
-                Dim mvl As New MatchValueList
-
             End If
             Return _updateitems
         End Get
@@ -174,7 +167,7 @@ Public Class CustomDisplayCollection
     ''' </summary>
     Public Sub RemoveOne(ByVal Master As String, ByVal PropertyToControl As String)
         Dim found As Boolean = False
-        Dim newcd As New CustomDisplay
+        Dim newcd As CustomDisplay = Nothing
         For Each cd As CustomDisplay In Me
             If Master = cd.Master Then
                 If PropertyToControl = cd.PropertyToControl Then
@@ -194,7 +187,7 @@ Public Class CustomDisplayCollection
     ''' </summary>
     Public Sub RemoveItem(ByVal ob As CustomDisplay)
         Dim found As Boolean = False
-        Dim newcd As New CustomDisplay
+        Dim newcd As CustomDisplay = Nothing
         If Not ob Is Nothing Then
             For Each cd As CustomDisplay In Me
                 If ob.Master = cd.Master Then
@@ -223,14 +216,14 @@ Public Class SettlementStatusClass
     ''' <summary>
     ''' Adds var only when it is not already in nml. The comparison is exact and case-sensitive.
     ''' </summary>
-    Private Sub GetTheList(ByVal var As String, ByVal nml As List(Of String))
-        Dim hasdone As Boolean = False
+    Private Sub AddUnlessListed(ByVal var As String, ByVal nml As List(Of String))
+        Dim listed As Boolean = False
         For Each itm In nml
             If itm.ToString = var Then
-                hasdone = True
+                listed = True
             End If
         Next
-        If Not hasdone Then _status.Add(var)
+        If Not listed Then _status.Add(var)
     End Sub
     ''' <summary>
     ''' Builds the list on the first read only; later reads return the cached list and ignore nml.
@@ -242,17 +235,17 @@ Public Class SettlementStatusClass
             If _status Is Nothing Then
                 _status = New List(Of String)
 
-                GetTheList("Document Executed", nml)
-                GetTheList("Done", nml)
-                GetTheList("DOCS READY FOR PICK UP @ PROCESSOR'S", nml)
-                GetTheList("Awaiting Fax", nml)
+                AddUnlessListed("Document Executed", nml)
+                AddUnlessListed("Done", nml)
+                AddUnlessListed("DOCS READY FOR PICK UP @ PROCESSOR'S", nml)
+                AddUnlessListed("Awaiting Fax", nml)
 
-                GetTheList("Contract Delivered to Banker", nml)
-                GetTheList("Delivered Contract", nml)
-                GetTheList("CLOSED", nml)
-                GetTheList("SCHEDULED", nml)
-                GetTheList("Pending", nml)
-                GetTheList("Other", nml)
+                AddUnlessListed("Contract Delivered to Banker", nml)
+                AddUnlessListed("Delivered Contract", nml)
+                AddUnlessListed("CLOSED", nml)
+                AddUnlessListed("SCHEDULED", nml)
+                AddUnlessListed("Pending", nml)
+                AddUnlessListed("Other", nml)
             End If
             Return _status
         End Get

@@ -7,11 +7,11 @@ Public Class Product
     Private m_ProductName As String
     Private m_ProductDesc As String
     Private m_ProductCat As String = "Master"
-    Private m_ProductStatus As New ProductCatalog("Master", "default")
+    Private m_ProductCatalog As New ProductCatalog("Master", "default")
 #End Region
 
 #Region " Properties "
-    Public Property Setm_ProductDesc() As String
+    Public Property ProductDesc() As String
         Get
             Return Me.m_ProductDesc
         End Get
@@ -20,7 +20,7 @@ Public Class Product
         End Set
     End Property
 
-    Public Property Setm_ProductName() As String
+    Public Property ProductName() As String
         Get
             Return Me.m_ProductName
         End Get
@@ -29,12 +29,12 @@ Public Class Product
         End Set
     End Property
 
-    Public Property Setm_ProductCatalog() As ProductCatalog
+    Public Property Catalog() As ProductCatalog
         Get
-            Return Me.m_ProductStatus
+            Return Me.m_ProductCatalog
         End Get
         Set(ByVal Value As ProductCatalog)
-            Me.m_ProductStatus = Value
+            Me.m_ProductCatalog = Value
         End Set
     End Property
 
@@ -42,8 +42,8 @@ Public Class Product
 
 #Region " Constructor "
     Public Sub New()
-        Me.Setm_ProductDesc = "Default Description"
-        Me.Setm_ProductName = m_ProductCat
+        Me.ProductDesc = "Default Description"
+        Me.ProductName = m_ProductCat
     End Sub
 #End Region
 
@@ -53,11 +53,7 @@ Public Class Product
     End Function
 
     Public Overridable Shadows Function Clone() As Product
-        Dim mb_myClone As Product = TryCast(Me.MemberwiseClone(), Product)
-        mb_myClone.Setm_ProductName = Me.Setm_ProductName
-        mb_myClone.Setm_ProductDesc = Me.Setm_ProductDesc
-        mb_myClone.Setm_ProductCatalog = Me.Setm_ProductCatalog
-        Return mb_myClone
+        Return TryCast(Me.MemberwiseClone(), Product)
     End Function
 #End Region
 

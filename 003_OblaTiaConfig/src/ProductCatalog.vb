@@ -9,9 +9,9 @@ Public Class ProductCatalog
     Private m_ProductName As String
 
     ''' <summary> 
-    ''' Summary of Setm_ProductStatus.
+    ''' The product's status in the catalog.
     ''' </summary>
-    Public Property Setm_ProductStatus() As String
+    Public Property ProductStatus() As String
         Get
             Return Me.m_ProductStatus
         End Get
@@ -20,7 +20,7 @@ Public Class ProductCatalog
         End Set
     End Property
 
-    Public Property Setm_ProductName() As String
+    Public Property ProductName() As String
         Get
             Return Me.m_ProductName
         End Get
@@ -30,9 +30,9 @@ Public Class ProductCatalog
     End Property
 
 #End Region
-    Public Sub New(ByVal pName As String, ByVal pCat As String)
-        Me.Setm_ProductName = pName
-        Me.Setm_ProductStatus = pCat
+    Public Sub New(ByVal pName As String, ByVal pStatus As String)
+        Me.ProductName = pName
+        Me.ProductStatus = pStatus
     End Sub
 
     Private Function Clone1() As Object Implements System.ICloneable.Clone
@@ -40,7 +40,6 @@ Public Class ProductCatalog
     End Function
 
     Public Overridable Shadows Function Clone() As ProductCatalog
-        Dim mb_myClone As ProductCatalog = TryCast(Me.MemberwiseClone(), ProductCatalog)
-        Return mb_myClone
+        Return TryCast(Me.MemberwiseClone(), ProductCatalog)
     End Function
 End Class

@@ -1,7 +1,6 @@
 Imports System.Data
 Imports System.IO
 Imports System.Xml
-Imports System.reflection
 Public Class SaveSettings
     Private m_ds As DataSet
     Private m_FileName As String = String.Empty
@@ -161,7 +160,7 @@ Public Class SaveSettings
     Private Function CreateDataTableForGroup(ByVal SettingsName As String, ByVal key As String, ByVal keyvalue As Object) As DataTable
         Dim dt As DataTable = New DataTable(SettingsName)
         dt.Columns.Add(Global.A.S.B(1336), Type.GetType(Global.A.S.B(1354)))
-        Dim keyval As DataColumn = dt.Columns.Add(Global.A.S.B(1343), Type.GetType(Global.A.S.B(1354)))
+        dt.Columns.Add(Global.A.S.B(1343), Type.GetType(Global.A.S.B(1354)))
         AddRowToTable(dt, key, keyvalue)
         Return dt
     End Function
@@ -188,7 +187,7 @@ Public Class SaveSettings
             Return Nothing
         End If
         m_ds = New DataSet
-        Dim readresults As XmlReadMode = m_ds.ReadXml(m_FileName)
+        m_ds.ReadXml(m_FileName)
         Dim dt As DataTable = m_ds.Tables.Item(SettingsName)
         Return dt
     End Function
