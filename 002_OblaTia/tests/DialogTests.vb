@@ -35,17 +35,17 @@ Public Class DialogTests
             closing.Entities.Add(New Global.OblaTia.aEntity With {.EntEmail = "bea@example.com"})
             main.MyUserSettings.EmailSetupUser.SmtpServer = "127.0.0.1"
             main.MyUserSettings.EmailSetupUser.SmtpPort = CStr(port)
-            main.FunctionDefinitionBox.Text = "office@example.com"
-            main.FunctionNameBox.Text = "Title Office"
+            main.SmtpFromAddressBox.Text = "office@example.com"
+            main.SmtpFromNameBox.Text = "Title Office"
             Threading.Thread.Sleep(1500)
 
-            main.ParametricMenuItem.PerformClick()
+            main.SendEmailMenuItem.PerformClick()
             Dim mail As Global.OblaTia.frmSendAppointment = OpenForm(Of Global.OblaTia.frmSendAppointment)()
             Assert.True(mail.SendAsEmailCheckBox.Checked)
             Assert.Equal("bea@example.com", mail.ToAddressBox.Text)
             Raise(mail.SendButton, "OnClick", EventArgs.Empty)
 
-            main.AreaUnderCurveMenuItem.PerformClick()
+            main.SendAppointmentMenuItem.PerformClick()
             Dim appointment As Global.OblaTia.frmSendAppointment = OpenForm(Of Global.OblaTia.frmSendAppointment)()
             Assert.False(appointment.SendAsEmailCheckBox.Checked)
             appointment.Template = New MyMessages With {.EmailMessage = "Line one" & vbCrLf & "Line two"}
@@ -121,7 +121,7 @@ Public Class DialogTests
         main.MySpData.Add(New MySoftProData With {.FirmFile = "F-2", .ByrName = "Late", .SettDate = key, .SettTime = "2:00 PM"})
         main.MySpData.Add(New MySoftProData With {.FirmFile = "F-1", .ByrName = "Early", .SettDate = key, .SettTime = "9:30 AM"})
         main.MySpData.Add(New MySoftProData With {.FirmFile = "F-3", .ByrName = "Tomorrow", .SettDate = CInt(Date.Today.AddDays(1).ToString("yyyyMMdd")), .SettTime = "8:00 AM"})
-        Raise(main.ParametersButton, "OnClick", EventArgs.Empty)
+        Raise(main.PrintReportButton, "OnClick", EventArgs.Empty)
         Dim report As Global.OblaTia.PrintReport = OpenForm(Of Global.OblaTia.PrintReport)()
         Dim rows As String() = report.ReportViewerControl.Text.Split({Environment.NewLine}, StringSplitOptions.None)
         report.Close()
@@ -138,7 +138,7 @@ Public Class DialogTests
         File.Copy(Path.Combine(Path.GetDirectoryName(GetType(DialogTests).Assembly.Location), "ProForm.exe"), proform)
         main.MyUserSettings.ProformPath = proform
         ' With nothing selected on the calendar, opening in ProForm does nothing.
-        main.ParameterAreaMenuItem.PerformClick()
+        main.OpenFileMenuItem.PerformClick()
         Dim before As Integer() = Process.GetProcesses().Select(Function(p) p.Id).ToArray()
         Global.OblaTia.ProFormOperations.Main("/data/closings/F-100.pfm")
         Dim log As String = Path.Combine(Path.GetDirectoryName(proform), "proform.log")
@@ -174,7 +174,7 @@ Public Class DialogTests
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
         Using closer As New DialogCloser(main)
-            main.AddToCalendarMenuItem.PerformClick()
+            main.AboutMenuItem.PerformClick()
             Assert.Contains(closer.Seen, Function(s) s.StartsWith("AboutBox1"))
         End Using
     End Sub

@@ -16,8 +16,8 @@ Public Class MainWindowTests
             main.Show()
             Assert.Equal(dir, main.MyCompanySettings.SharedDirectory)
             Assert.Equal(New Drawing.Point(40, 30), main.Location)
-            Assert.Equal(7, main.ReminderCombo.Items.Count)
-            Assert.True(main.DialogCombo.Items.Count > 0)
+            Assert.Equal(7, main.FirstDayOfWeekCombo.Items.Count)
+            Assert.True(main.NewItemColorCombo.Items.Count > 0)
             ' The licence dialog came up. While it was open, the first load of closings stopped at
             ' the hidden time strings, and Mono's handler of that exception closed the window.
             Assert.Contains(closer.Seen, Function(s) s.Contains("OblaTia is not currently licensed"))
@@ -59,10 +59,10 @@ Public Class MainWindowTests
         NewClosing(main)
         main.PlaceItems()
         Raise(main.MainCalendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 120, 0))
-        Assert.Equal("Bea Buyer", main.AttendeesBox.Text)
-        Assert.Equal("Sam Seller", main.ReminderBox.Text)
-        Assert.Equal("F-100", main.WebsiteBox.Text)
-        Assert.Equal("F-100 closing", main.GridSearchBox.Text)
+        Assert.Equal("Bea Buyer", main.BuyerNameBox.Text)
+        Assert.Equal("Sam Seller", main.SellerBox.Text)
+        Assert.Equal("F-100", main.FirmFileBox.Text)
+        Assert.Equal("F-100 closing", main.HighlightedItemBox.Text)
         Assert.Null(main.EventGrid.DataSource)
     End Sub
 
@@ -71,15 +71,15 @@ Public Class MainWindowTests
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
         main.MainCalendar.TimeUnitsOffset = -5
-        Raise(main.ApplyButton, "OnClick", EventArgs.Empty)
+        Raise(main.IncreaseOffsetButton, "OnClick", EventArgs.Empty)
         Assert.Equal(-4, main.MainCalendar.TimeUnitsOffset)
         Assert.Equal(4, main.ScrollBar.Value)
-        Raise(main.CancelButton, "OnClick", EventArgs.Empty)
-        Raise(main.CancelButton, "OnClick", EventArgs.Empty)
+        Raise(main.DecreaseOffsetButton, "OnClick", EventArgs.Empty)
+        Raise(main.DecreaseOffsetButton, "OnClick", EventArgs.Empty)
         Assert.Equal(-6, main.MainCalendar.TimeUnitsOffset)
         Assert.Equal("-6", main.MyUserSettings.TimeOffset)
         main.MainCalendar.TimeUnitsOffset = 0
-        Raise(main.ApplyButton, "OnClick", EventArgs.Empty)
+        Raise(main.IncreaseOffsetButton, "OnClick", EventArgs.Empty)
         Assert.Equal(0, main.MainCalendar.TimeUnitsOffset)
 
         ' A calendar scrolled past the bar's range leaves the bar where it is.
@@ -105,23 +105,23 @@ Public Class MainWindowTests
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
         main.NoMatchListBox.Add("Pending")
-        main.PrimaryFunctionsList.DataSource = New List(Of String) From {"CLOSED", "SCHEDULED"}
-        main.GetType().GetProperty("NoMatchItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, main.PrimaryFunctionsList.DataSource)
-        main.PrimaryFunctionsList.SelectedItem = "CLOSED"
-        Raise(main.PrimaryFunctionsList, "OnDoubleClick", EventArgs.Empty)
-        Assert.Equal({"SCHEDULED"}, main.PrimaryFunctionsList.Items.Cast(Of String)())
-        Assert.Equal({"Pending", "CLOSED"}, main.SecondaryFunctionsList.Items.Cast(Of String)())
+        main.MatchListBox.DataSource = New List(Of String) From {"CLOSED", "SCHEDULED"}
+        main.GetType().GetProperty("NoMatchItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(main, main.MatchListBox.DataSource)
+        main.MatchListBox.SelectedItem = "CLOSED"
+        Raise(main.MatchListBox, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"SCHEDULED"}, main.MatchListBox.Items.Cast(Of String)())
+        Assert.Equal({"Pending", "CLOSED"}, main.UnmatchedListBox.Items.Cast(Of String)())
 
-        main.SecondaryFunctionsList.SelectedItem = "Pending"
-        Raise(main.SecondaryFunctionsList, "OnDoubleClick", EventArgs.Empty)
+        main.UnmatchedListBox.SelectedItem = "Pending"
+        Raise(main.UnmatchedListBox, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"CLOSED"}, main.NoMatchListBox)
 
         main.MyUserSettings.WorkWeekStart = "Tuesday"
-        Raise(main.OkButton, "OnClick", EventArgs.Empty)
+        Raise(main.SaveSettingsButton, "OnClick", EventArgs.Empty)
         Dim saved As Global.OblaTia.UserSetup = App.SetupHelper.LoadUserSetup()
         Assert.Equal("Tuesday", saved.WorkWeekStart)
         Assert.Equal({"CLOSED"}, saved.NoMatchList)
-        Assert.True(main.RefreshTimer.Enabled)
+        Assert.True(main.NoticeTimer.Enabled)
     End Sub
 
     <Fact>

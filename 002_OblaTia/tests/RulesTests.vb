@@ -7,7 +7,7 @@ Public Class RulesTests
     Public Sub TemplatesFillTagsStripTheFirmFileAndShowDateKeys()
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
-        main.FunctionNameBox.Text = "Ann"
+        main.SmtpFromNameBox.Text = "Ann"
         Dim data As New MySoftProData With {.FirmFile = "TX-1234-B", .ByrName = "Bea", .SettDate = 20240115, .OrdDate = 10101}
         Dim template As String = "<FileNumb>|<FirmFile>|<Name>|<ByrName>|<SettDate>|<OrdDate>"
 

@@ -569,7 +569,7 @@ Module SetupHelper
             _result = ReplaceTag(_result, "<FirmFile>", _firmfile)
         End If
 
-        _result = ReplaceTag(_result, "<Name>", MainForm.FunctionNameBox.Text)
+        _result = ReplaceTag(_result, "<Name>", MainForm.SmtpFromNameBox.Text)
         _result = ReplaceTag(_result, "<Template>", data.Template)
         _result = ReplaceTag(_result, "<FilePath>", data.FilePath)
         _result = ReplaceTag(_result, "<ByrName>", data.ByrName)

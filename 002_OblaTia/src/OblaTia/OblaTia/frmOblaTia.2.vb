@@ -15,7 +15,7 @@ Partial Public Class frmOblaTia
     Inherits System.Windows.Forms.Form
 
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.RoomLabel.Visible = False
+        Me.LoadingLabel.Visible = False
         PopulateComboBoxes()
         Me.ScrollBar.Minimum = 0
         Me.ScrollBar.Maximum = 32
@@ -35,16 +35,16 @@ Partial Public Class frmOblaTia
         ' loaded before this line.
         SettingsAccessor.Settings.SetUserOverride(StringTable.B(17330), StringTable.B(199) & MyCompanySettings.SharedDirectory & StringTable.B(17377))
         '***** Setup TemplateView
-        Me.ThemeCombo.DataSource = Nothing
+        Me.EmailTemplateCombo.DataSource = Nothing
         Dim MessagesData As New MessagesBLL
         ' Two separate GetAll results keep the email and appointment template combos from sharing
         ' one binding position, so picking in one does not change the other.
         Dim MyMessages As MyMessagesCollection = MessagesData.GetAll
         Dim MyMessages2 As MyMessagesCollection = MessagesData.GetAll
-        Me.ThemeCombo.DataSource = MyMessages
-        Me.ThemeCombo.DisplayMember = StringTable.B(9819)
-        Me.OutputFontCombo.DataSource = MyMessages2
-        Me.OutputFontCombo.DisplayMember = StringTable.B(9819)
+        Me.EmailTemplateCombo.DataSource = MyMessages
+        Me.EmailTemplateCombo.DisplayMember = StringTable.B(9819)
+        Me.AppointmentTemplateCombo.DataSource = MyMessages2
+        Me.AppointmentTemplateCombo.DisplayMember = StringTable.B(9819)
 
         '-----scrollcontrol-----\\
         MainCalendar.VerticalScroll.Visible = False
@@ -62,13 +62,13 @@ Partial Public Class frmOblaTia
         With MyCompanySettings
             'Setup Defaults
             If Not .FileAttachPath Is Nothing Then
-                Me.AnswerOneBox.Text = .FileAttachPath
+                Me.FileAttachPathBox.Text = .FileAttachPath
             End If
             If Not .ProformPath Is Nothing Then
-                Me.AnswerTwoBox.Text = .ProformPath
+                Me.ProformPathBox.Text = .ProformPath
             End If
             If Not .NewItemColor Is Nothing Then
-                DialogCombo.Text = .NewItemColor
+                NewItemColorCombo.Text = .NewItemColor
             End If
 
 
@@ -76,10 +76,10 @@ Partial Public Class frmOblaTia
             If MyCompanySettings.EmailSetupCompany IsNot Nothing Then
                 With ES
                     If Not .SmtpFromAddress Is Nothing Then
-                        FunctionDefinitionBox.Text = .SmtpFromAddress
+                        SmtpFromAddressBox.Text = .SmtpFromAddress
                     End If
                     If Not .SmtpFromName Is Nothing Then
-                        FunctionNameBox.Text = .SmtpFromName
+                        SmtpFromNameBox.Text = .SmtpFromName
                     End If
                     If .SmtpIsSSL = True Then
                         SmtpSslCheckBox.Checked = True
@@ -94,7 +94,7 @@ Partial Public Class frmOblaTia
                         SmtpServerBox.Text = .SmtpServer
                     End If
                     If Not .SmtpUser Is Nothing Then
-                        DetailsBox.Text = .SmtpUser
+                        SmtpUserBox.Text = .SmtpUser
                     End If
                 End With
             End If
@@ -103,18 +103,18 @@ Partial Public Class frmOblaTia
         ' This runs after the company values are shown, so any non-blank user value overrides
         ' them.
         ApplyUserSettings()
-        Me.RoomLabel.Visible = True
+        Me.LoadingLabel.Visible = True
 
-        Me.PollTimer.Enabled = True
+        Me.StartupTimer.Enabled = True
 
         With CalendarView
             .SelectionStart = Today.Date
             .SelectionEnd = Today.Date
         End With
 
-        ' CategoryCombo holds the selection mode set by ApplyUserSettings, so this must run after
+        ' SelectionModeCombo holds the selection mode set by ApplyUserSettings, so this must run after
         ' it.
-        Select Case CategoryCombo.Text
+        Select Case SelectionModeCombo.Text
             Case StringTable.B(17513) 'Today
                 With CalendarView
                     .SelectionStart = Today.Date
@@ -146,7 +146,7 @@ Partial Public Class frmOblaTia
                     .SelectionEnd = Today.Date
                 End With
         End Select
-        Me.FooterLabel.Visible = False
+        Me.RestartLabel.Visible = False
 
         '**** Initialize the NoMatchListBox box
         Dim R As New SettlementStatusClass
@@ -172,12 +172,12 @@ Partial Public Class frmOblaTia
         'filter the listbox for what isn't there
         NoMatchItems = R(NoMatchListBox)
         '***** Initialize the Ignore fieldcombo box
-        Me.PrimaryFunctionsList.DataSource = NoMatchItems
+        Me.MatchListBox.DataSource = NoMatchItems
 
         ' IgnoredStatusList is bound to the same NoMatchListBox list that LoadProFormDataRange
         ' passes as ExcludedList, so changing the ignored statuses changes what later date-range
         ' loads exclude.
-        Me.SecondaryFunctionsList.DataSource = (NoMatchListBox)
+        Me.UnmatchedListBox.DataSource = (NoMatchListBox)
 
         With Me.LicenseOblaTia
             .SerialNumber = MyCompanySettings.SerialNumber
@@ -187,16 +187,16 @@ Partial Public Class frmOblaTia
                 ' into the form and the company settings.
                 Me.MyLicense = .MyLicense
                 MyCompanySettings.SerialNumber = .SerialNumber
-                Me.GridSearchBox.Text = .Results
+                Me.HighlightedItemBox.Text = .Results
 
                 If .IsEvalMode = True Then
-                    Me.PlottingLabel.Visible = .IsEvalMode
+                    Me.EvalModeLabel.Visible = .IsEvalMode
                     ' The remaining trial days are TrialDays minus DaysUsed. For example, 30 - 12
                     ' shows 18.
-                    Me.GridSearchBox.Text = StringTable.B(17559) & MyLicense.TrialDays - MyLicense.DaysUsed & StringTable.B(17598)
-                    Me.GridSearchBox.Text += StringTable.B(17637)
-                    Me.GridSearchBox.Text += StringTable.B(17720)
-                    Me.GridSearchBox.Text += StringTable.B(17807)
+                    Me.HighlightedItemBox.Text = StringTable.B(17559) & MyLicense.TrialDays - MyLicense.DaysUsed & StringTable.B(17598)
+                    Me.HighlightedItemBox.Text += StringTable.B(17637)
+                    Me.HighlightedItemBox.Text += StringTable.B(17720)
+                    Me.HighlightedItemBox.Text += StringTable.B(17807)
                 End If
             Else
                 ' When the licence check fails and IsGetOne is False, a message is shown and the
@@ -224,7 +224,7 @@ Partial Public Class frmOblaTia
         '' End Calendar
         '' local user defaults where company default fails
         If UserSettings.FileAttachPath > "" Then
-            Me.AnswerOneBox.Text = UserSettings.FileAttachPath
+            Me.FileAttachPathBox.Text = UserSettings.FileAttachPath
         Else
             ' When the user has no path, the company path is copied into the user settings object.
             ' The box already shows it from the load.
@@ -232,21 +232,21 @@ Partial Public Class frmOblaTia
         End If
 
         If UserSettings.ProformPath > "" Then
-            Me.AnswerTwoBox.Text = UserSettings.ProformPath
+            Me.ProformPathBox.Text = UserSettings.ProformPath
         End If
 
         If UserSettings.NewItemColor IsNot Nothing Then
-            DialogCombo.Text = UserSettings.NewItemColor
+            NewItemColorCombo.Text = UserSettings.NewItemColor
         End If
 
         Dim ES As EmailSetup = UserSettings.EmailSetupUser
         If MyUserSettings.EmailSetupUser IsNot Nothing Then
             With ES
                 If .SmtpFromAddress > "" Then
-                    Me.FunctionDefinitionBox.Text = .SmtpFromAddress
+                    Me.SmtpFromAddressBox.Text = .SmtpFromAddress
                 End If
                 If .SmtpFromName > "" Then
-                    Me.FunctionNameBox.Text = .SmtpFromName
+                    Me.SmtpFromNameBox.Text = .SmtpFromName
                 End If
                 ' SSL is only ever switched on here, never off, so a company SSL setting stays
                 ' checked even if the user value is False.
@@ -263,49 +263,49 @@ Partial Public Class frmOblaTia
                     Me.SmtpServerBox.Text = .SmtpServer
                 End If
                 If .SmtpUser > "" Then
-                    Me.DetailsBox.Text = .SmtpUser
+                    Me.SmtpUserBox.Text = .SmtpUser
                 End If
             End With
         End If
         If UserSettings.EmailTemplate > "" Then
-            Me.ThemeCombo.Text = UserSettings.EmailTemplate
+            Me.EmailTemplateCombo.Text = UserSettings.EmailTemplate
         Else
             ' With no saved template, both combos are left with no selection rather than the first
             ' template.
-            Me.ThemeCombo.SelectedIndex = -1
+            Me.EmailTemplateCombo.SelectedIndex = -1
         End If
 
         If UserSettings.AppointmentTemplate > "" Then
-            Me.OutputFontCombo.Text = UserSettings.AppointmentTemplate
+            Me.AppointmentTemplateCombo.Text = UserSettings.AppointmentTemplate
         Else
-            Me.OutputFontCombo.SelectedIndex = -1
+            Me.AppointmentTemplateCombo.SelectedIndex = -1
         End If
 
         If UserSettings.RefreshRate > 0 Then
             ' RefreshRate is in minutes, and the timer takes milliseconds: 5 minutes gives 300000.
             ' Zero or less keeps the designer interval.
-            Me.AutoTimer.Interval = UserSettings.RefreshRate * 60000
-            Me.UpperIncrementsUpDown.Value = UserSettings.RefreshRate
+            Me.RefreshIntervalTimer.Interval = UserSettings.RefreshRate * 60000
+            Me.RefreshRateUpDown.Value = UserSettings.RefreshRate
         End If
         If UserSettings.SpeedWheel > 0 Then
-            Me.LowerIncrementsUpDown.Value = UserSettings.SpeedWheel
+            Me.SpeedWheelUpDown.Value = UserSettings.SpeedWheel
         End If
         If UserSettings.SelectionMode > "" Then
-            Me.CategoryCombo.Text = UserSettings.SelectionMode
+            Me.SelectionModeCombo.Text = UserSettings.SelectionMode
         End If
 
         If UserSettings.FirstDayOfWeek > "" Then
-            Me.ReminderCombo.Text = UserSettings.FirstDayOfWeek
+            Me.FirstDayOfWeekCombo.Text = UserSettings.FirstDayOfWeek
         End If
         If UserSettings.WorkWeekStart > "" Then
-            Me.StatusCombo.Text = UserSettings.WorkWeekStart
+            Me.WorkWeekStartCombo.Text = UserSettings.WorkWeekStart
         End If
         If UserSettings.WorkWeekEnd > "" Then
-            Me.PriorityCombo.Text = UserSettings.WorkWeekEnd
+            Me.WorkWeekEndCombo.Text = UserSettings.WorkWeekEnd
         End If
 
         If UserSettings.CalendarScale > "" Then
-            Me.ViewCombo.Text = UserSettings.CalendarScale
+            Me.CalendarScaleCombo.Text = UserSettings.CalendarScale
         End If
     End Sub
 
@@ -313,19 +313,19 @@ Partial Public Class frmOblaTia
         ' Enum.GetValues returns a new array on every call, so each combo gets its own data source
         ' and its own selection. Bound to one shared array, the three day combos would move
         ' together.
-        Me.ReminderCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
-        Me.PriorityCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
-        Me.StatusCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
-        Me.ViewCombo.DataSource = System.Enum.GetValues(GetType(CalendarScale))
-        Me.CategoryCombo.DataSource = System.Enum.GetValues(GetType(SelectionMode))
+        Me.FirstDayOfWeekCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
+        Me.WorkWeekEndCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
+        Me.WorkWeekStartCombo.DataSource = System.Enum.GetValues(GetType(DaysOfWeek))
+        Me.CalendarScaleCombo.DataSource = System.Enum.GetValues(GetType(CalendarScale))
+        Me.SelectionModeCombo.DataSource = System.Enum.GetValues(GetType(SelectionMode))
 
-        DialogCombo = SetupHelper.FillColorComboBox(DialogCombo)
+        NewItemColorCombo = SetupHelper.FillColorComboBox(NewItemColorCombo)
 
         ' These defaults apply only until ApplyUserSettings replaces them with saved values.
-        ViewCombo.SelectedItem = CalendarScale.Half_Hour
-        CategoryCombo.SelectedItem = SelectionMode.Manual
-        PriorityCombo.SelectedItem = DaysOfWeek.Friday
-        StatusCombo.SelectedItem = DaysOfWeek.Monday
+        CalendarScaleCombo.SelectedItem = CalendarScale.Half_Hour
+        SelectionModeCombo.SelectedItem = SelectionMode.Manual
+        WorkWeekEndCombo.SelectedItem = DaysOfWeek.Friday
+        WorkWeekStartCombo.SelectedItem = DaysOfWeek.Monday
     End Sub
 
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -333,10 +333,10 @@ Partial Public Class frmOblaTia
         SetupHelper.SaveWindowState(Me)
     End Sub
 
-    Private Sub RefreshCalendarData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
+    Private Sub RefreshCalendarData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartupTimer.Tick
         ' StartupTimer is turned off before loading so it does not fire again while this runs.
-        Me.PollTimer.Enabled = False
-        Me.RoomLabel.Visible = True
+        Me.StartupTimer.Enabled = False
+        Me.LoadingLabel.Visible = True
         Me.Refresh()
         Dim IA As New ProFormDataLayer
 
@@ -363,26 +363,26 @@ Partial Public Class frmOblaTia
     End Sub
 
     Private Sub ClearDetailFields()
-        Me.RecurrenceBox.Text = ""
-        Me.PriorityBox.Text = ""
-        Me.SubjectBox.Text = ""
-        Me.AttendeesBox.Text = ""
-        Me.ReminderBox.Text = ""
-        Me.CategoryBox.Text = ""
-        Me.FilterBox.Text = ""
-        Me.DetailBox.Text = ""
-        Me.SortBox.Text = ""
-        Me.SearchBox.Text = ""
-        Me.NoteBox.Text = ""
-        Me.LocationBox.Text = ""
-        Me.TitleBox.Text = ""
-        Me.StartTimeBox.Text = ""
-        Me.CodeBox.Text = ""
-        Me.EndTimeBox.Text = ""
-        Me.AddressBox.Text = ""
-        Me.ContactBox.Text = ""
-        Me.WebsiteBox.Text = ""
-        Me.GridFilterBox.Text = ""
+        Me.PropertyAddressBox.Text = ""
+        Me.Agent701NameBox.Text = ""
+        Me.Agent702NameBox.Text = ""
+        Me.BuyerNameBox.Text = ""
+        Me.SellerBox.Text = ""
+        Me.CountyBox.Text = ""
+        Me.LenderBox.Text = ""
+        Me.LoanProcessorBox.Text = ""
+        Me.LoanOfficerBox.Text = ""
+        Me.StatusCommentBox.Text = ""
+        Me.ExaminerBox.Text = ""
+        Me.MarketSourceBox.Text = ""
+        Me.WhoHasBox.Text = ""
+        Me.ProductCodeBox.Text = ""
+        Me.SettlementStatusBox.Text = ""
+        Me.PurchaseRefiBox.Text = ""
+        Me.CloserBox.Text = ""
+        Me.EscrowerBox.Text = ""
+        Me.FirmFileBox.Text = ""
+        Me.OfficeBox.Text = ""
         MyTrackingItems.Clear()
         Me.EventGrid.DataSource = Nothing
 
@@ -393,29 +393,29 @@ Partial Public Class frmOblaTia
         If item IsNot Nothing Then
             Dim OneMySftPro As MySoftProData = item.Tag
             If OneMySftPro IsNot Nothing Then
-                ' WebsiteBox holds the FirmFile of the file last shown. Selecting another item of
+                ' FirmFileBox holds the FirmFile of the file last shown. Selecting another item of
                 ' the same file skips rebuilding the fields and the tracking grid.
-                If Me.WebsiteBox.Text <> OneMySftPro.FirmFile Then
-                    Me.RecurrenceBox.Text = OneMySftPro.PropStre & StringTable.B(12197) & OneMySftPro.PropCity & StringTable.B(9684) & OneMySftPro.StateLet & StringTable.B(12197) & OneMySftPro.PropZIP
-                    Me.PriorityBox.Text = OneMySftPro.Ag701Nam
-                    Me.SubjectBox.Text = OneMySftPro.Ag702Nam
-                    Me.AttendeesBox.Text = OneMySftPro.ByrName
-                    Me.ReminderBox.Text = OneMySftPro.SlrName
-                    Me.CategoryBox.Text = OneMySftPro.County
-                    Me.FilterBox.Text = OneMySftPro.LenName
-                    Me.DetailBox.Text = OneMySftPro.LoanPrcr
-                    Me.SortBox.Text = OneMySftPro.LoanPrcr
-                    Me.SearchBox.Text = OneMySftPro.StatCmt
-                    Me.NoteBox.Text = OneMySftPro.Examiner
-                    Me.LocationBox.Text = OneMySftPro.MktSourc
-                    Me.TitleBox.Text = OneMySftPro.LastModBy
-                    Me.StartTimeBox.Text = OneMySftPro.ProdCode
-                    Me.CodeBox.Text = OneMySftPro.SettStat
-                    Me.EndTimeBox.Text = OneMySftPro.PurcRefi
-                    Me.AddressBox.Text = OneMySftPro.Closer
-                    Me.ContactBox.Text = OneMySftPro.Escrower
-                    Me.WebsiteBox.Text = OneMySftPro.FirmFile
-                    Me.GridFilterBox.Text = OneMySftPro.Office
+                If Me.FirmFileBox.Text <> OneMySftPro.FirmFile Then
+                    Me.PropertyAddressBox.Text = OneMySftPro.PropStre & StringTable.B(12197) & OneMySftPro.PropCity & StringTable.B(9684) & OneMySftPro.StateLet & StringTable.B(12197) & OneMySftPro.PropZIP
+                    Me.Agent701NameBox.Text = OneMySftPro.Ag701Nam
+                    Me.Agent702NameBox.Text = OneMySftPro.Ag702Nam
+                    Me.BuyerNameBox.Text = OneMySftPro.ByrName
+                    Me.SellerBox.Text = OneMySftPro.SlrName
+                    Me.CountyBox.Text = OneMySftPro.County
+                    Me.LenderBox.Text = OneMySftPro.LenName
+                    Me.LoanProcessorBox.Text = OneMySftPro.LoanPrcr
+                    Me.LoanOfficerBox.Text = OneMySftPro.LoanPrcr
+                    Me.StatusCommentBox.Text = OneMySftPro.StatCmt
+                    Me.ExaminerBox.Text = OneMySftPro.Examiner
+                    Me.MarketSourceBox.Text = OneMySftPro.MktSourc
+                    Me.WhoHasBox.Text = OneMySftPro.LastModBy
+                    Me.ProductCodeBox.Text = OneMySftPro.ProdCode
+                    Me.SettlementStatusBox.Text = OneMySftPro.SettStat
+                    Me.PurchaseRefiBox.Text = OneMySftPro.PurcRefi
+                    Me.CloserBox.Text = OneMySftPro.Closer
+                    Me.EscrowerBox.Text = OneMySftPro.Escrower
+                    Me.FirmFileBox.Text = OneMySftPro.FirmFile
+                    Me.OfficeBox.Text = OneMySftPro.Office
 
                     'Tracking Items
                     If Not OneMySftPro.TrackingItems Is Nothing Then
@@ -460,10 +460,10 @@ Partial Public Class frmOblaTia
                 ClearDetailFields()
             End If
             Me.EventGrid.Refresh()
-            Me.FromBox.Text = item.StartDate.ToShortTimeString()
-            Me.ToBox.Text = item.EndDate.ToShortTimeString()
+            Me.ItemStartBox.Text = item.StartDate.ToShortTimeString()
+            Me.ItemEndBox.Text = item.EndDate.ToShortTimeString()
 
-            Me.GridSearchBox.Text = item.Text
+            Me.HighlightedItemBox.Text = item.Text
         End If
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class frmOblaTia
         GetClosingTimeChanges(ProFormDatetoDate(A, StringTable.B(18092)), ProFormDatetoDate(B, StringTable.B(18109)))
 
         Dim TI As DateTime = Now
-        Me.RoomLabel.Visible = True
+        Me.LoadingLabel.Visible = True
         ' A zero start or end means nothing is cached yet. Otherwise the cached range only ever
         ' grows: a lower A or a higher B extends it, and a narrower request leaves it as it was.
         If MySpDataStartDate > A Or MySpDataStartDate = 0 Then
@@ -526,7 +526,7 @@ Partial Public Class frmOblaTia
         If MySpDataEndDate < B Or MySpDataEndDate = 0 Then
             MySpDataEndDate = B
         End If
-        Me.RoomLabel.Visible = False
+        Me.LoadingLabel.Visible = False
         Dim TE As DateTime = Now
         Dim IA As New ProFormDataLayer
         Dim IB As New MySoftProDataCollection
@@ -573,7 +573,7 @@ Partial Public Class frmOblaTia
         ' only the earlier side is fetched here.
         If ViewStart < MemoryCacheStartDate Then
             If ViewStart > StringTable.B(18126) Then
-                Me.RoomLabel.Visible = True
+                Me.LoadingLabel.Visible = True
                 Me.Refresh()
                 Try
                     Dim MyNewStartDate As DateTime = ViewStart.Subtract(New System.TimeSpan(7, 0, 0, 0))
@@ -584,7 +584,7 @@ Partial Public Class frmOblaTia
                     LoadProFormDataRange(FormatDate(MyNewStartDate), FormatDate(MyNewEndDate))
                     GetMoreOblaTiaData(MyNewStartDate, MyNewEndDate)
                 Catch ex As Exception
-                    Me.RoomLabel.Visible = False
+                    Me.LoadingLabel.Visible = False
                     MsgBox(ex.Message)
                 End Try
 
@@ -595,7 +595,7 @@ Partial Public Class frmOblaTia
 
             If ViewEnd > MemoryCacheEndDate And MySpDataEndDate > 0 Then
 
-                Me.RoomLabel.Visible = True
+                Me.LoadingLabel.Visible = True
                 Me.Refresh()
                 Try
                     ' The block starts the day after the cached end and runs a week past the view.
@@ -605,7 +605,7 @@ Partial Public Class frmOblaTia
                     LoadProFormDataRange(FormatDate(MyNewStartDate), FormatDate(MyNewEndDate))
                     GetMoreOblaTiaData(MyNewStartDate, MyNewEndDate)
                 Catch ex As Exception
-                    Me.RoomLabel.Visible = False
+                    Me.LoadingLabel.Visible = False
                     MsgBox(ex.Message)
                 End Try
                 Me.Refresh()
@@ -613,15 +613,15 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Public Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoTimer.Tick
+    Public Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshIntervalTimer.Tick
         ' The selection is saved first and put back after PlaceItems, so the user stays on the
         ' same days across a refresh.
         Dim SStart As System.DateTime = CalendarView.SelectionStart
         Dim SEnd As System.DateTime = CalendarView.SelectionEnd
 
         MainCalendar.SuspendLayout()
-        Me.RoomLabel.Visible = True
-        Me.RoomLabel.Text = StringTable.B(18147)
+        Me.LoadingLabel.Visible = True
+        Me.LoadingLabel.Text = StringTable.B(18147)
         Me.Cursor = Cursors.WaitCursor
         Me.Refresh()
         ' The refresh empties every cache and reloads the whole range scrolled through so far in
@@ -638,14 +638,14 @@ Partial Public Class frmOblaTia
         MainCalendar.ResumeLayout()
         MainCalendar.PerformLayout()
         Me.Cursor = Cursors.Default
-        Me.RoomLabel.Visible = False
-        Me.RoomLabel.Text = StringTable.B(18178)
+        Me.LoadingLabel.Visible = False
+        Me.LoadingLabel.Text = StringTable.B(18178)
     End Sub
 
 #Region "Combo Box shows the colors"
 
 
-    Private Sub DrawColorComboItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles DialogCombo.DrawItem
+    Private Sub DrawColorComboItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles NewItemColorCombo.DrawItem
         ' Make a reference to a Graphics object.
         Dim G As Graphics = e.Graphics
         Dim Area As Rectangle = e.Bounds

@@ -31,8 +31,8 @@ Partial Public Class frmOblaTia
         End Select
     End Sub
 
-    Private Sub ApplySelectionMode(sender As Object, e As EventArgs) Handles CategoryCombo.SelectedIndexChanged
-        Select Case CategoryCombo.Text
+    Private Sub ApplySelectionMode(sender As Object, e As EventArgs) Handles SelectionModeCombo.SelectedIndexChanged
+        Select Case SelectionModeCombo.Text
             Case My.Resources.ResString12
                 CalendarView.SelectionMode = MonthView.MonthViewSelection.Manual
             Case My.Resources.ResString14
@@ -44,49 +44,49 @@ Partial Public Class frmOblaTia
         End Select
         ' The displayed text is saved, not the enum, so a saved value only takes effect again if
         ' it equals one of these resource strings.
-        MyUserSettings.SelectionMode = CategoryCombo.Text
+        MyUserSettings.SelectionMode = SelectionModeCombo.Text
     End Sub
 
-    Private Sub OnWorkWeekStartChanged(sender As Object, e As EventArgs) Handles StatusCombo.SelectedIndexChanged
+    Private Sub OnWorkWeekStartChanged(sender As Object, e As EventArgs) Handles WorkWeekStartCombo.SelectedIndexChanged
         Dim ThisCalendar As MonthView = CalendarView
         ' Seeded with the current setting so that combo text matching no day name leaves the work
         ' week start unchanged.
         Dim WorkingField As DayOfWeek = ThisCalendar.WorkWeekStart
 
-        ReadDayOfWeek(StatusCombo, WorkingField)
+        ReadDayOfWeek(WorkWeekStartCombo, WorkingField)
 
         ThisCalendar.WorkWeekStart = WorkingField
-        MyUserSettings.WorkWeekStart = StatusCombo.Text
+        MyUserSettings.WorkWeekStart = WorkWeekStartCombo.Text
     End Sub
 
-    Private Sub OnWorkWeekEndChanged(sender As Object, e As EventArgs) Handles PriorityCombo.SelectedIndexChanged
+    Private Sub OnWorkWeekEndChanged(sender As Object, e As EventArgs) Handles WorkWeekEndCombo.SelectedIndexChanged
         Dim ThisCalendar As MonthView = CalendarView
         ' Seeded with the current setting so that unmatched text leaves the work week end
         ' unchanged.
         Dim WorkingField As DayOfWeek = ThisCalendar.WorkWeekEnd
 
-        ReadDayOfWeek(PriorityCombo, WorkingField)
+        ReadDayOfWeek(WorkWeekEndCombo, WorkingField)
 
         ThisCalendar.WorkWeekEnd = WorkingField
-        MyUserSettings.WorkWeekEnd = PriorityCombo.Text
+        MyUserSettings.WorkWeekEnd = WorkWeekEndCombo.Text
     End Sub
 
-    Private Sub OnFirstDayOfWeekChanged(sender As Object, e As EventArgs) Handles ReminderCombo.SelectedIndexChanged
+    Private Sub OnFirstDayOfWeekChanged(sender As Object, e As EventArgs) Handles FirstDayOfWeekCombo.SelectedIndexChanged
         Dim ThisCalendar As MonthView = CalendarView
         ' Seeded with the current setting so that unmatched text leaves the first day of the week
         ' unchanged.
         Dim WorkingField As DayOfWeek = ThisCalendar.FirstDayOfWeek
 
 
-        ReadDayOfWeek(ReminderCombo, WorkingField)
+        ReadDayOfWeek(FirstDayOfWeekCombo, WorkingField)
 
         ThisCalendar.FirstDayOfWeek = WorkingField
-        FooterLabel.Text = My.Resources.ResString20
-        FooterLabel.Visible = True
-        MyUserSettings.FirstDayOfWeek = ReminderCombo.Text
+        RestartLabel.Text = My.Resources.ResString20
+        RestartLabel.Visible = True
+        MyUserSettings.FirstDayOfWeek = FirstDayOfWeekCombo.Text
     End Sub
 
-    Private Sub OnTimeScaleChanged(sender As Object, e As EventArgs) Handles ViewCombo.SelectedIndexChanged
+    Private Sub OnTimeScaleChanged(sender As Object, e As EventArgs) Handles CalendarScaleCombo.SelectedIndexChanged
 
         Dim GetIn As Integer = 0
         ' Converts the current scroll offset to hours while TimeScale still holds the old scale,
@@ -96,7 +96,7 @@ Partial Public Class frmOblaTia
         Dim Position2 As Integer = Position
 
 
-        Select Case ViewCombo.Text
+        Select Case CalendarScaleCombo.Text
             Case CType(My.Resources.ResString21, String)
                 MainCalendar.TimeScale = CalendarTimeScale.SixtyMinutes
             Case CType(My.Resources.ResString23, String)
@@ -120,7 +120,7 @@ Partial Public Class frmOblaTia
         ' The calendar offset is the negative of the scroll value.
         MainCalendar.TimeUnitsOffset = 0 - ScrollBar.Value
         MainCalendar.Refresh()
-        MyUserSettings.CalendarScale = ViewCombo.Text
+        MyUserSettings.CalendarScale = CalendarScaleCombo.Text
 
     End Sub
 

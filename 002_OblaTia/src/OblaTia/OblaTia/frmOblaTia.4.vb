@@ -105,8 +105,8 @@ Partial Public Class frmOblaTia
                 ll = Me.Location
                 ll.Offset(60, 60)
 
-                frmSendAppt.FromAddressBox.Text = FunctionDefinitionBox.Text
-                frmSendAppt.FromNameBox.Text = FunctionNameBox.Text
+                frmSendAppt.FromAddressBox.Text = SmtpFromAddressBox.Text
+                frmSendAppt.FromNameBox.Text = SmtpFromNameBox.Text
 
                 frmSendAppt.item = GrabItem
                 frmSendAppt.Show()
@@ -347,14 +347,14 @@ Partial Public Class frmOblaTia
 
     Private Sub SelectWeekOfDay(ByVal targetDay As DayOfWeek)
         Dim extraDays As Integer = 0
-        If PriorityCombo.SelectedItem < targetDay Then
+        If WorkWeekEndCombo.SelectedItem < targetDay Then
             extraDays = 7
         End If
         ' The combo value is used as a day number. For example, a value of 1 and a target of 3
         ' gives 1 - 3 + 7 = 5 days from today; adding 7 keeps the result from falling before
         ' today.
-        CalendarView.SelectionEnd = Today.Date.AddDays(PriorityCombo.SelectedItem - targetDay + extraDays)
-        CalendarView.SelectionStart = Today.Date.AddDays(StatusCombo.SelectedItem - targetDay + extraDays)
+        CalendarView.SelectionEnd = Today.Date.AddDays(WorkWeekEndCombo.SelectedItem - targetDay + extraDays)
+        CalendarView.SelectionStart = Today.Date.AddDays(WorkWeekStartCombo.SelectedItem - targetDay + extraDays)
     End Sub
 
     Private Sub OnViewIdle(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarView.DoubleClick
@@ -367,11 +367,11 @@ Partial Public Class frmOblaTia
         MainCalendar.SetViewRange(CalendarView.SelectionStart, CalendarView.SelectionEnd)
     End Sub
 
-    Private Sub OnContextOpening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles GraphMenu.Opening
-        _selectedCalItem = MainCalendar.ItemAt(GraphMenu.Bounds.Location)
+    Private Sub OnContextOpening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles ItemContextMenu.Opening
+        _selectedCalItem = MainCalendar.ItemAt(ItemContextMenu.Bounds.Location)
     End Sub
 
-    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenderMenuItem.Click
+    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditItemMenuItem.Click
         MainCalendar.ActivateEditMode()
     End Sub
 
@@ -398,7 +398,7 @@ Partial Public Class frmOblaTia
         Next
     End Sub
 
-    Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParameterAreaMenuItem.Click
+    Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileMenuItem.Click
         Dim SelItem As CalendarItem
         Dim MousePos As System.Drawing.Point = Control.MousePosition
         SelItem = MainCalendar.GetSelectedItems().FirstOrDefault()
@@ -412,47 +412,47 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Private Sub SendSelectedAsAppointment(ByVal sender As Object, ByVal e As System.EventArgs) Handles AreaUnderCurveMenuItem.Click
+    Private Sub SendSelectedAsAppointment(ByVal sender As Object, ByVal e As System.EventArgs) Handles SendAppointmentMenuItem.Click
         ' Guards the First() call in SendSelectedItem, which would throw on an empty selection.
         If MainCalendar.GetSelectedItems().Count() > 0 Then
             SendSelectedItem(False)
         End If
     End Sub
 
-    Private Sub SendSelectedAsEmail(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParametricMenuItem.Click
+    Private Sub SendSelectedAsEmail(ByVal sender As Object, ByVal e As System.EventArgs) Handles SendEmailMenuItem.Click
         If MainCalendar.GetSelectedItems().Count() > 0 Then
             SendSelectedItem(True)
         End If
     End Sub
 
-    Private Sub ShowAboutBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddToCalendarMenuItem.Click
+    Private Sub ShowAboutBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
         Dim About As New AboutBox1
         About.ShowDialog()
     End Sub
 
-    Private Sub BrowseProformPath(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTwoButton.Click
+    Private Sub BrowseProformPath(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProformPathButton.Click
         Dim InitDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & ""
-        AnswerTwoBox.Text = BrowseFile("", "", InitDir, AnswerTwoBox.Text)
+        ProformPathBox.Text = BrowseFile("", "", InitDir, ProformPathBox.Text)
     End Sub
 
     Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs)
         Close()
     End Sub
 
-    Private Sub OnSettingsSaved(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub OnSettingsSaved(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveSettingsButton.Click
         ' Changes made in the boxes below go into MyUserSettings straight away but reach storage
         ' only here.
         App.SetupHelper.SaveUserOverrides(MyUserSettings, MyCompanySettings)
-        If FooterLabel.Visible Then
-            FooterLabel.Text = ""
+        If RestartLabel.Visible Then
+            RestartLabel.Text = ""
         End If
         ' The timer limits how long the saved notice shows; HideSettingsControls hides the notice
         ' labels and turns the timer off again.
-        RefreshTimer.Enabled = True
-        GraphWarningLabel.Visible = True
+        NoticeTimer.Enabled = True
+        SavedNoticeLabel.Visible = True
     End Sub
 
-    Private Sub IncreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
+    Private Sub IncreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles IncreaseOffsetButton.Click
         ' The offset is never raised above zero, which is the top of the scrollable range.
         If MainCalendar.TimeUnitsOffset < 0 Then
             MainCalendar.TimeUnitsOffset += 1
@@ -467,7 +467,7 @@ Partial Public Class frmOblaTia
         MyUserSettings.TimeOffset = CStr(MainCalendar.TimeUnitsOffset)
     End Sub
 
-    Private Sub DecreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub DecreaseTimeOffset(ByVal sender As Object, ByVal e As System.EventArgs) Handles DecreaseOffsetButton.Click
         ' The offset is never lowered past -ScrollBar.Maximum, so the scrollbar can always show
         ' its negation.
         If Math.Abs(MainCalendar.TimeUnitsOffset) < ScrollBar.Maximum Then
@@ -481,29 +481,29 @@ Partial Public Class frmOblaTia
         MyUserSettings.TimeOffset = CStr(MainCalendar.TimeUnitsOffset)
     End Sub
 
-    Private Sub HideNoMatchPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles StdPhysButton.Click
-        FunctionsWarningLabel.Visible = False
+    Private Sub HideNoMatchPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
+        RefreshNeededLabel.Visible = False
         ' Runs the refresh tick directly, so the calendar reloads at once instead of waiting for
         ' the next interval.
         TimerRefresh_Tick(Nothing, Nothing)
     End Sub
 
-    Private Sub OnSettingsOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetupResetButton.Click
+    Private Sub OnSettingsOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsOkButton.Click
         OnSettingsSaved(sender, e)
         ' Shows the notice that some saved settings take effect only after a restart.
-        SetupWarningLabel.Visible = True
+        RestartNoticeLabel.Visible = True
     End Sub
 
-    Private Sub OnSettingsApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionsResetButton.Click
+    Private Sub OnSettingsApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles StatusDisplaySaveButton.Click
         OnSettingsSaved(sender, e)
-        SetupWarningLabel.Visible = True
+        RestartNoticeLabel.Visible = True
     End Sub
 
-    Private Sub BrowseAttachFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerOneButton.Click
-        AnswerOneBox.Text = CStr(BrowseFolder("", Environment.SpecialFolder.MyComputer, AnswerOneBox.Text))
+    Private Sub BrowseAttachFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileAttachPathButton.Click
+        FileAttachPathBox.Text = CStr(BrowseFolder("", Environment.SpecialFolder.MyComputer, FileAttachPathBox.Text))
     End Sub
 
-    Private Sub OpenPrintReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles ParametersButton.Click
+    Private Sub OpenPrintReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintReportButton.Click
         Dim Report As New PrintReport
         ' The report opens on the range selected in the month view and uses the same data object
         ' as this form.
@@ -515,119 +515,119 @@ Partial Public Class frmOblaTia
         Report.Location = Location
     End Sub
 
-    Private Sub ShowSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertFunctionButton.Click
-        PasswordGroup.Location = New System.Drawing.Point(5, 5)
-        PasswordGroup.Size = SetupTab.Size
+    Private Sub ShowSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowSettingsButton.Click
+        SettingsGroup.Location = New System.Drawing.Point(5, 5)
+        SettingsGroup.Size = OptionsTab.Size
         ' Fills the options tab with a 10 px margin in each dimension; this replaces the size set
         ' just above.
-        PasswordGroup.Size = System.Drawing.Size.Subtract(SetupTab.Size, New System.Drawing.Size(10, 10))
-        PasswordGroup.Visible = True
-        ThemeGroup.Visible = False
-        UserFunctionGroup.Visible = False
-        ValidateGroup.Visible = False
-        SetupResetButton.Visible = False
+        SettingsGroup.Size = System.Drawing.Size.Subtract(OptionsTab.Size, New System.Drawing.Size(10, 10))
+        SettingsGroup.Visible = True
+        DisplayGroup.Visible = False
+        AccountGroup.Visible = False
+        ServerGroup.Visible = False
+        OptionsOkButton.Visible = False
     End Sub
 
-    Private Sub HideSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles PasswordSetButton.Click
+    Private Sub HideSettingsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideSettingsButton.Click
         ' Restores the group's docked position.
-        PasswordGroup.Location = New System.Drawing.Point(6, 189)
-        PasswordGroup.Visible = False
-        SetupResetButton.Visible = True
-        ThemeGroup.Visible = True
-        UserFunctionGroup.Visible = True
-        ValidateGroup.Visible = True
-        PasswordGroup.Location = New System.Drawing.Point(6, 189)
+        SettingsGroup.Location = New System.Drawing.Point(6, 189)
+        SettingsGroup.Visible = False
+        OptionsOkButton.Visible = True
+        DisplayGroup.Visible = True
+        AccountGroup.Visible = True
+        ServerGroup.Visible = True
+        SettingsGroup.Location = New System.Drawing.Point(6, 189)
     End Sub
 
-    Private Sub SuppressKeyPress01(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NoteBox.KeyDown
+    Private Sub SuppressKeyPress01(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ExaminerBox.KeyDown
         ' The key never reaches the box, so its text cannot be changed from the keyboard.
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TitleBox.KeyDown
+    Private Sub SuppressKeyPress02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WhoHasBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LocationBox.KeyDown
+    Private Sub SuppressKeyPress03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MarketSourceBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StartTimeBox.KeyDown
+    Private Sub SuppressKeyPress04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ProductCodeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EndTimeBox.KeyDown
+    Private Sub SuppressKeyPress05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PurchaseRefiBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AttendeesBox.KeyDown
+    Private Sub SuppressKeyPress06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BuyerNameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReminderBox.KeyDown
+    Private Sub SuppressKeyPress07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SellerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RecurrenceBox.KeyDown
+    Private Sub SuppressKeyPress08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PropertyAddressBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress09(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CategoryBox.KeyDown
+    Private Sub SuppressKeyPress09(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CountyBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress10(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PriorityBox.KeyDown
+    Private Sub SuppressKeyPress10(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent701NameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SubjectBox.KeyDown
+    Private Sub SuppressKeyPress11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent702NameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress12(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ContactBox.KeyDown
+    Private Sub SuppressKeyPress12(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EscrowerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress13(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridFilterBox.KeyDown
+    Private Sub SuppressKeyPress13(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles OfficeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress14(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CodeBox.KeyDown
+    Private Sub SuppressKeyPress14(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SettlementStatusBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress15(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WebsiteBox.KeyDown
+    Private Sub SuppressKeyPress15(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirmFileBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress16(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AddressBox.KeyDown
+    Private Sub SuppressKeyPress16(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CloserBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress17(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchBox.KeyDown
+    Private Sub SuppressKeyPress17(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StatusCommentBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress18(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FilterBox.KeyDown
+    Private Sub SuppressKeyPress18(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LenderBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress19(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SortBox.KeyDown
+    Private Sub SuppressKeyPress19(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanOfficerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress20(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DetailBox.KeyDown
+    Private Sub SuppressKeyPress20(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanProcessorBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub OnKeyPressIgnored(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridSearchBox.KeyDown
+    Private Sub OnKeyPressIgnored(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HighlightedItemBox.KeyDown
     End Sub
 
-    Private Sub SuppressKeyPress21(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FromBox.KeyDown
+    Private Sub SuppressKeyPress21(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemStartBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress22(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToBox.KeyDown
+    Private Sub SuppressKeyPress22(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemEndBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 #End Region
@@ -637,7 +637,7 @@ Partial Public Class frmOblaTia
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents SmtpPasswordBox As System.Windows.Forms.TextBox
-    Friend WithEvents DetailsBox As System.Windows.Forms.TextBox
+    Friend WithEvents SmtpUserBox As System.Windows.Forms.TextBox
     Friend WithEvents CaptionLabel As System.Windows.Forms.Label
     Friend WithEvents HintLabel2 As System.Windows.Forms.Label
     Friend WithEvents SmtpServerBox As System.Windows.Forms.TextBox
@@ -649,25 +649,25 @@ Partial Public Class frmOblaTia
     ''' Each handler writes the box value into MyUserSettings on every change; nothing is persisted
     ''' until the settings are saved.
     ''' </summary>
-    Private Sub OnEmailTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThemeCombo.SelectedIndexChanged
-        MyUserSettings.EmailTemplate = ThemeCombo.Text
+    Private Sub OnEmailTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTemplateCombo.SelectedIndexChanged
+        MyUserSettings.EmailTemplate = EmailTemplateCombo.Text
     End Sub
 
-    Private Sub OnAppointmentTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputFontCombo.SelectedIndexChanged
-        MyUserSettings.AppointmentTemplate = OutputFontCombo.Text
+    Private Sub OnAppointmentTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AppointmentTemplateCombo.SelectedIndexChanged
+        MyUserSettings.AppointmentTemplate = AppointmentTemplateCombo.Text
     End Sub
 
 
-    Private Sub OnSmtpFromAddressChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionDefinitionBox.TextChanged
-        MyUserSettings.EmailSetupUser.SmtpFromAddress = FunctionDefinitionBox.Text
+    Private Sub OnSmtpFromAddressChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SmtpFromAddressBox.TextChanged
+        MyUserSettings.EmailSetupUser.SmtpFromAddress = SmtpFromAddressBox.Text
     End Sub
 
-    Private Sub OnSmtpFromNameChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionNameBox.TextChanged
-        MyUserSettings.EmailSetupUser.SmtpFromName = FunctionNameBox.Text
+    Private Sub OnSmtpFromNameChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SmtpFromNameBox.TextChanged
+        MyUserSettings.EmailSetupUser.SmtpFromName = SmtpFromNameBox.Text
     End Sub
 
-    Private Sub OnAttachPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerOneBox.TextChanged
-        MyUserSettings.FileAttachPath = AnswerOneBox.Text
+    Private Sub OnAttachPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileAttachPathBox.TextChanged
+        MyUserSettings.FileAttachPath = FileAttachPathBox.Text
     End Sub
 
     Private Sub OnSmtpPortChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SmtpPortBox.TextChanged
@@ -686,53 +686,53 @@ Partial Public Class frmOblaTia
         MyUserSettings.EmailSetupUser.SmtpIsSSL = SmtpSslCheckBox.Checked
     End Sub
 
-    Private Sub OnProformPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTwoBox.TextChanged
-        MyUserSettings.ProformPath = AnswerTwoBox.Text
+    Private Sub OnProformPathChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProformPathBox.TextChanged
+        MyUserSettings.ProformPath = ProformPathBox.Text
     End Sub
 
 
-    Private Sub OnNewItemColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DialogCombo.SelectedIndexChanged
-        MyUserSettings.NewItemColor = DialogCombo.Text
+    Private Sub OnNewItemColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewItemColorCombo.SelectedIndexChanged
+        MyUserSettings.NewItemColor = NewItemColorCombo.Text
     End Sub
 
-    Private Sub OnRefreshRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpperIncrementsUpDown.ValueChanged
+    Private Sub OnRefreshRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshRateUpDown.ValueChanged
         ' Convert.ToInt32 rounds a fractional value half to even, so the stored rate can differ
         ' from the interval computed below, which uses the exact value.
-        MyUserSettings.RefreshRate = Convert.ToInt32(UpperIncrementsUpDown.Value)
+        MyUserSettings.RefreshRate = Convert.ToInt32(RefreshRateUpDown.Value)
         ' The setting is in minutes and Interval is in milliseconds, so 15 becomes 900000.
         ' Timer.Interval rejects values below 1, so a rate of 0 throws here.
-        AutoTimer.Interval = Convert.ToInt32(UpperIncrementsUpDown.Value * 60000)
-        If (UpperIncrementsUpDown.Value < 15) Then
-            RightIncrementsLabel.Visible = True
+        RefreshIntervalTimer.Interval = Convert.ToInt32(RefreshRateUpDown.Value * 60000)
+        If (RefreshRateUpDown.Value < 15) Then
+            RefreshRateWarningLabel.Visible = True
         Else
-            RightIncrementsLabel.Visible = False
+            RefreshRateWarningLabel.Visible = False
         End If
     End Sub
 
-    Private Sub OnSpeedWheelChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LowerIncrementsUpDown.ValueChanged
-        MyUserSettings.SpeedWheel = Convert.ToInt32(LowerIncrementsUpDown.Value)
+    Private Sub OnSpeedWheelChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpeedWheelUpDown.ValueChanged
+        MyUserSettings.SpeedWheel = Convert.ToInt32(SpeedWheelUpDown.Value)
     End Sub
 
 
-    Private Sub HideSettingsControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
-        GraphWarningLabel.Visible = False
-        SetupWarningLabel.Visible = False
-        RefreshTimer.Enabled = False
+    Private Sub HideSettingsControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoticeTimer.Tick
+        SavedNoticeLabel.Visible = False
+        RestartNoticeLabel.Visible = False
+        NoticeTimer.Enabled = False
     End Sub
 
-    Private Sub ExcludeSelectedMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrimaryFunctionsList.DoubleClick
-        If Not PrimaryFunctionsList.SelectedItem Is Nothing Then
+    Private Sub ExcludeSelectedMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchListBox.DoubleClick
+        If Not MatchListBox.SelectedItem Is Nothing Then
             ' Moves the selected entry from NoMatchItems into the NoMatchListBox list; the item is
             ' added to the other list before it is removed from this one.
-            NoMatchListBox.Add(PrimaryFunctionsList.SelectedItem)
+            NoMatchListBox.Add(MatchListBox.SelectedItem)
             RefreshNoMatchList()
             Dim xx As Boolean
             ' Remove must run before RefreshMatchList, because rebinding MatchListBox changes its
             ' SelectedItem and the wrong entry would be removed.
-            xx = NoMatchItems.Remove(PrimaryFunctionsList.SelectedItem)
+            xx = NoMatchItems.Remove(MatchListBox.SelectedItem)
             RefreshMatchList()
 
-            FunctionsWarningLabel.Visible = True
+            RefreshNeededLabel.Visible = True
         End If
 
     End Sub
@@ -741,36 +741,36 @@ Partial Public Class frmOblaTia
     Private Sub OnNoMatchListClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub IncludeSelectedNoMatch(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryFunctionsList.DoubleClick
-        If Not SecondaryFunctionsList.SelectedItem Is Nothing Then
-            NoMatchItems.Add(SecondaryFunctionsList.SelectedItem)
+    Private Sub IncludeSelectedNoMatch(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnmatchedListBox.DoubleClick
+        If Not UnmatchedListBox.SelectedItem Is Nothing Then
+            NoMatchItems.Add(UnmatchedListBox.SelectedItem)
             RefreshMatchList()
             Dim xx As Boolean
             ' Removal happens before RefreshNoMatchList for the same reason: rebinding
             ' UnmatchedListBox changes its SelectedItem.
-            xx = NoMatchListBox.Remove(SecondaryFunctionsList.SelectedItem)
+            xx = NoMatchListBox.Remove(UnmatchedListBox.SelectedItem)
             RefreshNoMatchList()
 
-            FunctionsWarningLabel.Visible = True
+            RefreshNeededLabel.Visible = True
         End If
     End Sub
 
     Private Sub RefreshMatchList()
-        PrimaryFunctionsList.SuspendLayout()
+        MatchListBox.SuspendLayout()
         ' Assigning the same list again is ignored by the ListBox, so the source is cleared first
         ' to force a rebind and show the list's current contents.
-        PrimaryFunctionsList.DataSource = Nothing
-        PrimaryFunctionsList.DataSource = NoMatchItems
-        PrimaryFunctionsList.ResumeLayout()
+        MatchListBox.DataSource = Nothing
+        MatchListBox.DataSource = NoMatchItems
+        MatchListBox.ResumeLayout()
     End Sub
 
     Private Sub RefreshNoMatchList()
-        SecondaryFunctionsList.SuspendLayout()
+        UnmatchedListBox.SuspendLayout()
         ' Cleared first for the same reason as in RefreshMatchList; the list raises no change
         ' events of its own.
-        SecondaryFunctionsList.DataSource = Nothing
-        SecondaryFunctionsList.DataSource = NoMatchListBox
-        SecondaryFunctionsList.ResumeLayout()
+        UnmatchedListBox.DataSource = Nothing
+        UnmatchedListBox.DataSource = NoMatchListBox
+        UnmatchedListBox.ResumeLayout()
     End Sub
 #End Region
 

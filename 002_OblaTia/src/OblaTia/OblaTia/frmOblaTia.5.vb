@@ -16,180 +16,180 @@ Partial Public Class frmOblaTia
         Dim CalendarHighlightRange4 As System.Windows.Forms.Calendar.CalendarHighlightRange = New System.Windows.Forms.Calendar.CalendarHighlightRange()
         Dim CalendarHighlightRange5 As System.Windows.Forms.Calendar.CalendarHighlightRange = New System.Windows.Forms.Calendar.CalendarHighlightRange()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOblaTia))
-        Me.NoteBox = New System.Windows.Forms.TextBox()
-        Me.TitleBox = New System.Windows.Forms.TextBox()
-        Me.LocationBox = New System.Windows.Forms.TextBox()
+        Me.ExaminerBox = New System.Windows.Forms.TextBox()
+        Me.WhoHasBox = New System.Windows.Forms.TextBox()
+        Me.MarketSourceBox = New System.Windows.Forms.TextBox()
         Me.StatusLabel2 = New System.Windows.Forms.Label()
         Me.HintLabel = New System.Windows.Forms.Label()
-        Me.StartTimeBox = New System.Windows.Forms.TextBox()
-        Me.EndTimeBox = New System.Windows.Forms.TextBox()
-        Me.AttendeesBox = New System.Windows.Forms.TextBox()
-        Me.ReminderBox = New System.Windows.Forms.TextBox()
-        Me.RecurrenceBox = New System.Windows.Forms.TextBox()
-        Me.CategoryBox = New System.Windows.Forms.TextBox()
-        Me.PriorityBox = New System.Windows.Forms.TextBox()
-        Me.SubjectBox = New System.Windows.Forms.TextBox()
+        Me.ProductCodeBox = New System.Windows.Forms.TextBox()
+        Me.PurchaseRefiBox = New System.Windows.Forms.TextBox()
+        Me.BuyerNameBox = New System.Windows.Forms.TextBox()
+        Me.SellerBox = New System.Windows.Forms.TextBox()
+        Me.PropertyAddressBox = New System.Windows.Forms.TextBox()
+        Me.CountyBox = New System.Windows.Forms.TextBox()
+        Me.Agent701NameBox = New System.Windows.Forms.TextBox()
+        Me.Agent702NameBox = New System.Windows.Forms.TextBox()
         Me.DateLabel = New System.Windows.Forms.Label()
         Me.MonthLabel = New System.Windows.Forms.Label()
         Me.YearLabel = New System.Windows.Forms.Label()
         Me.WeekLabel = New System.Windows.Forms.Label()
         Me.MainTabs = New System.Windows.Forms.TabControl()
-        Me.DayTab = New System.Windows.Forms.TabPage()
-        Me.ContactBox = New System.Windows.Forms.TextBox()
+        Me.QuickInfoTab = New System.Windows.Forms.TabPage()
+        Me.EscrowerBox = New System.Windows.Forms.TextBox()
         Me.GridLabel = New System.Windows.Forms.Label()
         Me.CodeLabel = New System.Windows.Forms.Label()
-        Me.GridFilterBox = New System.Windows.Forms.TextBox()
-        Me.CodeBox = New System.Windows.Forms.TextBox()
+        Me.OfficeBox = New System.Windows.Forms.TextBox()
+        Me.SettlementStatusBox = New System.Windows.Forms.TextBox()
         Me.EmailLabel = New System.Windows.Forms.Label()
-        Me.WebsiteBox = New System.Windows.Forms.TextBox()
+        Me.FirmFileBox = New System.Windows.Forms.TextBox()
         Me.ContactLabel = New System.Windows.Forms.Label()
         Me.PhoneLabel = New System.Windows.Forms.Label()
-        Me.AddressBox = New System.Windows.Forms.TextBox()
-        Me.SearchBox = New System.Windows.Forms.TextBox()
+        Me.CloserBox = New System.Windows.Forms.TextBox()
+        Me.StatusCommentBox = New System.Windows.Forms.TextBox()
         Me.SearchLabel = New System.Windows.Forms.Label()
         Me.TotalLabel = New System.Windows.Forms.Label()
         Me.CountLabel = New System.Windows.Forms.Label()
         Me.AmountLabel = New System.Windows.Forms.Label()
-        Me.FilterBox = New System.Windows.Forms.TextBox()
-        Me.SortBox = New System.Windows.Forms.TextBox()
-        Me.DetailBox = New System.Windows.Forms.TextBox()
-        Me.EventTab = New System.Windows.Forms.TabPage()
+        Me.LenderBox = New System.Windows.Forms.TextBox()
+        Me.LoanOfficerBox = New System.Windows.Forms.TextBox()
+        Me.LoanProcessorBox = New System.Windows.Forms.TextBox()
+        Me.TrackingInfoTab = New System.Windows.Forms.TabPage()
         Me.EventGrid = New System.Windows.Forms.DataGridView()
         Me.NotesLabel = New System.Windows.Forms.Label()
         Me.OwnerLabel = New System.Windows.Forms.Label()
         Me.ColorLabel = New System.Windows.Forms.Label()
         Me.StartLabel = New System.Windows.Forms.Label()
         Me.EndLabel = New System.Windows.Forms.Label()
-        Me.FunctionsTab = New System.Windows.Forms.TabPage()
-        Me.FunctionsWarningLabel = New System.Windows.Forms.Label()
-        Me.FunctionsResetButton = New System.Windows.Forms.Button()
-        Me.FunctionsGroup = New System.Windows.Forms.GroupBox()
+        Me.StatusDisplayTab = New System.Windows.Forms.TabPage()
+        Me.RefreshNeededLabel = New System.Windows.Forms.Label()
+        Me.StatusDisplaySaveButton = New System.Windows.Forms.Button()
+        Me.SettlementStatusGroup = New System.Windows.Forms.GroupBox()
         Me.FunctionsHintLabel = New System.Windows.Forms.Label()
         Me.SecondaryFunctionsLabel = New System.Windows.Forms.Label()
         Me.PrimaryFunctionsLabel = New System.Windows.Forms.Label()
-        Me.PrimaryFunctionsList = New System.Windows.Forms.ListBox()
-        Me.SecondaryFunctionsList = New System.Windows.Forms.ListBox()
-        Me.ReportTab = New System.Windows.Forms.TabPage()
+        Me.MatchListBox = New System.Windows.Forms.ListBox()
+        Me.UnmatchedListBox = New System.Windows.Forms.ListBox()
+        Me.DisplaySetupTab = New System.Windows.Forms.TabPage()
         Me.UpperIncrementsLabel = New System.Windows.Forms.Label()
-        Me.UpperIncrementsUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.RightIncrementsLabel = New System.Windows.Forms.Label()
+        Me.RefreshRateUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.RefreshRateWarningLabel = New System.Windows.Forms.Label()
         Me.LowerIncrementsLabel = New System.Windows.Forms.Label()
-        Me.LowerIncrementsUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.GraphWarningLabel = New System.Windows.Forms.Label()
-        Me.InputFunctionsGroup = New System.Windows.Forms.GroupBox()
-        Me.ReminderCombo = New System.Windows.Forms.ComboBox()
-        Me.PriorityCombo = New System.Windows.Forms.ComboBox()
-        Me.StatusCombo = New System.Windows.Forms.ComboBox()
+        Me.SpeedWheelUpDown = New System.Windows.Forms.NumericUpDown()
+        Me.SavedNoticeLabel = New System.Windows.Forms.Label()
+        Me.WorkWeekGroup = New System.Windows.Forms.GroupBox()
+        Me.FirstDayOfWeekCombo = New System.Windows.Forms.ComboBox()
+        Me.WorkWeekEndCombo = New System.Windows.Forms.ComboBox()
+        Me.WorkWeekStartCombo = New System.Windows.Forms.ComboBox()
         Me.TimeLabel = New System.Windows.Forms.Label()
         Me.DurationLabel = New System.Windows.Forms.Label()
         Me.TitleHintLabel = New System.Windows.Forms.Label()
-        Me.CancelButton = New System.Windows.Forms.Button()
-        Me.FooterLabel = New System.Windows.Forms.Label()
-        Me.ApplyButton = New System.Windows.Forms.Button()
+        Me.DecreaseOffsetButton = New System.Windows.Forms.Button()
+        Me.RestartLabel = New System.Windows.Forms.Label()
+        Me.IncreaseOffsetButton = New System.Windows.Forms.Button()
         Me.InfoLabel2 = New System.Windows.Forms.Label()
-        Me.OkButton = New System.Windows.Forms.Button()
-        Me.ViewCombo = New System.Windows.Forms.ComboBox()
-        Me.CategoryCombo = New System.Windows.Forms.ComboBox()
+        Me.SaveSettingsButton = New System.Windows.Forms.Button()
+        Me.CalendarScaleCombo = New System.Windows.Forms.ComboBox()
+        Me.SelectionModeCombo = New System.Windows.Forms.ComboBox()
         Me.ListCaption = New System.Windows.Forms.Label()
         Me.ListLabel = New System.Windows.Forms.Label()
-        Me.SetupTab = New System.Windows.Forms.TabPage()
-        Me.SetupWarningLabel = New System.Windows.Forms.Label()
-        Me.SetupResetButton = New System.Windows.Forms.Button()
-        Me.PasswordGroup = New System.Windows.Forms.GroupBox()
+        Me.OptionsTab = New System.Windows.Forms.TabPage()
+        Me.RestartNoticeLabel = New System.Windows.Forms.Label()
+        Me.OptionsOkButton = New System.Windows.Forms.Button()
+        Me.SettingsGroup = New System.Windows.Forms.GroupBox()
         Me.PasswordResetButton = New System.Windows.Forms.Button()
         Me.SecurityAnswerHintLabel = New System.Windows.Forms.Label()
         Me.SecurityQuestionLabel = New System.Windows.Forms.Label()
         Me.SmtpSslCheckBox = New System.Windows.Forms.CheckBox()
-        Me.PasswordSetButton = New System.Windows.Forms.Button()
+        Me.HideSettingsButton = New System.Windows.Forms.Button()
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.InfoLabel = New System.Windows.Forms.Label()
         Me.SmtpPasswordBox = New System.Windows.Forms.TextBox()
-        Me.DetailsBox = New System.Windows.Forms.TextBox()
+        Me.SmtpUserBox = New System.Windows.Forms.TextBox()
         Me.CaptionLabel = New System.Windows.Forms.Label()
         Me.HintLabel2 = New System.Windows.Forms.Label()
         Me.SmtpServerBox = New System.Windows.Forms.TextBox()
         Me.SmtpPortBox = New System.Windows.Forms.TextBox()
-        Me.ValidateGroup = New System.Windows.Forms.GroupBox()
-        Me.AnswerTwoButton = New System.Windows.Forms.Button()
-        Me.AnswerTwoBox = New System.Windows.Forms.TextBox()
+        Me.ServerGroup = New System.Windows.Forms.GroupBox()
+        Me.ProformPathButton = New System.Windows.Forms.Button()
+        Me.ProformPathBox = New System.Windows.Forms.TextBox()
         Me.AnswerTwoLabel = New System.Windows.Forms.Label()
-        Me.AnswerOneBox = New System.Windows.Forms.TextBox()
+        Me.FileAttachPathBox = New System.Windows.Forms.TextBox()
         Me.AnswerOneLabel = New System.Windows.Forms.Label()
-        Me.AnswerOneButton = New System.Windows.Forms.Button()
-        Me.UserFunctionGroup = New System.Windows.Forms.GroupBox()
-        Me.InsertFunctionButton = New System.Windows.Forms.Button()
+        Me.FileAttachPathButton = New System.Windows.Forms.Button()
+        Me.AccountGroup = New System.Windows.Forms.GroupBox()
+        Me.ShowSettingsButton = New System.Windows.Forms.Button()
         Me.FunctionDefinitionLabel = New System.Windows.Forms.Label()
         Me.FunctionNameLabel = New System.Windows.Forms.Label()
-        Me.FunctionDefinitionBox = New System.Windows.Forms.TextBox()
-        Me.FunctionNameBox = New System.Windows.Forms.TextBox()
-        Me.ThemeGroup = New System.Windows.Forms.GroupBox()
-        Me.DialogCombo = New System.Windows.Forms.ComboBox()
+        Me.SmtpFromAddressBox = New System.Windows.Forms.TextBox()
+        Me.SmtpFromNameBox = New System.Windows.Forms.TextBox()
+        Me.DisplayGroup = New System.Windows.Forms.GroupBox()
+        Me.NewItemColorCombo = New System.Windows.Forms.ComboBox()
         Me.DialogLabel = New System.Windows.Forms.Label()
-        Me.OutputFontCombo = New System.Windows.Forms.ComboBox()
+        Me.AppointmentTemplateCombo = New System.Windows.Forms.ComboBox()
         Me.OutputTextLabel = New System.Windows.Forms.Label()
         Me.ThemeLabel = New System.Windows.Forms.Label()
-        Me.ThemeCombo = New System.Windows.Forms.ComboBox()
-        Me.GridSearchBox = New System.Windows.Forms.TextBox()
+        Me.EmailTemplateCombo = New System.Windows.Forms.ComboBox()
+        Me.HighlightedItemBox = New System.Windows.Forms.TextBox()
         Me.GridCaption = New System.Windows.Forms.Label()
         Me.GridFooter = New System.Windows.Forms.Label()
-        Me.GraphMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.RenderMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ParametricMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AreaUnderCurveMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ParameterAreaMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AddToCalendarMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ParametersButton = New System.Windows.Forms.Button()
-        Me.FromBox = New System.Windows.Forms.TextBox()
-        Me.ToBox = New System.Windows.Forms.TextBox()
-        Me.PollTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.ItemContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.EditItemMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SendEmailMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SendAppointmentMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenFileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintReportButton = New System.Windows.Forms.Button()
+        Me.ItemStartBox = New System.Windows.Forms.TextBox()
+        Me.ItemEndBox = New System.Windows.Forms.TextBox()
+        Me.StartupTimer = New System.Windows.Forms.Timer(Me._components)
         Me.CalendarView = New System.Windows.Forms.Calendar.MonthView()
         Me.MainCalendar = New System.Windows.Forms.Calendar.Calendar()
-        Me.RoomLabel = New System.Windows.Forms.Label()
+        Me.LoadingLabel = New System.Windows.Forms.Label()
         Me.ScrollBar = New System.Windows.Forms.VScrollBar()
-        Me.StdPhysButton = New System.Windows.Forms.Button()
-        Me.RefreshTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.AutoTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.RefreshButton = New System.Windows.Forms.Button()
+        Me.NoticeTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.RefreshIntervalTimer = New System.Windows.Forms.Timer(Me._components)
         Me.MainToolTip = New System.Windows.Forms.ToolTip(Me._components)
-        Me.PlottingLabel = New System.Windows.Forms.Label()
+        Me.EvalModeLabel = New System.Windows.Forms.Label()
         Me.MainTabs.SuspendLayout()
-        Me.DayTab.SuspendLayout()
-        Me.EventTab.SuspendLayout()
+        Me.QuickInfoTab.SuspendLayout()
+        Me.TrackingInfoTab.SuspendLayout()
         CType(Me.EventGrid, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.FunctionsTab.SuspendLayout()
-        Me.FunctionsGroup.SuspendLayout()
-        Me.ReportTab.SuspendLayout()
-        CType(Me.UpperIncrementsUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LowerIncrementsUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.InputFunctionsGroup.SuspendLayout()
-        Me.SetupTab.SuspendLayout()
-        Me.PasswordGroup.SuspendLayout()
-        Me.ValidateGroup.SuspendLayout()
-        Me.UserFunctionGroup.SuspendLayout()
-        Me.ThemeGroup.SuspendLayout()
-        Me.GraphMenu.SuspendLayout()
+        Me.StatusDisplayTab.SuspendLayout()
+        Me.SettlementStatusGroup.SuspendLayout()
+        Me.DisplaySetupTab.SuspendLayout()
+        CType(Me.RefreshRateUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SpeedWheelUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.WorkWeekGroup.SuspendLayout()
+        Me.OptionsTab.SuspendLayout()
+        Me.SettingsGroup.SuspendLayout()
+        Me.ServerGroup.SuspendLayout()
+        Me.AccountGroup.SuspendLayout()
+        Me.DisplayGroup.SuspendLayout()
+        Me.ItemContextMenu.SuspendLayout()
         Me.MainCalendar.SuspendLayout()
         Me.SuspendLayout()
         '
-        'NoteBox
+        'ExaminerBox
         '
-        Me.NoteBox.Location = New System.Drawing.Point(85, 146)
-        Me.NoteBox.Name = "NoteBox"
-        Me.NoteBox.Size = New System.Drawing.Size(122, 20)
-        Me.NoteBox.TabIndex = 2
+        Me.ExaminerBox.Location = New System.Drawing.Point(85, 146)
+        Me.ExaminerBox.Name = "ExaminerBox"
+        Me.ExaminerBox.Size = New System.Drawing.Size(122, 20)
+        Me.ExaminerBox.TabIndex = 2
         '
-        'TitleBox
+        'WhoHasBox
         '
-        Me.TitleBox.Location = New System.Drawing.Point(85, 186)
-        Me.TitleBox.Name = "TitleBox"
-        Me.TitleBox.Size = New System.Drawing.Size(122, 20)
-        Me.TitleBox.TabIndex = 3
+        Me.WhoHasBox.Location = New System.Drawing.Point(85, 186)
+        Me.WhoHasBox.Name = "WhoHasBox"
+        Me.WhoHasBox.Size = New System.Drawing.Size(122, 20)
+        Me.WhoHasBox.TabIndex = 3
         '
-        'LocationBox
+        'MarketSourceBox
         '
-        Me.LocationBox.Location = New System.Drawing.Point(85, 166)
-        Me.LocationBox.Name = "LocationBox"
-        Me.LocationBox.Size = New System.Drawing.Size(122, 20)
-        Me.LocationBox.TabIndex = 4
+        Me.MarketSourceBox.Location = New System.Drawing.Point(85, 166)
+        Me.MarketSourceBox.Name = "MarketSourceBox"
+        Me.MarketSourceBox.Size = New System.Drawing.Size(122, 20)
+        Me.MarketSourceBox.TabIndex = 4
         '
         'StatusLabel2
         '
@@ -209,66 +209,66 @@ Partial Public Class frmOblaTia
         Me.HintLabel.TabIndex = 11
         Me.HintLabel.Text = StringTable.B(19376)
         '
-        'StartTimeBox
+        'ProductCodeBox
         '
-        Me.StartTimeBox.Location = New System.Drawing.Point(314, 146)
-        Me.StartTimeBox.Name = "StartTimeBox"
-        Me.StartTimeBox.Size = New System.Drawing.Size(88, 20)
-        Me.StartTimeBox.TabIndex = 12
+        Me.ProductCodeBox.Location = New System.Drawing.Point(314, 146)
+        Me.ProductCodeBox.Name = "ProductCodeBox"
+        Me.ProductCodeBox.Size = New System.Drawing.Size(88, 20)
+        Me.ProductCodeBox.TabIndex = 12
         '
-        'EndTimeBox
+        'PurchaseRefiBox
         '
-        Me.EndTimeBox.Location = New System.Drawing.Point(314, 166)
-        Me.EndTimeBox.Name = "EndTimeBox"
-        Me.EndTimeBox.Size = New System.Drawing.Size(88, 20)
-        Me.EndTimeBox.TabIndex = 14
+        Me.PurchaseRefiBox.Location = New System.Drawing.Point(314, 166)
+        Me.PurchaseRefiBox.Name = "PurchaseRefiBox"
+        Me.PurchaseRefiBox.Size = New System.Drawing.Size(88, 20)
+        Me.PurchaseRefiBox.TabIndex = 14
         '
-        'AttendeesBox
+        'BuyerNameBox
         '
-        Me.AttendeesBox.BackColor = System.Drawing.SystemColors.Window
-        Me.AttendeesBox.Location = New System.Drawing.Point(102, 2)
-        Me.AttendeesBox.Name = "AttendeesBox"
-        Me.AttendeesBox.Size = New System.Drawing.Size(313, 20)
-        Me.AttendeesBox.TabIndex = 15
+        Me.BuyerNameBox.BackColor = System.Drawing.SystemColors.Window
+        Me.BuyerNameBox.Location = New System.Drawing.Point(102, 2)
+        Me.BuyerNameBox.Name = "BuyerNameBox"
+        Me.BuyerNameBox.Size = New System.Drawing.Size(313, 20)
+        Me.BuyerNameBox.TabIndex = 15
         '
-        'ReminderBox
+        'SellerBox
         '
-        Me.ReminderBox.BackColor = System.Drawing.SystemColors.Window
-        Me.ReminderBox.Location = New System.Drawing.Point(102, 22)
-        Me.ReminderBox.Name = "ReminderBox"
-        Me.ReminderBox.Size = New System.Drawing.Size(313, 20)
-        Me.ReminderBox.TabIndex = 16
+        Me.SellerBox.BackColor = System.Drawing.SystemColors.Window
+        Me.SellerBox.Location = New System.Drawing.Point(102, 22)
+        Me.SellerBox.Name = "SellerBox"
+        Me.SellerBox.Size = New System.Drawing.Size(313, 20)
+        Me.SellerBox.TabIndex = 16
         '
-        'RecurrenceBox
+        'PropertyAddressBox
         '
-        Me.RecurrenceBox.BackColor = System.Drawing.SystemColors.Window
-        Me.RecurrenceBox.Location = New System.Drawing.Point(102, 42)
-        Me.RecurrenceBox.Name = "RecurrenceBox"
-        Me.RecurrenceBox.Size = New System.Drawing.Size(313, 20)
-        Me.RecurrenceBox.TabIndex = 17
+        Me.PropertyAddressBox.BackColor = System.Drawing.SystemColors.Window
+        Me.PropertyAddressBox.Location = New System.Drawing.Point(102, 42)
+        Me.PropertyAddressBox.Name = "PropertyAddressBox"
+        Me.PropertyAddressBox.Size = New System.Drawing.Size(313, 20)
+        Me.PropertyAddressBox.TabIndex = 17
         '
-        'CategoryBox
+        'CountyBox
         '
-        Me.CategoryBox.BackColor = System.Drawing.SystemColors.Window
-        Me.CategoryBox.Location = New System.Drawing.Point(102, 62)
-        Me.CategoryBox.Name = "CategoryBox"
-        Me.CategoryBox.Size = New System.Drawing.Size(116, 20)
-        Me.CategoryBox.TabIndex = 18
+        Me.CountyBox.BackColor = System.Drawing.SystemColors.Window
+        Me.CountyBox.Location = New System.Drawing.Point(102, 62)
+        Me.CountyBox.Name = "CountyBox"
+        Me.CountyBox.Size = New System.Drawing.Size(116, 20)
+        Me.CountyBox.TabIndex = 18
         '
-        'PriorityBox
+        'Agent701NameBox
         '
-        Me.PriorityBox.BackColor = System.Drawing.SystemColors.Window
-        Me.PriorityBox.Location = New System.Drawing.Point(102, 83)
-        Me.PriorityBox.Name = "PriorityBox"
-        Me.PriorityBox.Size = New System.Drawing.Size(116, 20)
-        Me.PriorityBox.TabIndex = 19
+        Me.Agent701NameBox.BackColor = System.Drawing.SystemColors.Window
+        Me.Agent701NameBox.Location = New System.Drawing.Point(102, 83)
+        Me.Agent701NameBox.Name = "Agent701NameBox"
+        Me.Agent701NameBox.Size = New System.Drawing.Size(116, 20)
+        Me.Agent701NameBox.TabIndex = 19
         '
-        'SubjectBox
+        'Agent702NameBox
         '
-        Me.SubjectBox.Location = New System.Drawing.Point(303, 83)
-        Me.SubjectBox.Name = "SubjectBox"
-        Me.SubjectBox.Size = New System.Drawing.Size(116, 20)
-        Me.SubjectBox.TabIndex = 20
+        Me.Agent702NameBox.Location = New System.Drawing.Point(303, 83)
+        Me.Agent702NameBox.Name = "Agent702NameBox"
+        Me.Agent702NameBox.Size = New System.Drawing.Size(116, 20)
+        Me.Agent702NameBox.TabIndex = 20
         '
         'DateLabel
         '
@@ -308,64 +308,64 @@ Partial Public Class frmOblaTia
         '
         'MainTabs
         '
-        Me.MainTabs.Controls.Add(Me.DayTab)
-        Me.MainTabs.Controls.Add(Me.EventTab)
-        Me.MainTabs.Controls.Add(Me.FunctionsTab)
-        Me.MainTabs.Controls.Add(Me.ReportTab)
-        Me.MainTabs.Controls.Add(Me.SetupTab)
+        Me.MainTabs.Controls.Add(Me.QuickInfoTab)
+        Me.MainTabs.Controls.Add(Me.TrackingInfoTab)
+        Me.MainTabs.Controls.Add(Me.StatusDisplayTab)
+        Me.MainTabs.Controls.Add(Me.DisplaySetupTab)
+        Me.MainTabs.Controls.Add(Me.OptionsTab)
         Me.MainTabs.Location = New System.Drawing.Point(235, 1)
         Me.MainTabs.Name = "MainTabs"
         Me.MainTabs.SelectedIndex = 0
         Me.MainTabs.Size = New System.Drawing.Size(433, 240)
         Me.MainTabs.TabIndex = 25
         '
-        'DayTab
+        'QuickInfoTab
         '
-        Me.DayTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.DayTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.DayTab.Controls.Add(Me.ContactBox)
-        Me.DayTab.Controls.Add(Me.GridLabel)
-        Me.DayTab.Controls.Add(Me.CodeLabel)
-        Me.DayTab.Controls.Add(Me.GridFilterBox)
-        Me.DayTab.Controls.Add(Me.CodeBox)
-        Me.DayTab.Controls.Add(Me.EmailLabel)
-        Me.DayTab.Controls.Add(Me.WebsiteBox)
-        Me.DayTab.Controls.Add(Me.ContactLabel)
-        Me.DayTab.Controls.Add(Me.PhoneLabel)
-        Me.DayTab.Controls.Add(Me.AddressBox)
-        Me.DayTab.Controls.Add(Me.SearchBox)
-        Me.DayTab.Controls.Add(Me.SearchLabel)
-        Me.DayTab.Controls.Add(Me.TotalLabel)
-        Me.DayTab.Controls.Add(Me.CountLabel)
-        Me.DayTab.Controls.Add(Me.AmountLabel)
-        Me.DayTab.Controls.Add(Me.FilterBox)
-        Me.DayTab.Controls.Add(Me.SortBox)
-        Me.DayTab.Controls.Add(Me.DetailBox)
-        Me.DayTab.Controls.Add(Me.SubjectBox)
-        Me.DayTab.Controls.Add(Me.YearLabel)
-        Me.DayTab.Controls.Add(Me.StatusLabel2)
-        Me.DayTab.Controls.Add(Me.WeekLabel)
-        Me.DayTab.Controls.Add(Me.HintLabel)
-        Me.DayTab.Controls.Add(Me.DateLabel)
-        Me.DayTab.Controls.Add(Me.AttendeesBox)
-        Me.DayTab.Controls.Add(Me.MonthLabel)
-        Me.DayTab.Controls.Add(Me.ReminderBox)
-        Me.DayTab.Controls.Add(Me.RecurrenceBox)
-        Me.DayTab.Controls.Add(Me.PriorityBox)
-        Me.DayTab.Controls.Add(Me.CategoryBox)
-        Me.DayTab.Location = New System.Drawing.Point(4, 22)
-        Me.DayTab.Name = "DayTab"
-        Me.DayTab.Padding = New System.Windows.Forms.Padding(3)
-        Me.DayTab.Size = New System.Drawing.Size(425, 214)
-        Me.DayTab.TabIndex = 0
-        Me.DayTab.Text = StringTable.B(19705)
+        Me.QuickInfoTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.QuickInfoTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.QuickInfoTab.Controls.Add(Me.EscrowerBox)
+        Me.QuickInfoTab.Controls.Add(Me.GridLabel)
+        Me.QuickInfoTab.Controls.Add(Me.CodeLabel)
+        Me.QuickInfoTab.Controls.Add(Me.OfficeBox)
+        Me.QuickInfoTab.Controls.Add(Me.SettlementStatusBox)
+        Me.QuickInfoTab.Controls.Add(Me.EmailLabel)
+        Me.QuickInfoTab.Controls.Add(Me.FirmFileBox)
+        Me.QuickInfoTab.Controls.Add(Me.ContactLabel)
+        Me.QuickInfoTab.Controls.Add(Me.PhoneLabel)
+        Me.QuickInfoTab.Controls.Add(Me.CloserBox)
+        Me.QuickInfoTab.Controls.Add(Me.StatusCommentBox)
+        Me.QuickInfoTab.Controls.Add(Me.SearchLabel)
+        Me.QuickInfoTab.Controls.Add(Me.TotalLabel)
+        Me.QuickInfoTab.Controls.Add(Me.CountLabel)
+        Me.QuickInfoTab.Controls.Add(Me.AmountLabel)
+        Me.QuickInfoTab.Controls.Add(Me.LenderBox)
+        Me.QuickInfoTab.Controls.Add(Me.LoanOfficerBox)
+        Me.QuickInfoTab.Controls.Add(Me.LoanProcessorBox)
+        Me.QuickInfoTab.Controls.Add(Me.Agent702NameBox)
+        Me.QuickInfoTab.Controls.Add(Me.YearLabel)
+        Me.QuickInfoTab.Controls.Add(Me.StatusLabel2)
+        Me.QuickInfoTab.Controls.Add(Me.WeekLabel)
+        Me.QuickInfoTab.Controls.Add(Me.HintLabel)
+        Me.QuickInfoTab.Controls.Add(Me.DateLabel)
+        Me.QuickInfoTab.Controls.Add(Me.BuyerNameBox)
+        Me.QuickInfoTab.Controls.Add(Me.MonthLabel)
+        Me.QuickInfoTab.Controls.Add(Me.SellerBox)
+        Me.QuickInfoTab.Controls.Add(Me.PropertyAddressBox)
+        Me.QuickInfoTab.Controls.Add(Me.Agent701NameBox)
+        Me.QuickInfoTab.Controls.Add(Me.CountyBox)
+        Me.QuickInfoTab.Location = New System.Drawing.Point(4, 22)
+        Me.QuickInfoTab.Name = "QuickInfoTab"
+        Me.QuickInfoTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.QuickInfoTab.Size = New System.Drawing.Size(425, 214)
+        Me.QuickInfoTab.TabIndex = 0
+        Me.QuickInfoTab.Text = StringTable.B(19705)
         '
-        'ContactBox
+        'EscrowerBox
         '
-        Me.ContactBox.Location = New System.Drawing.Point(299, 145)
-        Me.ContactBox.Name = "ContactBox"
-        Me.ContactBox.Size = New System.Drawing.Size(115, 20)
-        Me.ContactBox.TabIndex = 41
+        Me.EscrowerBox.Location = New System.Drawing.Point(299, 145)
+        Me.EscrowerBox.Name = "EscrowerBox"
+        Me.EscrowerBox.Size = New System.Drawing.Size(115, 20)
+        Me.EscrowerBox.TabIndex = 41
         '
         'GridLabel
         '
@@ -385,19 +385,19 @@ Partial Public Class frmOblaTia
         Me.CodeLabel.TabIndex = 19
         Me.CodeLabel.Text = StringTable.B(19779)
         '
-        'GridFilterBox
+        'OfficeBox
         '
-        Me.GridFilterBox.Location = New System.Drawing.Point(299, 166)
-        Me.GridFilterBox.Name = "GridFilterBox"
-        Me.GridFilterBox.Size = New System.Drawing.Size(115, 20)
-        Me.GridFilterBox.TabIndex = 39
+        Me.OfficeBox.Location = New System.Drawing.Point(299, 166)
+        Me.OfficeBox.Name = "OfficeBox"
+        Me.OfficeBox.Size = New System.Drawing.Size(115, 20)
+        Me.OfficeBox.TabIndex = 39
         '
-        'CodeBox
+        'SettlementStatusBox
         '
-        Me.CodeBox.Location = New System.Drawing.Point(303, 63)
-        Me.CodeBox.Name = "CodeBox"
-        Me.CodeBox.Size = New System.Drawing.Size(88, 20)
-        Me.CodeBox.TabIndex = 13
+        Me.SettlementStatusBox.Location = New System.Drawing.Point(303, 63)
+        Me.SettlementStatusBox.Name = "SettlementStatusBox"
+        Me.SettlementStatusBox.Size = New System.Drawing.Size(88, 20)
+        Me.SettlementStatusBox.TabIndex = 13
         '
         'EmailLabel
         '
@@ -408,12 +408,12 @@ Partial Public Class frmOblaTia
         Me.EmailLabel.TabIndex = 38
         Me.EmailLabel.Text = StringTable.B(14575)
         '
-        'WebsiteBox
+        'FirmFileBox
         '
-        Me.WebsiteBox.Location = New System.Drawing.Point(102, 166)
-        Me.WebsiteBox.Name = "WebsiteBox"
-        Me.WebsiteBox.Size = New System.Drawing.Size(115, 20)
-        Me.WebsiteBox.TabIndex = 37
+        Me.FirmFileBox.Location = New System.Drawing.Point(102, 166)
+        Me.FirmFileBox.Name = "FirmFileBox"
+        Me.FirmFileBox.Size = New System.Drawing.Size(115, 20)
+        Me.FirmFileBox.TabIndex = 37
         '
         'ContactLabel
         '
@@ -433,19 +433,19 @@ Partial Public Class frmOblaTia
         Me.PhoneLabel.TabIndex = 34
         Me.PhoneLabel.Text = StringTable.B(2119)
         '
-        'AddressBox
+        'CloserBox
         '
-        Me.AddressBox.Location = New System.Drawing.Point(102, 145)
-        Me.AddressBox.Name = "AddressBox"
-        Me.AddressBox.Size = New System.Drawing.Size(115, 20)
-        Me.AddressBox.TabIndex = 33
+        Me.CloserBox.Location = New System.Drawing.Point(102, 145)
+        Me.CloserBox.Name = "CloserBox"
+        Me.CloserBox.Size = New System.Drawing.Size(115, 20)
+        Me.CloserBox.TabIndex = 33
         '
-        'SearchBox
+        'StatusCommentBox
         '
-        Me.SearchBox.Location = New System.Drawing.Point(102, 187)
-        Me.SearchBox.Name = "SearchBox"
-        Me.SearchBox.Size = New System.Drawing.Size(312, 20)
-        Me.SearchBox.TabIndex = 28
+        Me.StatusCommentBox.Location = New System.Drawing.Point(102, 187)
+        Me.StatusCommentBox.Name = "StatusCommentBox"
+        Me.StatusCommentBox.Size = New System.Drawing.Size(312, 20)
+        Me.StatusCommentBox.TabIndex = 28
         '
         'SearchLabel
         '
@@ -483,48 +483,48 @@ Partial Public Class frmOblaTia
         Me.AmountLabel.TabIndex = 29
         Me.AmountLabel.Text = StringTable.B(20031)
         '
-        'FilterBox
+        'LenderBox
         '
-        Me.FilterBox.Location = New System.Drawing.Point(102, 103)
-        Me.FilterBox.Name = "FilterBox"
-        Me.FilterBox.Size = New System.Drawing.Size(194, 20)
-        Me.FilterBox.TabIndex = 25
+        Me.LenderBox.Location = New System.Drawing.Point(102, 103)
+        Me.LenderBox.Name = "LenderBox"
+        Me.LenderBox.Size = New System.Drawing.Size(194, 20)
+        Me.LenderBox.TabIndex = 25
         '
-        'SortBox
+        'LoanOfficerBox
         '
-        Me.SortBox.Location = New System.Drawing.Point(102, 124)
-        Me.SortBox.Name = "SortBox"
-        Me.SortBox.Size = New System.Drawing.Size(115, 20)
-        Me.SortBox.TabIndex = 27
+        Me.LoanOfficerBox.Location = New System.Drawing.Point(102, 124)
+        Me.LoanOfficerBox.Name = "LoanOfficerBox"
+        Me.LoanOfficerBox.Size = New System.Drawing.Size(115, 20)
+        Me.LoanOfficerBox.TabIndex = 27
         '
-        'DetailBox
+        'LoanProcessorBox
         '
-        Me.DetailBox.Location = New System.Drawing.Point(299, 124)
-        Me.DetailBox.Name = "DetailBox"
-        Me.DetailBox.Size = New System.Drawing.Size(115, 20)
-        Me.DetailBox.TabIndex = 26
+        Me.LoanProcessorBox.Location = New System.Drawing.Point(299, 124)
+        Me.LoanProcessorBox.Name = "LoanProcessorBox"
+        Me.LoanProcessorBox.Size = New System.Drawing.Size(115, 20)
+        Me.LoanProcessorBox.TabIndex = 26
         '
-        'EventTab
+        'TrackingInfoTab
         '
-        Me.EventTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.EventTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.EventTab.Controls.Add(Me.EventGrid)
-        Me.EventTab.Controls.Add(Me.NotesLabel)
-        Me.EventTab.Controls.Add(Me.OwnerLabel)
-        Me.EventTab.Controls.Add(Me.ColorLabel)
-        Me.EventTab.Controls.Add(Me.StartLabel)
-        Me.EventTab.Controls.Add(Me.EndLabel)
-        Me.EventTab.Controls.Add(Me.StartTimeBox)
-        Me.EventTab.Controls.Add(Me.NoteBox)
-        Me.EventTab.Controls.Add(Me.TitleBox)
-        Me.EventTab.Controls.Add(Me.EndTimeBox)
-        Me.EventTab.Controls.Add(Me.LocationBox)
-        Me.EventTab.Location = New System.Drawing.Point(4, 22)
-        Me.EventTab.Name = "EventTab"
-        Me.EventTab.Padding = New System.Windows.Forms.Padding(3)
-        Me.EventTab.Size = New System.Drawing.Size(425, 214)
-        Me.EventTab.TabIndex = 1
-        Me.EventTab.Text = StringTable.B(20140)
+        Me.TrackingInfoTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.TrackingInfoTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.TrackingInfoTab.Controls.Add(Me.EventGrid)
+        Me.TrackingInfoTab.Controls.Add(Me.NotesLabel)
+        Me.TrackingInfoTab.Controls.Add(Me.OwnerLabel)
+        Me.TrackingInfoTab.Controls.Add(Me.ColorLabel)
+        Me.TrackingInfoTab.Controls.Add(Me.StartLabel)
+        Me.TrackingInfoTab.Controls.Add(Me.EndLabel)
+        Me.TrackingInfoTab.Controls.Add(Me.ProductCodeBox)
+        Me.TrackingInfoTab.Controls.Add(Me.ExaminerBox)
+        Me.TrackingInfoTab.Controls.Add(Me.WhoHasBox)
+        Me.TrackingInfoTab.Controls.Add(Me.PurchaseRefiBox)
+        Me.TrackingInfoTab.Controls.Add(Me.MarketSourceBox)
+        Me.TrackingInfoTab.Location = New System.Drawing.Point(4, 22)
+        Me.TrackingInfoTab.Name = "TrackingInfoTab"
+        Me.TrackingInfoTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.TrackingInfoTab.Size = New System.Drawing.Size(425, 214)
+        Me.TrackingInfoTab.TabIndex = 1
+        Me.TrackingInfoTab.Text = StringTable.B(20140)
         '
         'EventGrid
         '
@@ -584,54 +584,54 @@ Partial Public Class frmOblaTia
         Me.EndLabel.TabIndex = 15
         Me.EndLabel.Text = StringTable.B(2102)
         '
-        'FunctionsTab
+        'StatusDisplayTab
         '
-        Me.FunctionsTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.FunctionsTab.Controls.Add(Me.FunctionsWarningLabel)
-        Me.FunctionsTab.Controls.Add(Me.FunctionsResetButton)
-        Me.FunctionsTab.Controls.Add(Me.FunctionsGroup)
-        Me.FunctionsTab.Location = New System.Drawing.Point(4, 22)
-        Me.FunctionsTab.Name = "FunctionsTab"
-        Me.FunctionsTab.Padding = New System.Windows.Forms.Padding(3)
-        Me.FunctionsTab.Size = New System.Drawing.Size(425, 214)
-        Me.FunctionsTab.TabIndex = 4
-        Me.FunctionsTab.Text = StringTable.B(20388)
+        Me.StatusDisplayTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.StatusDisplayTab.Controls.Add(Me.RefreshNeededLabel)
+        Me.StatusDisplayTab.Controls.Add(Me.StatusDisplaySaveButton)
+        Me.StatusDisplayTab.Controls.Add(Me.SettlementStatusGroup)
+        Me.StatusDisplayTab.Location = New System.Drawing.Point(4, 22)
+        Me.StatusDisplayTab.Name = "StatusDisplayTab"
+        Me.StatusDisplayTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.StatusDisplayTab.Size = New System.Drawing.Size(425, 214)
+        Me.StatusDisplayTab.TabIndex = 4
+        Me.StatusDisplayTab.Text = StringTable.B(20388)
         '
-        'FunctionsWarningLabel
+        'RefreshNeededLabel
         '
-        Me.FunctionsWarningLabel.AutoSize = True
-        Me.FunctionsWarningLabel.Font = New System.Drawing.Font("Palatino Linotype", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FunctionsWarningLabel.ForeColor = System.Drawing.Color.Red
-        Me.FunctionsWarningLabel.Location = New System.Drawing.Point(91, 187)
-        Me.FunctionsWarningLabel.Name = "FunctionsWarningLabel"
-        Me.FunctionsWarningLabel.Size = New System.Drawing.Size(192, 17)
-        Me.FunctionsWarningLabel.TabIndex = 5
-        Me.FunctionsWarningLabel.Text = StringTable.B(20523)
-        Me.FunctionsWarningLabel.Visible = False
+        Me.RefreshNeededLabel.AutoSize = True
+        Me.RefreshNeededLabel.Font = New System.Drawing.Font("Palatino Linotype", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RefreshNeededLabel.ForeColor = System.Drawing.Color.Red
+        Me.RefreshNeededLabel.Location = New System.Drawing.Point(91, 187)
+        Me.RefreshNeededLabel.Name = "RefreshNeededLabel"
+        Me.RefreshNeededLabel.Size = New System.Drawing.Size(192, 17)
+        Me.RefreshNeededLabel.TabIndex = 5
+        Me.RefreshNeededLabel.Text = StringTable.B(20523)
+        Me.RefreshNeededLabel.Visible = False
         '
-        'FunctionsResetButton
+        'StatusDisplaySaveButton
         '
-        Me.FunctionsResetButton.Location = New System.Drawing.Point(313, 188)
-        Me.FunctionsResetButton.Name = "FunctionsResetButton"
-        Me.FunctionsResetButton.Size = New System.Drawing.Size(109, 23)
-        Me.FunctionsResetButton.TabIndex = 5
-        Me.FunctionsResetButton.Text = "Reset All"
-        Me.MainToolTip.SetToolTip(Me.FunctionsResetButton, "Reset All")
-        Me.FunctionsResetButton.UseVisualStyleBackColor = True
+        Me.StatusDisplaySaveButton.Location = New System.Drawing.Point(313, 188)
+        Me.StatusDisplaySaveButton.Name = "StatusDisplaySaveButton"
+        Me.StatusDisplaySaveButton.Size = New System.Drawing.Size(109, 23)
+        Me.StatusDisplaySaveButton.TabIndex = 5
+        Me.StatusDisplaySaveButton.Text = "Reset All"
+        Me.MainToolTip.SetToolTip(Me.StatusDisplaySaveButton, "Reset All")
+        Me.StatusDisplaySaveButton.UseVisualStyleBackColor = True
         '
-        'FunctionsGroup
+        'SettlementStatusGroup
         '
-        Me.FunctionsGroup.Controls.Add(Me.FunctionsHintLabel)
-        Me.FunctionsGroup.Controls.Add(Me.SecondaryFunctionsLabel)
-        Me.FunctionsGroup.Controls.Add(Me.PrimaryFunctionsLabel)
-        Me.FunctionsGroup.Controls.Add(Me.PrimaryFunctionsList)
-        Me.FunctionsGroup.Controls.Add(Me.SecondaryFunctionsList)
-        Me.FunctionsGroup.Location = New System.Drawing.Point(6, 6)
-        Me.FunctionsGroup.Name = "FunctionsGroup"
-        Me.FunctionsGroup.Size = New System.Drawing.Size(413, 165)
-        Me.FunctionsGroup.TabIndex = 4
-        Me.FunctionsGroup.TabStop = False
-        Me.FunctionsGroup.Text = StringTable.B(20683)
+        Me.SettlementStatusGroup.Controls.Add(Me.FunctionsHintLabel)
+        Me.SettlementStatusGroup.Controls.Add(Me.SecondaryFunctionsLabel)
+        Me.SettlementStatusGroup.Controls.Add(Me.PrimaryFunctionsLabel)
+        Me.SettlementStatusGroup.Controls.Add(Me.MatchListBox)
+        Me.SettlementStatusGroup.Controls.Add(Me.UnmatchedListBox)
+        Me.SettlementStatusGroup.Location = New System.Drawing.Point(6, 6)
+        Me.SettlementStatusGroup.Name = "SettlementStatusGroup"
+        Me.SettlementStatusGroup.Size = New System.Drawing.Size(413, 165)
+        Me.SettlementStatusGroup.TabIndex = 4
+        Me.SettlementStatusGroup.TabStop = False
+        Me.SettlementStatusGroup.Text = StringTable.B(20683)
         '
         'FunctionsHintLabel
         '
@@ -660,50 +660,50 @@ Partial Public Class frmOblaTia
         Me.PrimaryFunctionsLabel.TabIndex = 2
         Me.PrimaryFunctionsLabel.Text = "Trigonometry Functions"
         '
-        'PrimaryFunctionsList
+        'MatchListBox
         '
-        Me.PrimaryFunctionsList.FormattingEnabled = True
-        Me.PrimaryFunctionsList.Location = New System.Drawing.Point(35, 38)
-        Me.PrimaryFunctionsList.Name = "PrimaryFunctionsList"
-        Me.PrimaryFunctionsList.Size = New System.Drawing.Size(99, 95)
-        Me.PrimaryFunctionsList.TabIndex = 1
-        Me.MainToolTip.SetToolTip(Me.PrimaryFunctionsList, "Double click to insert into the input string")
+        Me.MatchListBox.FormattingEnabled = True
+        Me.MatchListBox.Location = New System.Drawing.Point(35, 38)
+        Me.MatchListBox.Name = "MatchListBox"
+        Me.MatchListBox.Size = New System.Drawing.Size(99, 95)
+        Me.MatchListBox.TabIndex = 1
+        Me.MainToolTip.SetToolTip(Me.MatchListBox, "Double click to insert into the input string")
         '
-        'SecondaryFunctionsList
+        'UnmatchedListBox
         '
-        Me.SecondaryFunctionsList.FormattingEnabled = True
-        Me.SecondaryFunctionsList.Location = New System.Drawing.Point(161, 38)
-        Me.SecondaryFunctionsList.Name = "SecondaryFunctionsList"
-        Me.SecondaryFunctionsList.Size = New System.Drawing.Size(99, 95)
-        Me.SecondaryFunctionsList.TabIndex = 0
-        Me.MainToolTip.SetToolTip(Me.SecondaryFunctionsList, "Double click to insert into the input string")
+        Me.UnmatchedListBox.FormattingEnabled = True
+        Me.UnmatchedListBox.Location = New System.Drawing.Point(161, 38)
+        Me.UnmatchedListBox.Name = "UnmatchedListBox"
+        Me.UnmatchedListBox.Size = New System.Drawing.Size(99, 95)
+        Me.UnmatchedListBox.TabIndex = 0
+        Me.MainToolTip.SetToolTip(Me.UnmatchedListBox, "Double click to insert into the input string")
         '
-        'ReportTab
+        'DisplaySetupTab
         '
-        Me.ReportTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.ReportTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.ReportTab.Controls.Add(Me.UpperIncrementsLabel)
-        Me.ReportTab.Controls.Add(Me.UpperIncrementsUpDown)
-        Me.ReportTab.Controls.Add(Me.RightIncrementsLabel)
-        Me.ReportTab.Controls.Add(Me.LowerIncrementsLabel)
-        Me.ReportTab.Controls.Add(Me.LowerIncrementsUpDown)
-        Me.ReportTab.Controls.Add(Me.GraphWarningLabel)
-        Me.ReportTab.Controls.Add(Me.InputFunctionsGroup)
-        Me.ReportTab.Controls.Add(Me.CancelButton)
-        Me.ReportTab.Controls.Add(Me.FooterLabel)
-        Me.ReportTab.Controls.Add(Me.ApplyButton)
-        Me.ReportTab.Controls.Add(Me.InfoLabel2)
-        Me.ReportTab.Controls.Add(Me.OkButton)
-        Me.ReportTab.Controls.Add(Me.ViewCombo)
-        Me.ReportTab.Controls.Add(Me.CategoryCombo)
-        Me.ReportTab.Controls.Add(Me.ListCaption)
-        Me.ReportTab.Controls.Add(Me.ListLabel)
-        Me.ReportTab.Location = New System.Drawing.Point(4, 22)
-        Me.ReportTab.Name = "ReportTab"
-        Me.ReportTab.Padding = New System.Windows.Forms.Padding(3)
-        Me.ReportTab.Size = New System.Drawing.Size(425, 214)
-        Me.ReportTab.TabIndex = 2
-        Me.ReportTab.Text = "Graph Calc"
+        Me.DisplaySetupTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.DisplaySetupTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DisplaySetupTab.Controls.Add(Me.UpperIncrementsLabel)
+        Me.DisplaySetupTab.Controls.Add(Me.RefreshRateUpDown)
+        Me.DisplaySetupTab.Controls.Add(Me.RefreshRateWarningLabel)
+        Me.DisplaySetupTab.Controls.Add(Me.LowerIncrementsLabel)
+        Me.DisplaySetupTab.Controls.Add(Me.SpeedWheelUpDown)
+        Me.DisplaySetupTab.Controls.Add(Me.SavedNoticeLabel)
+        Me.DisplaySetupTab.Controls.Add(Me.WorkWeekGroup)
+        Me.DisplaySetupTab.Controls.Add(Me.DecreaseOffsetButton)
+        Me.DisplaySetupTab.Controls.Add(Me.RestartLabel)
+        Me.DisplaySetupTab.Controls.Add(Me.IncreaseOffsetButton)
+        Me.DisplaySetupTab.Controls.Add(Me.InfoLabel2)
+        Me.DisplaySetupTab.Controls.Add(Me.SaveSettingsButton)
+        Me.DisplaySetupTab.Controls.Add(Me.CalendarScaleCombo)
+        Me.DisplaySetupTab.Controls.Add(Me.SelectionModeCombo)
+        Me.DisplaySetupTab.Controls.Add(Me.ListCaption)
+        Me.DisplaySetupTab.Controls.Add(Me.ListLabel)
+        Me.DisplaySetupTab.Location = New System.Drawing.Point(4, 22)
+        Me.DisplaySetupTab.Name = "DisplaySetupTab"
+        Me.DisplaySetupTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.DisplaySetupTab.Size = New System.Drawing.Size(425, 214)
+        Me.DisplaySetupTab.TabIndex = 2
+        Me.DisplaySetupTab.Text = "Graph Calc"
         '
         'UpperIncrementsLabel
         '
@@ -714,26 +714,26 @@ Partial Public Class frmOblaTia
         Me.UpperIncrementsLabel.TabIndex = 106
         Me.UpperIncrementsLabel.Text = "Increments (Upper)"
         '
-        'UpperIncrementsUpDown
+        'RefreshRateUpDown
         '
-        Me.UpperIncrementsUpDown.Increment = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.UpperIncrementsUpDown.Location = New System.Drawing.Point(358, 133)
-        Me.UpperIncrementsUpDown.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.UpperIncrementsUpDown.Name = "UpperIncrementsUpDown"
-        Me.UpperIncrementsUpDown.Size = New System.Drawing.Size(56, 20)
-        Me.UpperIncrementsUpDown.TabIndex = 105
-        Me.MainToolTip.SetToolTip(Me.UpperIncrementsUpDown, "Incresments signifes the no o f times that a letter repeats")
-        Me.UpperIncrementsUpDown.Value = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.RefreshRateUpDown.Increment = New Decimal(New Integer() {5, 0, 0, 0})
+        Me.RefreshRateUpDown.Location = New System.Drawing.Point(358, 133)
+        Me.RefreshRateUpDown.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
+        Me.RefreshRateUpDown.Name = "RefreshRateUpDown"
+        Me.RefreshRateUpDown.Size = New System.Drawing.Size(56, 20)
+        Me.RefreshRateUpDown.TabIndex = 105
+        Me.MainToolTip.SetToolTip(Me.RefreshRateUpDown, "Incresments signifes the no o f times that a letter repeats")
+        Me.RefreshRateUpDown.Value = New Decimal(New Integer() {10, 0, 0, 0})
         '
-        'RightIncrementsLabel
+        'RefreshRateWarningLabel
         '
-        Me.RightIncrementsLabel.AutoSize = True
-        Me.RightIncrementsLabel.Location = New System.Drawing.Point(322, 117)
-        Me.RightIncrementsLabel.Name = "RightIncrementsLabel"
-        Me.RightIncrementsLabel.Size = New System.Drawing.Size(92, 13)
-        Me.RightIncrementsLabel.TabIndex = 104
-        Me.RightIncrementsLabel.Text = "Increments (Right)"
-        Me.RightIncrementsLabel.Visible = False
+        Me.RefreshRateWarningLabel.AutoSize = True
+        Me.RefreshRateWarningLabel.Location = New System.Drawing.Point(322, 117)
+        Me.RefreshRateWarningLabel.Name = "RefreshRateWarningLabel"
+        Me.RefreshRateWarningLabel.Size = New System.Drawing.Size(92, 13)
+        Me.RefreshRateWarningLabel.TabIndex = 104
+        Me.RefreshRateWarningLabel.Text = "Increments (Right)"
+        Me.RefreshRateWarningLabel.Visible = False
         '
         'LowerIncrementsLabel
         '
@@ -744,75 +744,75 @@ Partial Public Class frmOblaTia
         Me.LowerIncrementsLabel.TabIndex = 103
         Me.LowerIncrementsLabel.Text = "Increments (Lower)"
         '
-        'LowerIncrementsUpDown
+        'SpeedWheelUpDown
         '
-        Me.LowerIncrementsUpDown.Increment = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.LowerIncrementsUpDown.Location = New System.Drawing.Point(358, 94)
-        Me.LowerIncrementsUpDown.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.LowerIncrementsUpDown.Name = "LowerIncrementsUpDown"
-        Me.LowerIncrementsUpDown.Size = New System.Drawing.Size(56, 20)
-        Me.LowerIncrementsUpDown.TabIndex = 102
-        Me.MainToolTip.SetToolTip(Me.LowerIncrementsUpDown, "Incresments signifes the no o f times that a letter repeats")
-        Me.LowerIncrementsUpDown.Value = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.SpeedWheelUpDown.Increment = New Decimal(New Integer() {5, 0, 0, 0})
+        Me.SpeedWheelUpDown.Location = New System.Drawing.Point(358, 94)
+        Me.SpeedWheelUpDown.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
+        Me.SpeedWheelUpDown.Name = "SpeedWheelUpDown"
+        Me.SpeedWheelUpDown.Size = New System.Drawing.Size(56, 20)
+        Me.SpeedWheelUpDown.TabIndex = 102
+        Me.MainToolTip.SetToolTip(Me.SpeedWheelUpDown, "Incresments signifes the no o f times that a letter repeats")
+        Me.SpeedWheelUpDown.Value = New Decimal(New Integer() {10, 0, 0, 0})
         '
-        'GraphWarningLabel
+        'SavedNoticeLabel
         '
-        Me.GraphWarningLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GraphWarningLabel.AutoSize = True
-        Me.GraphWarningLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.GraphWarningLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GraphWarningLabel.ForeColor = System.Drawing.Color.Red
-        Me.GraphWarningLabel.Location = New System.Drawing.Point(210, 191)
-        Me.GraphWarningLabel.Name = "GraphWarningLabel"
-        Me.GraphWarningLabel.Size = New System.Drawing.Size(99, 16)
-        Me.GraphWarningLabel.TabIndex = 101
-        Me.GraphWarningLabel.Text = "Please Confirm!!!"
-        Me.GraphWarningLabel.Visible = False
+        Me.SavedNoticeLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.SavedNoticeLabel.AutoSize = True
+        Me.SavedNoticeLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.SavedNoticeLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SavedNoticeLabel.ForeColor = System.Drawing.Color.Red
+        Me.SavedNoticeLabel.Location = New System.Drawing.Point(210, 191)
+        Me.SavedNoticeLabel.Name = "SavedNoticeLabel"
+        Me.SavedNoticeLabel.Size = New System.Drawing.Size(99, 16)
+        Me.SavedNoticeLabel.TabIndex = 101
+        Me.SavedNoticeLabel.Text = "Please Confirm!!!"
+        Me.SavedNoticeLabel.Visible = False
         '
-        'InputFunctionsGroup
+        'WorkWeekGroup
         '
-        Me.InputFunctionsGroup.Controls.Add(Me.ReminderCombo)
-        Me.InputFunctionsGroup.Controls.Add(Me.PriorityCombo)
-        Me.InputFunctionsGroup.Controls.Add(Me.StatusCombo)
-        Me.InputFunctionsGroup.Controls.Add(Me.TimeLabel)
-        Me.InputFunctionsGroup.Controls.Add(Me.DurationLabel)
-        Me.InputFunctionsGroup.Controls.Add(Me.TitleHintLabel)
-        Me.InputFunctionsGroup.Location = New System.Drawing.Point(10, 6)
-        Me.InputFunctionsGroup.Name = "InputFunctionsGroup"
-        Me.InputFunctionsGroup.Size = New System.Drawing.Size(413, 81)
-        Me.InputFunctionsGroup.TabIndex = 32
-        Me.InputFunctionsGroup.TabStop = False
-        Me.InputFunctionsGroup.Text = "Input Functions"
+        Me.WorkWeekGroup.Controls.Add(Me.FirstDayOfWeekCombo)
+        Me.WorkWeekGroup.Controls.Add(Me.WorkWeekEndCombo)
+        Me.WorkWeekGroup.Controls.Add(Me.WorkWeekStartCombo)
+        Me.WorkWeekGroup.Controls.Add(Me.TimeLabel)
+        Me.WorkWeekGroup.Controls.Add(Me.DurationLabel)
+        Me.WorkWeekGroup.Controls.Add(Me.TitleHintLabel)
+        Me.WorkWeekGroup.Location = New System.Drawing.Point(10, 6)
+        Me.WorkWeekGroup.Name = "WorkWeekGroup"
+        Me.WorkWeekGroup.Size = New System.Drawing.Size(413, 81)
+        Me.WorkWeekGroup.TabIndex = 32
+        Me.WorkWeekGroup.TabStop = False
+        Me.WorkWeekGroup.Text = "Input Functions"
         '
-        'ReminderCombo
+        'FirstDayOfWeekCombo
         '
-        Me.ReminderCombo.FormattingEnabled = True
-        Me.ReminderCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.ReminderCombo.Location = New System.Drawing.Point(108, 16)
-        Me.ReminderCombo.Name = "ReminderCombo"
-        Me.ReminderCombo.Size = New System.Drawing.Size(99, 21)
-        Me.ReminderCombo.TabIndex = 0
-        Me.MainToolTip.SetToolTip(Me.ReminderCombo, "Please select an operator between the relationship of X-Values")
+        Me.FirstDayOfWeekCombo.FormattingEnabled = True
+        Me.FirstDayOfWeekCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.FirstDayOfWeekCombo.Location = New System.Drawing.Point(108, 16)
+        Me.FirstDayOfWeekCombo.Name = "FirstDayOfWeekCombo"
+        Me.FirstDayOfWeekCombo.Size = New System.Drawing.Size(99, 21)
+        Me.FirstDayOfWeekCombo.TabIndex = 0
+        Me.MainToolTip.SetToolTip(Me.FirstDayOfWeekCombo, "Please select an operator between the relationship of X-Values")
         '
-        'PriorityCombo
+        'WorkWeekEndCombo
         '
-        Me.PriorityCombo.FormattingEnabled = True
-        Me.PriorityCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.PriorityCombo.Location = New System.Drawing.Point(306, 39)
-        Me.PriorityCombo.Name = "PriorityCombo"
-        Me.PriorityCombo.Size = New System.Drawing.Size(99, 21)
-        Me.PriorityCombo.TabIndex = 2
-        Me.MainToolTip.SetToolTip(Me.PriorityCombo, "Please select an operator between the relationship of Y-Values")
+        Me.WorkWeekEndCombo.FormattingEnabled = True
+        Me.WorkWeekEndCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.WorkWeekEndCombo.Location = New System.Drawing.Point(306, 39)
+        Me.WorkWeekEndCombo.Name = "WorkWeekEndCombo"
+        Me.WorkWeekEndCombo.Size = New System.Drawing.Size(99, 21)
+        Me.WorkWeekEndCombo.TabIndex = 2
+        Me.MainToolTip.SetToolTip(Me.WorkWeekEndCombo, "Please select an operator between the relationship of Y-Values")
         '
-        'StatusCombo
+        'WorkWeekStartCombo
         '
-        Me.StatusCombo.FormattingEnabled = True
-        Me.StatusCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.StatusCombo.Location = New System.Drawing.Point(305, 16)
-        Me.StatusCombo.Name = "StatusCombo"
-        Me.StatusCombo.Size = New System.Drawing.Size(99, 21)
-        Me.StatusCombo.TabIndex = 1
-        Me.MainToolTip.SetToolTip(Me.StatusCombo, "Please select an operator between the relationship of Y-Values")
+        Me.WorkWeekStartCombo.FormattingEnabled = True
+        Me.WorkWeekStartCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.WorkWeekStartCombo.Location = New System.Drawing.Point(305, 16)
+        Me.WorkWeekStartCombo.Name = "WorkWeekStartCombo"
+        Me.WorkWeekStartCombo.Size = New System.Drawing.Size(99, 21)
+        Me.WorkWeekStartCombo.TabIndex = 1
+        Me.MainToolTip.SetToolTip(Me.WorkWeekStartCombo, "Please select an operator between the relationship of Y-Values")
         '
         'TimeLabel
         '
@@ -841,37 +841,37 @@ Partial Public Class frmOblaTia
         Me.TitleHintLabel.TabIndex = 7
         Me.TitleHintLabel.Text = "X-Axis Function 1:"
         '
-        'CancelButton
+        'DecreaseOffsetButton
         '
-        Me.CancelButton.Location = New System.Drawing.Point(155, 186)
-        Me.CancelButton.Name = "CancelButton"
-        Me.CancelButton.Size = New System.Drawing.Size(49, 23)
-        Me.CancelButton.TabIndex = 3
-        Me.CancelButton.Text = "Y(X)"
-        Me.MainToolTip.SetToolTip(Me.CancelButton, "Please click to plot the graph")
-        Me.CancelButton.UseVisualStyleBackColor = True
+        Me.DecreaseOffsetButton.Location = New System.Drawing.Point(155, 186)
+        Me.DecreaseOffsetButton.Name = "DecreaseOffsetButton"
+        Me.DecreaseOffsetButton.Size = New System.Drawing.Size(49, 23)
+        Me.DecreaseOffsetButton.TabIndex = 3
+        Me.DecreaseOffsetButton.Text = "Y(X)"
+        Me.MainToolTip.SetToolTip(Me.DecreaseOffsetButton, "Please click to plot the graph")
+        Me.DecreaseOffsetButton.UseVisualStyleBackColor = True
         '
-        'FooterLabel
+        'RestartLabel
         '
-        Me.FooterLabel.AutoSize = True
-        Me.FooterLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FooterLabel.ForeColor = System.Drawing.Color.DarkRed
-        Me.FooterLabel.Location = New System.Drawing.Point(218, 167)
-        Me.FooterLabel.Name = "FooterLabel"
-        Me.FooterLabel.Size = New System.Drawing.Size(202, 16)
-        Me.FooterLabel.TabIndex = 28
-        Me.FooterLabel.Text = "Please wait, the graph is being plotted...."
-        Me.FooterLabel.Visible = False
+        Me.RestartLabel.AutoSize = True
+        Me.RestartLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RestartLabel.ForeColor = System.Drawing.Color.DarkRed
+        Me.RestartLabel.Location = New System.Drawing.Point(218, 167)
+        Me.RestartLabel.Name = "RestartLabel"
+        Me.RestartLabel.Size = New System.Drawing.Size(202, 16)
+        Me.RestartLabel.TabIndex = 28
+        Me.RestartLabel.Text = "Please wait, the graph is being plotted...."
+        Me.RestartLabel.Visible = False
         '
-        'ApplyButton
+        'IncreaseOffsetButton
         '
-        Me.ApplyButton.Location = New System.Drawing.Point(105, 186)
-        Me.ApplyButton.Name = "ApplyButton"
-        Me.ApplyButton.Size = New System.Drawing.Size(44, 23)
-        Me.ApplyButton.TabIndex = 2
-        Me.ApplyButton.Text = "X(Y)"
-        Me.MainToolTip.SetToolTip(Me.ApplyButton, "Please click to plot the graph")
-        Me.ApplyButton.UseVisualStyleBackColor = True
+        Me.IncreaseOffsetButton.Location = New System.Drawing.Point(105, 186)
+        Me.IncreaseOffsetButton.Name = "IncreaseOffsetButton"
+        Me.IncreaseOffsetButton.Size = New System.Drawing.Size(44, 23)
+        Me.IncreaseOffsetButton.TabIndex = 2
+        Me.IncreaseOffsetButton.Text = "X(Y)"
+        Me.MainToolTip.SetToolTip(Me.IncreaseOffsetButton, "Please click to plot the graph")
+        Me.IncreaseOffsetButton.UseVisualStyleBackColor = True
         '
         'InfoLabel2
         '
@@ -882,33 +882,33 @@ Partial Public Class frmOblaTia
         Me.InfoLabel2.TabIndex = 29
         Me.InfoLabel2.Text = "Select Graph"
         '
-        'OkButton
+        'SaveSettingsButton
         '
-        Me.OkButton.Location = New System.Drawing.Point(311, 186)
-        Me.OkButton.Name = "OkButton"
-        Me.OkButton.Size = New System.Drawing.Size(109, 23)
-        Me.OkButton.TabIndex = 4
-        Me.OkButton.Text = "Reset All"
-        Me.MainToolTip.SetToolTip(Me.OkButton, "Reset All")
-        Me.OkButton.UseVisualStyleBackColor = True
+        Me.SaveSettingsButton.Location = New System.Drawing.Point(311, 186)
+        Me.SaveSettingsButton.Name = "SaveSettingsButton"
+        Me.SaveSettingsButton.Size = New System.Drawing.Size(109, 23)
+        Me.SaveSettingsButton.TabIndex = 4
+        Me.SaveSettingsButton.Text = "Reset All"
+        Me.MainToolTip.SetToolTip(Me.SaveSettingsButton, "Reset All")
+        Me.SaveSettingsButton.UseVisualStyleBackColor = True
         '
-        'ViewCombo
+        'CalendarScaleCombo
         '
-        Me.ViewCombo.FormattingEnabled = True
-        Me.ViewCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.ViewCombo.Location = New System.Drawing.Point(118, 93)
-        Me.ViewCombo.Name = "ViewCombo"
-        Me.ViewCombo.Size = New System.Drawing.Size(99, 21)
-        Me.ViewCombo.TabIndex = 0
+        Me.CalendarScaleCombo.FormattingEnabled = True
+        Me.CalendarScaleCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.CalendarScaleCombo.Location = New System.Drawing.Point(118, 93)
+        Me.CalendarScaleCombo.Name = "CalendarScaleCombo"
+        Me.CalendarScaleCombo.Size = New System.Drawing.Size(99, 21)
+        Me.CalendarScaleCombo.TabIndex = 0
         '
-        'CategoryCombo
+        'SelectionModeCombo
         '
-        Me.CategoryCombo.FormattingEnabled = True
-        Me.CategoryCombo.Location = New System.Drawing.Point(118, 118)
-        Me.CategoryCombo.Name = "CategoryCombo"
-        Me.CategoryCombo.Size = New System.Drawing.Size(99, 21)
-        Me.CategoryCombo.TabIndex = 1
-        Me.MainToolTip.SetToolTip(Me.CategoryCombo, "Please select an operator between the relationship of X-Values")
+        Me.SelectionModeCombo.FormattingEnabled = True
+        Me.SelectionModeCombo.Location = New System.Drawing.Point(118, 118)
+        Me.SelectionModeCombo.Name = "SelectionModeCombo"
+        Me.SelectionModeCombo.Size = New System.Drawing.Size(99, 21)
+        Me.SelectionModeCombo.TabIndex = 1
+        Me.MainToolTip.SetToolTip(Me.SelectionModeCombo, "Please select an operator between the relationship of X-Values")
         '
         'ListCaption
         '
@@ -928,68 +928,68 @@ Partial Public Class frmOblaTia
         Me.ListLabel.TabIndex = 1
         Me.ListLabel.Text = "X-Axis Function:"
         '
-        'SetupTab
+        'OptionsTab
         '
-        Me.SetupTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.SetupTab.Controls.Add(Me.SetupWarningLabel)
-        Me.SetupTab.Controls.Add(Me.SetupResetButton)
-        Me.SetupTab.Controls.Add(Me.PasswordGroup)
-        Me.SetupTab.Controls.Add(Me.ValidateGroup)
-        Me.SetupTab.Controls.Add(Me.UserFunctionGroup)
-        Me.SetupTab.Controls.Add(Me.ThemeGroup)
-        Me.SetupTab.Location = New System.Drawing.Point(4, 22)
-        Me.SetupTab.Name = "SetupTab"
-        Me.SetupTab.Padding = New System.Windows.Forms.Padding(3)
-        Me.SetupTab.Size = New System.Drawing.Size(425, 214)
-        Me.SetupTab.TabIndex = 3
-        Me.SetupTab.Text = "Setup"
+        Me.OptionsTab.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.OptionsTab.Controls.Add(Me.RestartNoticeLabel)
+        Me.OptionsTab.Controls.Add(Me.OptionsOkButton)
+        Me.OptionsTab.Controls.Add(Me.SettingsGroup)
+        Me.OptionsTab.Controls.Add(Me.ServerGroup)
+        Me.OptionsTab.Controls.Add(Me.AccountGroup)
+        Me.OptionsTab.Controls.Add(Me.DisplayGroup)
+        Me.OptionsTab.Location = New System.Drawing.Point(4, 22)
+        Me.OptionsTab.Name = "OptionsTab"
+        Me.OptionsTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.OptionsTab.Size = New System.Drawing.Size(425, 214)
+        Me.OptionsTab.TabIndex = 3
+        Me.OptionsTab.Text = "Setup"
         '
-        'SetupWarningLabel
+        'RestartNoticeLabel
         '
-        Me.SetupWarningLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SetupWarningLabel.AutoSize = True
-        Me.SetupWarningLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.SetupWarningLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.SetupWarningLabel.ForeColor = System.Drawing.Color.Red
-        Me.SetupWarningLabel.Location = New System.Drawing.Point(201, 189)
-        Me.SetupWarningLabel.Name = "SetupWarningLabel"
-        Me.SetupWarningLabel.Size = New System.Drawing.Size(99, 16)
-        Me.SetupWarningLabel.TabIndex = 102
-        Me.SetupWarningLabel.Text = "Please Confirm!!!"
-        Me.SetupWarningLabel.Visible = False
+        Me.RestartNoticeLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.RestartNoticeLabel.AutoSize = True
+        Me.RestartNoticeLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.RestartNoticeLabel.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RestartNoticeLabel.ForeColor = System.Drawing.Color.Red
+        Me.RestartNoticeLabel.Location = New System.Drawing.Point(201, 189)
+        Me.RestartNoticeLabel.Name = "RestartNoticeLabel"
+        Me.RestartNoticeLabel.Size = New System.Drawing.Size(99, 16)
+        Me.RestartNoticeLabel.TabIndex = 102
+        Me.RestartNoticeLabel.Text = "Please Confirm!!!"
+        Me.RestartNoticeLabel.Visible = False
         '
-        'SetupResetButton
+        'OptionsOkButton
         '
-        Me.SetupResetButton.Location = New System.Drawing.Point(313, 188)
-        Me.SetupResetButton.Name = "SetupResetButton"
-        Me.SetupResetButton.Size = New System.Drawing.Size(109, 23)
-        Me.SetupResetButton.TabIndex = 0
-        Me.SetupResetButton.Text = "Reset All"
-        Me.MainToolTip.SetToolTip(Me.SetupResetButton, "Reset All")
-        Me.SetupResetButton.UseVisualStyleBackColor = True
+        Me.OptionsOkButton.Location = New System.Drawing.Point(313, 188)
+        Me.OptionsOkButton.Name = "OptionsOkButton"
+        Me.OptionsOkButton.Size = New System.Drawing.Size(109, 23)
+        Me.OptionsOkButton.TabIndex = 0
+        Me.OptionsOkButton.Text = "Reset All"
+        Me.MainToolTip.SetToolTip(Me.OptionsOkButton, "Reset All")
+        Me.OptionsOkButton.UseVisualStyleBackColor = True
         '
-        'PasswordGroup
+        'SettingsGroup
         '
-        Me.PasswordGroup.Controls.Add(Me.PasswordResetButton)
-        Me.PasswordGroup.Controls.Add(Me.SecurityAnswerHintLabel)
-        Me.PasswordGroup.Controls.Add(Me.SecurityQuestionLabel)
-        Me.PasswordGroup.Controls.Add(Me.SmtpSslCheckBox)
-        Me.PasswordGroup.Controls.Add(Me.PasswordSetButton)
-        Me.PasswordGroup.Controls.Add(Me.StatusLabel)
-        Me.PasswordGroup.Controls.Add(Me.InfoLabel)
-        Me.PasswordGroup.Controls.Add(Me.SmtpPasswordBox)
-        Me.PasswordGroup.Controls.Add(Me.DetailsBox)
-        Me.PasswordGroup.Controls.Add(Me.CaptionLabel)
-        Me.PasswordGroup.Controls.Add(Me.HintLabel2)
-        Me.PasswordGroup.Controls.Add(Me.SmtpServerBox)
-        Me.PasswordGroup.Controls.Add(Me.SmtpPortBox)
-        Me.PasswordGroup.Location = New System.Drawing.Point(3, 0)
-        Me.PasswordGroup.Name = "PasswordGroup"
-        Me.PasswordGroup.Size = New System.Drawing.Size(416, 198)
-        Me.PasswordGroup.TabIndex = 4
-        Me.PasswordGroup.TabStop = False
-        Me.PasswordGroup.Text = "Password Setup"
-        Me.PasswordGroup.Visible = False
+        Me.SettingsGroup.Controls.Add(Me.PasswordResetButton)
+        Me.SettingsGroup.Controls.Add(Me.SecurityAnswerHintLabel)
+        Me.SettingsGroup.Controls.Add(Me.SecurityQuestionLabel)
+        Me.SettingsGroup.Controls.Add(Me.SmtpSslCheckBox)
+        Me.SettingsGroup.Controls.Add(Me.HideSettingsButton)
+        Me.SettingsGroup.Controls.Add(Me.StatusLabel)
+        Me.SettingsGroup.Controls.Add(Me.InfoLabel)
+        Me.SettingsGroup.Controls.Add(Me.SmtpPasswordBox)
+        Me.SettingsGroup.Controls.Add(Me.SmtpUserBox)
+        Me.SettingsGroup.Controls.Add(Me.CaptionLabel)
+        Me.SettingsGroup.Controls.Add(Me.HintLabel2)
+        Me.SettingsGroup.Controls.Add(Me.SmtpServerBox)
+        Me.SettingsGroup.Controls.Add(Me.SmtpPortBox)
+        Me.SettingsGroup.Location = New System.Drawing.Point(3, 0)
+        Me.SettingsGroup.Name = "SettingsGroup"
+        Me.SettingsGroup.Size = New System.Drawing.Size(416, 198)
+        Me.SettingsGroup.TabIndex = 4
+        Me.SettingsGroup.TabStop = False
+        Me.SettingsGroup.Text = "Password Setup"
+        Me.SettingsGroup.Visible = False
         '
         'PasswordResetButton
         '
@@ -1029,14 +1029,14 @@ Partial Public Class frmOblaTia
         Me.SmtpSslCheckBox.Text = "Add/Edit"
         Me.SmtpSslCheckBox.UseVisualStyleBackColor = True
         '
-        'PasswordSetButton
+        'HideSettingsButton
         '
-        Me.PasswordSetButton.Location = New System.Drawing.Point(347, 164)
-        Me.PasswordSetButton.Name = "PasswordSetButton"
-        Me.PasswordSetButton.Size = New System.Drawing.Size(58, 23)
-        Me.PasswordSetButton.TabIndex = 4
-        Me.PasswordSetButton.Text = "Set"
-        Me.PasswordSetButton.UseVisualStyleBackColor = True
+        Me.HideSettingsButton.Location = New System.Drawing.Point(347, 164)
+        Me.HideSettingsButton.Name = "HideSettingsButton"
+        Me.HideSettingsButton.Size = New System.Drawing.Size(58, 23)
+        Me.HideSettingsButton.TabIndex = 4
+        Me.HideSettingsButton.Text = "Set"
+        Me.HideSettingsButton.UseVisualStyleBackColor = True
         '
         'StatusLabel
         '
@@ -1064,12 +1064,12 @@ Partial Public Class frmOblaTia
         Me.SmtpPasswordBox.TabIndex = 1
         Me.SmtpPasswordBox.UseSystemPasswordChar = True
         '
-        'DetailsBox
+        'SmtpUserBox
         '
-        Me.DetailsBox.Location = New System.Drawing.Point(128, 55)
-        Me.DetailsBox.Name = "DetailsBox"
-        Me.DetailsBox.Size = New System.Drawing.Size(196, 20)
-        Me.DetailsBox.TabIndex = 0
+        Me.SmtpUserBox.Location = New System.Drawing.Point(128, 55)
+        Me.SmtpUserBox.Name = "SmtpUserBox"
+        Me.SmtpUserBox.Size = New System.Drawing.Size(196, 20)
+        Me.SmtpUserBox.TabIndex = 0
         '
         'CaptionLabel
         '
@@ -1103,38 +1103,38 @@ Partial Public Class frmOblaTia
         Me.SmtpPortBox.Size = New System.Drawing.Size(38, 20)
         Me.SmtpPortBox.TabIndex = 3
         '
-        'ValidateGroup
+        'ServerGroup
         '
-        Me.ValidateGroup.Controls.Add(Me.AnswerTwoButton)
-        Me.ValidateGroup.Controls.Add(Me.AnswerTwoBox)
-        Me.ValidateGroup.Controls.Add(Me.AnswerTwoLabel)
-        Me.ValidateGroup.Controls.Add(Me.AnswerOneBox)
-        Me.ValidateGroup.Controls.Add(Me.AnswerOneLabel)
-        Me.ValidateGroup.Controls.Add(Me.AnswerOneButton)
-        Me.ValidateGroup.Location = New System.Drawing.Point(12, 103)
-        Me.ValidateGroup.Name = "ValidateGroup"
-        Me.ValidateGroup.Size = New System.Drawing.Size(407, 77)
-        Me.ValidateGroup.TabIndex = 2
-        Me.ValidateGroup.TabStop = False
-        Me.ValidateGroup.Text = "Validate"
+        Me.ServerGroup.Controls.Add(Me.ProformPathButton)
+        Me.ServerGroup.Controls.Add(Me.ProformPathBox)
+        Me.ServerGroup.Controls.Add(Me.AnswerTwoLabel)
+        Me.ServerGroup.Controls.Add(Me.FileAttachPathBox)
+        Me.ServerGroup.Controls.Add(Me.AnswerOneLabel)
+        Me.ServerGroup.Controls.Add(Me.FileAttachPathButton)
+        Me.ServerGroup.Location = New System.Drawing.Point(12, 103)
+        Me.ServerGroup.Name = "ServerGroup"
+        Me.ServerGroup.Size = New System.Drawing.Size(407, 77)
+        Me.ServerGroup.TabIndex = 2
+        Me.ServerGroup.TabStop = False
+        Me.ServerGroup.Text = "Validate"
         '
-        'AnswerTwoButton
+        'ProformPathButton
         '
-        Me.AnswerTwoButton.Location = New System.Drawing.Point(366, 43)
-        Me.AnswerTwoButton.Name = "AnswerTwoButton"
-        Me.AnswerTwoButton.Size = New System.Drawing.Size(36, 23)
-        Me.AnswerTwoButton.TabIndex = 1
-        Me.AnswerTwoButton.Text = "..."
-        Me.MainToolTip.SetToolTip(Me.AnswerTwoButton, "Insert the Constant PI = ")
-        Me.AnswerTwoButton.UseVisualStyleBackColor = True
+        Me.ProformPathButton.Location = New System.Drawing.Point(366, 43)
+        Me.ProformPathButton.Name = "ProformPathButton"
+        Me.ProformPathButton.Size = New System.Drawing.Size(36, 23)
+        Me.ProformPathButton.TabIndex = 1
+        Me.ProformPathButton.Text = "..."
+        Me.MainToolTip.SetToolTip(Me.ProformPathButton, "Insert the Constant PI = ")
+        Me.ProformPathButton.UseVisualStyleBackColor = True
         '
-        'AnswerTwoBox
+        'ProformPathBox
         '
-        Me.AnswerTwoBox.Location = New System.Drawing.Point(109, 43)
-        Me.AnswerTwoBox.Name = "AnswerTwoBox"
-        Me.AnswerTwoBox.Size = New System.Drawing.Size(256, 20)
-        Me.AnswerTwoBox.TabIndex = 2
-        Me.MainToolTip.SetToolTip(Me.AnswerTwoBox, "Enter the answer here")
+        Me.ProformPathBox.Location = New System.Drawing.Point(109, 43)
+        Me.ProformPathBox.Name = "ProformPathBox"
+        Me.ProformPathBox.Size = New System.Drawing.Size(256, 20)
+        Me.ProformPathBox.TabIndex = 2
+        Me.MainToolTip.SetToolTip(Me.ProformPathBox, "Enter the answer here")
         '
         'AnswerTwoLabel
         '
@@ -1145,13 +1145,13 @@ Partial Public Class frmOblaTia
         Me.AnswerTwoLabel.TabIndex = 52
         Me.AnswerTwoLabel.Text = "Security Answer 2:"
         '
-        'AnswerOneBox
+        'FileAttachPathBox
         '
-        Me.AnswerOneBox.Location = New System.Drawing.Point(153, 19)
-        Me.AnswerOneBox.Name = "AnswerOneBox"
-        Me.AnswerOneBox.Size = New System.Drawing.Size(212, 20)
-        Me.AnswerOneBox.TabIndex = 0
-        Me.MainToolTip.SetToolTip(Me.AnswerOneBox, "Enter the answer here")
+        Me.FileAttachPathBox.Location = New System.Drawing.Point(153, 19)
+        Me.FileAttachPathBox.Name = "FileAttachPathBox"
+        Me.FileAttachPathBox.Size = New System.Drawing.Size(212, 20)
+        Me.FileAttachPathBox.TabIndex = 0
+        Me.MainToolTip.SetToolTip(Me.FileAttachPathBox, "Enter the answer here")
         '
         'AnswerOneLabel
         '
@@ -1162,38 +1162,38 @@ Partial Public Class frmOblaTia
         Me.AnswerOneLabel.TabIndex = 48
         Me.AnswerOneLabel.Text = "Enter your Security answer 1:"
         '
-        'AnswerOneButton
+        'FileAttachPathButton
         '
-        Me.AnswerOneButton.Location = New System.Drawing.Point(366, 17)
-        Me.AnswerOneButton.Name = "AnswerOneButton"
-        Me.AnswerOneButton.Size = New System.Drawing.Size(36, 23)
-        Me.AnswerOneButton.TabIndex = 0
-        Me.AnswerOneButton.Text = "..."
-        Me.MainToolTip.SetToolTip(Me.AnswerOneButton, "Insert the constant e =")
-        Me.AnswerOneButton.UseVisualStyleBackColor = True
+        Me.FileAttachPathButton.Location = New System.Drawing.Point(366, 17)
+        Me.FileAttachPathButton.Name = "FileAttachPathButton"
+        Me.FileAttachPathButton.Size = New System.Drawing.Size(36, 23)
+        Me.FileAttachPathButton.TabIndex = 0
+        Me.FileAttachPathButton.Text = "..."
+        Me.MainToolTip.SetToolTip(Me.FileAttachPathButton, "Insert the constant e =")
+        Me.FileAttachPathButton.UseVisualStyleBackColor = True
         '
-        'UserFunctionGroup
+        'AccountGroup
         '
-        Me.UserFunctionGroup.Controls.Add(Me.InsertFunctionButton)
-        Me.UserFunctionGroup.Controls.Add(Me.FunctionDefinitionLabel)
-        Me.UserFunctionGroup.Controls.Add(Me.FunctionNameLabel)
-        Me.UserFunctionGroup.Controls.Add(Me.FunctionDefinitionBox)
-        Me.UserFunctionGroup.Controls.Add(Me.FunctionNameBox)
-        Me.UserFunctionGroup.Location = New System.Drawing.Point(216, 6)
-        Me.UserFunctionGroup.Name = "UserFunctionGroup"
-        Me.UserFunctionGroup.Size = New System.Drawing.Size(206, 91)
-        Me.UserFunctionGroup.TabIndex = 1
-        Me.UserFunctionGroup.TabStop = False
-        Me.UserFunctionGroup.Text = "Create your own functions"
+        Me.AccountGroup.Controls.Add(Me.ShowSettingsButton)
+        Me.AccountGroup.Controls.Add(Me.FunctionDefinitionLabel)
+        Me.AccountGroup.Controls.Add(Me.FunctionNameLabel)
+        Me.AccountGroup.Controls.Add(Me.SmtpFromAddressBox)
+        Me.AccountGroup.Controls.Add(Me.SmtpFromNameBox)
+        Me.AccountGroup.Location = New System.Drawing.Point(216, 6)
+        Me.AccountGroup.Name = "AccountGroup"
+        Me.AccountGroup.Size = New System.Drawing.Size(206, 91)
+        Me.AccountGroup.TabIndex = 1
+        Me.AccountGroup.TabStop = False
+        Me.AccountGroup.Text = "Create your own functions"
         '
-        'InsertFunctionButton
+        'ShowSettingsButton
         '
-        Me.InsertFunctionButton.Location = New System.Drawing.Point(69, 68)
-        Me.InsertFunctionButton.Name = "InsertFunctionButton"
-        Me.InsertFunctionButton.Size = New System.Drawing.Size(129, 23)
-        Me.InsertFunctionButton.TabIndex = 2
-        Me.InsertFunctionButton.Text = "Insert my function"
-        Me.InsertFunctionButton.UseVisualStyleBackColor = True
+        Me.ShowSettingsButton.Location = New System.Drawing.Point(69, 68)
+        Me.ShowSettingsButton.Name = "ShowSettingsButton"
+        Me.ShowSettingsButton.Size = New System.Drawing.Size(129, 23)
+        Me.ShowSettingsButton.TabIndex = 2
+        Me.ShowSettingsButton.Text = "Insert my function"
+        Me.ShowSettingsButton.UseVisualStyleBackColor = True
         '
         'FunctionDefinitionLabel
         '
@@ -1213,46 +1213,46 @@ Partial Public Class frmOblaTia
         Me.FunctionNameLabel.TabIndex = 46
         Me.FunctionNameLabel.Text = "Name"
         '
-        'FunctionDefinitionBox
+        'SmtpFromAddressBox
         '
-        Me.FunctionDefinitionBox.Location = New System.Drawing.Point(69, 42)
-        Me.FunctionDefinitionBox.Name = "FunctionDefinitionBox"
-        Me.FunctionDefinitionBox.Size = New System.Drawing.Size(131, 20)
-        Me.FunctionDefinitionBox.TabIndex = 1
-        Me.MainToolTip.SetToolTip(Me.FunctionDefinitionBox, "Enter your user defined function here")
+        Me.SmtpFromAddressBox.Location = New System.Drawing.Point(69, 42)
+        Me.SmtpFromAddressBox.Name = "SmtpFromAddressBox"
+        Me.SmtpFromAddressBox.Size = New System.Drawing.Size(131, 20)
+        Me.SmtpFromAddressBox.TabIndex = 1
+        Me.MainToolTip.SetToolTip(Me.SmtpFromAddressBox, "Enter your user defined function here")
         '
-        'FunctionNameBox
+        'SmtpFromNameBox
         '
-        Me.FunctionNameBox.Location = New System.Drawing.Point(69, 18)
-        Me.FunctionNameBox.Name = "FunctionNameBox"
-        Me.FunctionNameBox.Size = New System.Drawing.Size(131, 20)
-        Me.FunctionNameBox.TabIndex = 0
-        Me.MainToolTip.SetToolTip(Me.FunctionNameBox, "Provide the name of the user defined function")
+        Me.SmtpFromNameBox.Location = New System.Drawing.Point(69, 18)
+        Me.SmtpFromNameBox.Name = "SmtpFromNameBox"
+        Me.SmtpFromNameBox.Size = New System.Drawing.Size(131, 20)
+        Me.SmtpFromNameBox.TabIndex = 0
+        Me.MainToolTip.SetToolTip(Me.SmtpFromNameBox, "Provide the name of the user defined function")
         '
-        'ThemeGroup
+        'DisplayGroup
         '
-        Me.ThemeGroup.Controls.Add(Me.DialogCombo)
-        Me.ThemeGroup.Controls.Add(Me.DialogLabel)
-        Me.ThemeGroup.Controls.Add(Me.OutputFontCombo)
-        Me.ThemeGroup.Controls.Add(Me.OutputTextLabel)
-        Me.ThemeGroup.Controls.Add(Me.ThemeLabel)
-        Me.ThemeGroup.Controls.Add(Me.ThemeCombo)
-        Me.ThemeGroup.Location = New System.Drawing.Point(12, 6)
-        Me.ThemeGroup.Name = "ThemeGroup"
-        Me.ThemeGroup.Size = New System.Drawing.Size(203, 91)
-        Me.ThemeGroup.TabIndex = 0
-        Me.ThemeGroup.TabStop = False
-        Me.ThemeGroup.Text = "Theme Select"
+        Me.DisplayGroup.Controls.Add(Me.NewItemColorCombo)
+        Me.DisplayGroup.Controls.Add(Me.DialogLabel)
+        Me.DisplayGroup.Controls.Add(Me.AppointmentTemplateCombo)
+        Me.DisplayGroup.Controls.Add(Me.OutputTextLabel)
+        Me.DisplayGroup.Controls.Add(Me.ThemeLabel)
+        Me.DisplayGroup.Controls.Add(Me.EmailTemplateCombo)
+        Me.DisplayGroup.Location = New System.Drawing.Point(12, 6)
+        Me.DisplayGroup.Name = "DisplayGroup"
+        Me.DisplayGroup.Size = New System.Drawing.Size(203, 91)
+        Me.DisplayGroup.TabIndex = 0
+        Me.DisplayGroup.TabStop = False
+        Me.DisplayGroup.Text = "Theme Select"
         '
-        'DialogCombo
+        'NewItemColorCombo
         '
-        Me.DialogCombo.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
-        Me.DialogCombo.FormattingEnabled = True
-        Me.DialogCombo.Location = New System.Drawing.Point(60, 67)
-        Me.DialogCombo.Name = "DialogCombo"
-        Me.DialogCombo.Size = New System.Drawing.Size(136, 21)
-        Me.DialogCombo.TabIndex = 2
-        Me.MainToolTip.SetToolTip(Me.DialogCombo, "Please change the Common dialog sheet to customize your experence")
+        Me.NewItemColorCombo.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.NewItemColorCombo.FormattingEnabled = True
+        Me.NewItemColorCombo.Location = New System.Drawing.Point(60, 67)
+        Me.NewItemColorCombo.Name = "NewItemColorCombo"
+        Me.NewItemColorCombo.Size = New System.Drawing.Size(136, 21)
+        Me.NewItemColorCombo.TabIndex = 2
+        Me.MainToolTip.SetToolTip(Me.NewItemColorCombo, "Please change the Common dialog sheet to customize your experence")
         '
         'DialogLabel
         '
@@ -1263,15 +1263,15 @@ Partial Public Class frmOblaTia
         Me.DialogLabel.TabIndex = 46
         Me.DialogLabel.Text = "Dialog"
         '
-        'OutputFontCombo
+        'AppointmentTemplateCombo
         '
-        Me.OutputFontCombo.FormattingEnabled = True
-        Me.OutputFontCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.OutputFontCombo.Location = New System.Drawing.Point(74, 43)
-        Me.OutputFontCombo.Name = "OutputFontCombo"
-        Me.OutputFontCombo.Size = New System.Drawing.Size(122, 21)
-        Me.OutputFontCombo.TabIndex = 1
-        Me.MainToolTip.SetToolTip(Me.OutputFontCombo, "Please select a font to display the " & _
+        Me.AppointmentTemplateCombo.FormattingEnabled = True
+        Me.AppointmentTemplateCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.AppointmentTemplateCombo.Location = New System.Drawing.Point(74, 43)
+        Me.AppointmentTemplateCombo.Name = "AppointmentTemplateCombo"
+        Me.AppointmentTemplateCombo.Size = New System.Drawing.Size(122, 21)
+        Me.AppointmentTemplateCombo.TabIndex = 1
+        Me.MainToolTip.SetToolTip(Me.AppointmentTemplateCombo, "Please select a font to display the " & _
                 "Results in the output window")
         '
         'OutputTextLabel
@@ -1292,29 +1292,29 @@ Partial Public Class frmOblaTia
         Me.ThemeLabel.TabIndex = 39
         Me.ThemeLabel.Text = "Theme"
         '
-        'ThemeCombo
+        'EmailTemplateCombo
         '
-        Me.ThemeCombo.FormattingEnabled = True
-        Me.ThemeCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
-        Me.ThemeCombo.Location = New System.Drawing.Point(74, 19)
-        Me.ThemeCombo.Name = "ThemeCombo"
-        Me.ThemeCombo.Size = New System.Drawing.Size(123, 21)
-        Me.ThemeCombo.TabIndex = 0
-        Me.MainToolTip.SetToolTip(Me.ThemeCombo, "Please select a theme style to change the appearance of the window")
+        Me.EmailTemplateCombo.FormattingEnabled = True
+        Me.EmailTemplateCombo.Items.AddRange(New Object() {"<", "<=", ">", ">=", "" & Global.Microsoft.VisualBasic.ChrW(8800)})
+        Me.EmailTemplateCombo.Location = New System.Drawing.Point(74, 19)
+        Me.EmailTemplateCombo.Name = "EmailTemplateCombo"
+        Me.EmailTemplateCombo.Size = New System.Drawing.Size(123, 21)
+        Me.EmailTemplateCombo.TabIndex = 0
+        Me.MainToolTip.SetToolTip(Me.EmailTemplateCombo, "Please select a theme style to change the appearance of the window")
         '
-        'GridSearchBox
+        'HighlightedItemBox
         '
-        Me.GridSearchBox.BackColor = System.Drawing.Color.White
-        Me.GridSearchBox.Cursor = System.Windows.Forms.Cursors.Default
-        Me.GridSearchBox.ForeColor = System.Drawing.Color.Black
-        Me.GridSearchBox.Location = New System.Drawing.Point(3, 149)
-        Me.GridSearchBox.Multiline = True
-        Me.GridSearchBox.Name = "GridSearchBox"
-        Me.GridSearchBox.ReadOnly = True
-        Me.GridSearchBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.GridSearchBox.Size = New System.Drawing.Size(229, 68)
-        Me.GridSearchBox.TabIndex = 28
-        Me.GridSearchBox.TabStop = False
+        Me.HighlightedItemBox.BackColor = System.Drawing.Color.White
+        Me.HighlightedItemBox.Cursor = System.Windows.Forms.Cursors.Default
+        Me.HighlightedItemBox.ForeColor = System.Drawing.Color.Black
+        Me.HighlightedItemBox.Location = New System.Drawing.Point(3, 149)
+        Me.HighlightedItemBox.Multiline = True
+        Me.HighlightedItemBox.Name = "HighlightedItemBox"
+        Me.HighlightedItemBox.ReadOnly = True
+        Me.HighlightedItemBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.HighlightedItemBox.Size = New System.Drawing.Size(229, 68)
+        Me.HighlightedItemBox.TabIndex = 28
+        Me.HighlightedItemBox.TabStop = False
         '
         'GridCaption
         '
@@ -1334,65 +1334,65 @@ Partial Public Class frmOblaTia
         Me.GridFooter.TabIndex = 30
         Me.GridFooter.Text = "From"
         '
-        'GraphMenu
+        'ItemContextMenu
         '
-        Me.GraphMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RenderMenuItem, Me.ParametricMenuItem, Me.AreaUnderCurveMenuItem, Me.ParameterAreaMenuItem, Me.AddToCalendarMenuItem})
-        Me.GraphMenu.Name = "GraphMenu"
-        Me.GraphMenu.Size = New System.Drawing.Size(187, 114)
+        Me.ItemContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditItemMenuItem, Me.SendEmailMenuItem, Me.SendAppointmentMenuItem, Me.OpenFileMenuItem, Me.AboutMenuItem})
+        Me.ItemContextMenu.Name = "ItemContextMenu"
+        Me.ItemContextMenu.Size = New System.Drawing.Size(187, 114)
         '
-        'RenderMenuItem
+        'EditItemMenuItem
         '
-        Me.RenderMenuItem.Name = "RenderMenuItem"
-        Me.RenderMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.RenderMenuItem.Text = "Render current graph"
+        Me.EditItemMenuItem.Name = "EditItemMenuItem"
+        Me.EditItemMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.EditItemMenuItem.Text = "Render current graph"
         '
-        'ParametricMenuItem
+        'SendEmailMenuItem
         '
-        Me.ParametricMenuItem.Name = "ParametricMenuItem"
-        Me.ParametricMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.ParametricMenuItem.Text = "Convert to parametric equation"
+        Me.SendEmailMenuItem.Name = "SendEmailMenuItem"
+        Me.SendEmailMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.SendEmailMenuItem.Text = "Convert to parametric equation"
         '
-        'AreaUnderCurveMenuItem
+        'SendAppointmentMenuItem
         '
-        Me.AreaUnderCurveMenuItem.Name = "AreaUnderCurveMenuItem"
-        Me.AreaUnderCurveMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.AreaUnderCurveMenuItem.Text = "Calculate area under the curve"
+        Me.SendAppointmentMenuItem.Name = "SendAppointmentMenuItem"
+        Me.SendAppointmentMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.SendAppointmentMenuItem.Text = "Calculate area under the curve"
         '
-        'ParameterAreaMenuItem
+        'OpenFileMenuItem
         '
-        Me.ParameterAreaMenuItem.Name = "ParameterAreaMenuItem"
-        Me.ParameterAreaMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.ParameterAreaMenuItem.Text = "Calculate area of parameter"
+        Me.OpenFileMenuItem.Name = "OpenFileMenuItem"
+        Me.OpenFileMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.OpenFileMenuItem.Text = "Calculate area of parameter"
         '
-        'AddToCalendarMenuItem
+        'AboutMenuItem
         '
-        Me.AddToCalendarMenuItem.Name = "AddToCalendarMenuItem"
-        Me.AddToCalendarMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.AddToCalendarMenuItem.Text = "Add this function to Calendar book"
+        Me.AboutMenuItem.Name = "AboutMenuItem"
+        Me.AboutMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.AboutMenuItem.Text = "Add this function to Calendar book"
         '
-        'ParametersButton
+        'PrintReportButton
         '
-        Me.ParametersButton.BackColor = System.Drawing.SystemColors.Control
-        Me.ParametersButton.Location = New System.Drawing.Point(-1, 241)
-        Me.ParametersButton.Name = "ParametersButton"
-        Me.ParametersButton.Size = New System.Drawing.Size(60, 21)
-        Me.ParametersButton.TabIndex = 41
-        Me.ParametersButton.Text = "Parameters "
-        Me.ParametersButton.UseVisualStyleBackColor = False
+        Me.PrintReportButton.BackColor = System.Drawing.SystemColors.Control
+        Me.PrintReportButton.Location = New System.Drawing.Point(-1, 241)
+        Me.PrintReportButton.Name = "PrintReportButton"
+        Me.PrintReportButton.Size = New System.Drawing.Size(60, 21)
+        Me.PrintReportButton.TabIndex = 41
+        Me.PrintReportButton.Text = "Parameters "
+        Me.PrintReportButton.UseVisualStyleBackColor = False
         '
-        'FromBox
+        'ItemStartBox
         '
-        Me.FromBox.Location = New System.Drawing.Point(101, 223)
-        Me.FromBox.Name = "FromBox"
-        Me.FromBox.Size = New System.Drawing.Size(52, 20)
-        Me.FromBox.TabIndex = 42
+        Me.ItemStartBox.Location = New System.Drawing.Point(101, 223)
+        Me.ItemStartBox.Name = "ItemStartBox"
+        Me.ItemStartBox.Size = New System.Drawing.Size(52, 20)
+        Me.ItemStartBox.TabIndex = 42
         '
-        'ToBox
+        'ItemEndBox
         '
-        Me.ToBox.Location = New System.Drawing.Point(173, 223)
-        Me.ToBox.Name = "ToBox"
-        Me.ToBox.Size = New System.Drawing.Size(52, 20)
-        Me.ToBox.TabIndex = 43
+        Me.ItemEndBox.Location = New System.Drawing.Point(173, 223)
+        Me.ItemEndBox.Name = "ItemEndBox"
+        Me.ItemEndBox.Size = New System.Drawing.Size(52, 20)
+        Me.ItemEndBox.TabIndex = 43
         '
         'CalendarView
         '
@@ -1430,8 +1430,8 @@ Partial Public Class frmOblaTia
         Me.MainCalendar.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.MainCalendar.ContextMenuStrip = Me.GraphMenu
-        Me.MainCalendar.Controls.Add(Me.RoomLabel)
+        Me.MainCalendar.ContextMenuStrip = Me.ItemContextMenu
+        Me.MainCalendar.Controls.Add(Me.LoadingLabel)
         Me.MainCalendar.Controls.Add(Me.ScrollBar)
         Me.MainCalendar.Font = New System.Drawing.Font("Palatino Linotype", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         CalendarHighlightRange1.DayOfWeek = System.DayOfWeek.Monday
@@ -1458,17 +1458,17 @@ Partial Public Class frmOblaTia
         Me.MainCalendar.TabIndex = 0
         Me.MainCalendar.Text = "MainCalendar"
         '
-        'RoomLabel
+        'LoadingLabel
         '
-        Me.RoomLabel.AutoSize = True
-        Me.RoomLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
-        Me.RoomLabel.Font = New System.Drawing.Font("MV Boli", 14.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
-        Me.RoomLabel.ForeColor = System.Drawing.Color.Blue
-        Me.RoomLabel.Location = New System.Drawing.Point(61, 18)
-        Me.RoomLabel.Name = "RoomLabel"
-        Me.RoomLabel.Size = New System.Drawing.Size(131, 25)
-        Me.RoomLabel.TabIndex = 26
-        Me.RoomLabel.Text = "Graph Viewer"
+        Me.LoadingLabel.AutoSize = True
+        Me.LoadingLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.LoadingLabel.Font = New System.Drawing.Font("MV Boli", 14.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
+        Me.LoadingLabel.ForeColor = System.Drawing.Color.Blue
+        Me.LoadingLabel.Location = New System.Drawing.Point(61, 18)
+        Me.LoadingLabel.Name = "LoadingLabel"
+        Me.LoadingLabel.Size = New System.Drawing.Size(131, 25)
+        Me.LoadingLabel.TabIndex = 26
+        Me.LoadingLabel.Text = "Graph Viewer"
         '
         'ScrollBar
         '
@@ -1481,82 +1481,82 @@ Partial Public Class frmOblaTia
         Me.ScrollBar.Size = New System.Drawing.Size(20, 296)
         Me.ScrollBar.TabIndex = 8
         '
-        'StdPhysButton
+        'RefreshButton
         '
-        Me.StdPhysButton.BackColor = System.Drawing.SystemColors.Control
-        Me.StdPhysButton.Location = New System.Drawing.Point(-1, 219)
-        Me.StdPhysButton.Name = "StdPhysButton"
-        Me.StdPhysButton.Size = New System.Drawing.Size(60, 21)
-        Me.StdPhysButton.TabIndex = 44
-        Me.StdPhysButton.Text = "StdPhys..."
-        Me.StdPhysButton.UseVisualStyleBackColor = False
+        Me.RefreshButton.BackColor = System.Drawing.SystemColors.Control
+        Me.RefreshButton.Location = New System.Drawing.Point(-1, 219)
+        Me.RefreshButton.Name = "RefreshButton"
+        Me.RefreshButton.Size = New System.Drawing.Size(60, 21)
+        Me.RefreshButton.TabIndex = 44
+        Me.RefreshButton.Text = "StdPhys..."
+        Me.RefreshButton.UseVisualStyleBackColor = False
         '
-        'RefreshTimer
+        'NoticeTimer
         '
-        Me.RefreshTimer.Interval = 5000
+        Me.NoticeTimer.Interval = 5000
         '
-        'AutoTimer
+        'RefreshIntervalTimer
         '
-        Me.AutoTimer.Enabled = True
-        Me.AutoTimer.Interval = 1800000
+        Me.RefreshIntervalTimer.Enabled = True
+        Me.RefreshIntervalTimer.Interval = 1800000
         '
-        'PlottingLabel
+        'EvalModeLabel
         '
-        Me.PlottingLabel.AutoSize = True
-        Me.PlottingLabel.BackColor = System.Drawing.Color.Transparent
-        Me.PlottingLabel.Font = New System.Drawing.Font("Palatino Linotype", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PlottingLabel.Location = New System.Drawing.Point(57, 127)
-        Me.PlottingLabel.Name = "PlottingLabel"
-        Me.PlottingLabel.Size = New System.Drawing.Size(125, 18)
-        Me.PlottingLabel.TabIndex = 42
-        Me.PlottingLabel.Text = "A graph is being plotted:"
-        Me.PlottingLabel.Visible = False
+        Me.EvalModeLabel.AutoSize = True
+        Me.EvalModeLabel.BackColor = System.Drawing.Color.Transparent
+        Me.EvalModeLabel.Font = New System.Drawing.Font("Palatino Linotype", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.EvalModeLabel.Location = New System.Drawing.Point(57, 127)
+        Me.EvalModeLabel.Name = "EvalModeLabel"
+        Me.EvalModeLabel.Size = New System.Drawing.Size(125, 18)
+        Me.EvalModeLabel.TabIndex = 42
+        Me.EvalModeLabel.Text = "A graph is being plotted:"
+        Me.EvalModeLabel.Visible = False
         '
         'frmOblaTia
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(247, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(684, 528)
-        Me.Controls.Add(Me.PlottingLabel)
-        Me.Controls.Add(Me.ParametersButton)
-        Me.Controls.Add(Me.StdPhysButton)
+        Me.Controls.Add(Me.EvalModeLabel)
+        Me.Controls.Add(Me.PrintReportButton)
+        Me.Controls.Add(Me.RefreshButton)
         Me.Controls.Add(Me.CalendarView)
-        Me.Controls.Add(Me.ToBox)
+        Me.Controls.Add(Me.ItemEndBox)
         Me.Controls.Add(Me.MainCalendar)
         Me.Controls.Add(Me.GridCaption)
-        Me.Controls.Add(Me.FromBox)
-        Me.Controls.Add(Me.GridSearchBox)
+        Me.Controls.Add(Me.ItemStartBox)
+        Me.Controls.Add(Me.HighlightedItemBox)
         Me.Controls.Add(Me.MainTabs)
         Me.Controls.Add(Me.GridFooter)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmOblaTia"
         Me.Text = "frmOblaTia: OblaTia by Telvenia"
         Me.MainTabs.ResumeLayout(False)
-        Me.DayTab.ResumeLayout(False)
-        Me.DayTab.PerformLayout()
-        Me.EventTab.ResumeLayout(False)
-        Me.EventTab.PerformLayout()
+        Me.QuickInfoTab.ResumeLayout(False)
+        Me.QuickInfoTab.PerformLayout()
+        Me.TrackingInfoTab.ResumeLayout(False)
+        Me.TrackingInfoTab.PerformLayout()
         CType(Me.EventGrid, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.FunctionsTab.ResumeLayout(False)
-        Me.FunctionsTab.PerformLayout()
-        Me.FunctionsGroup.ResumeLayout(False)
-        Me.FunctionsGroup.PerformLayout()
-        Me.ReportTab.ResumeLayout(False)
-        Me.ReportTab.PerformLayout()
-        CType(Me.UpperIncrementsUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LowerIncrementsUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.InputFunctionsGroup.ResumeLayout(False)
-        Me.InputFunctionsGroup.PerformLayout()
-        Me.SetupTab.ResumeLayout(False)
-        Me.SetupTab.PerformLayout()
-        Me.PasswordGroup.ResumeLayout(False)
-        Me.PasswordGroup.PerformLayout()
-        Me.ValidateGroup.ResumeLayout(False)
-        Me.ValidateGroup.PerformLayout()
-        Me.UserFunctionGroup.ResumeLayout(False)
-        Me.UserFunctionGroup.PerformLayout()
-        Me.ThemeGroup.ResumeLayout(False)
-        Me.ThemeGroup.PerformLayout()
-        Me.GraphMenu.ResumeLayout(False)
+        Me.StatusDisplayTab.ResumeLayout(False)
+        Me.StatusDisplayTab.PerformLayout()
+        Me.SettlementStatusGroup.ResumeLayout(False)
+        Me.SettlementStatusGroup.PerformLayout()
+        Me.DisplaySetupTab.ResumeLayout(False)
+        Me.DisplaySetupTab.PerformLayout()
+        CType(Me.RefreshRateUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SpeedWheelUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.WorkWeekGroup.ResumeLayout(False)
+        Me.WorkWeekGroup.PerformLayout()
+        Me.OptionsTab.ResumeLayout(False)
+        Me.OptionsTab.PerformLayout()
+        Me.SettingsGroup.ResumeLayout(False)
+        Me.SettingsGroup.PerformLayout()
+        Me.ServerGroup.ResumeLayout(False)
+        Me.ServerGroup.PerformLayout()
+        Me.AccountGroup.ResumeLayout(False)
+        Me.AccountGroup.PerformLayout()
+        Me.DisplayGroup.ResumeLayout(False)
+        Me.DisplayGroup.PerformLayout()
+        Me.ItemContextMenu.ResumeLayout(False)
         Me.MainCalendar.ResumeLayout(False)
         Me.MainCalendar.PerformLayout()
         Me.ResumeLayout(False)
