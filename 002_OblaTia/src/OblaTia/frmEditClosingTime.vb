@@ -24,7 +24,7 @@ Public Class frmEditClosingTime
         TheCalendarItem.EndDate = TheCalendarItem.StartDate.AddMinutes(_nudTimeDelta.Value)
         Me.Close()
         ' The main view refresh runs after this form has closed.
-        Global.App.DataAccess.DataHost.MainForm.TimerRefresh_Tick(Nothing, Nothing)
+        Global.App.DataAccess.DataHost.MainForm.RefreshIntervalTimer_Tick(Nothing, Nothing)
     End Sub
 
     ''' <summary>

@@ -30,7 +30,6 @@ Partial Public Class frmOblaTia
         Dim strDay As String = ""
         intMonth = MyDate.Month
         intDay = MyDate.Day
-        Dim intYear As String = MyDate.Year
 
         If intMonth >= 10 Then
             strMonth = CStr(intMonth)
@@ -133,8 +132,7 @@ Partial Public Class frmOblaTia
                     End If
                 End If
             Else
-                Dim result As MsgBoxResult
-                result = MsgBox("Only Proform Events can be exported")
+                MsgBox("Only Proform Events can be exported")
             End If
         End If
     End Sub
@@ -201,7 +199,7 @@ Partial Public Class frmOblaTia
 
 #Region "Calendar Events"
 
-    Private Sub OnOffsetSliderScrolled(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollBar.Scroll
+    Private Sub OnSliderScrolled(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollBar.Scroll
         ' The calendar offset is kept at zero or below and the scrollbar holds its negation, so a
         ' scroll value of 5 gives an offset of -5.
         MainCalendar.TimeUnitsOffset = -e.NewValue
@@ -222,7 +220,7 @@ Partial Public Class frmOblaTia
         End Try
     End Sub
 
-    Private Sub OnSliderScrolled(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles MainCalendar.Scroll
+    Private Sub OnCalendarScrolled(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles MainCalendar.Scroll
         If -MainCalendar.TimeUnitsOffset <= ScrollBar.Maximum And -MainCalendar.TimeUnitsOffset >= ScrollBar.Minimum Then
             ScrollBar.Value = -MainCalendar.TimeUnitsOffset
         End If
@@ -231,13 +229,13 @@ Partial Public Class frmOblaTia
     ''' <summary>
     ''' Runs on hover, and updates the information panel only while a selection start exists.
     ''' </summary>
-    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemMouseHover
+    Private Sub OnItemHover(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemMouseHover
         If Not MainCalendar.SelectedElementStart Is Nothing Then
             UpdateScreenInformation(e.Item)
         End If
     End Sub
 
-    Private Sub OnItemHover(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemDeleted
+    Private Sub OnItemDeleted(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemDeleted
     End Sub
 
     Private Sub OnItemClick(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemClick
@@ -252,7 +250,7 @@ Partial Public Class frmOblaTia
         CalendarView.Refresh()
     End Sub
 
-    Private Sub OnItemEditing(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemCreated
+    Private Sub OnItemCreated(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemCreated
     End Sub
 
     Private Sub OpenNewItemEditor(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemCreating
@@ -287,11 +285,11 @@ Partial Public Class frmOblaTia
     ''' <summary>
     ''' Runs on selection, so the information panel follows the selected item.
     ''' </summary>
-    Private Sub OnItemModified(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemSelected
+    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As CalendarItemEventArgs) Handles MainCalendar.ItemSelected
         UpdateScreenInformation(e.Item)
     End Sub
 
-    Public Sub calendar1_LoadItems(ByVal sender As Object, ByVal e As CalendarLoadEventArgs) Handles MainCalendar.LoadItems
+    Public Sub MainCalendar_LoadItems(ByVal sender As Object, ByVal e As CalendarLoadEventArgs) Handles MainCalendar.LoadItems
         ' LoadItems is raised whenever the view range changes, so items are placed again for each
         ' new range.
         PlaceItems()
@@ -314,7 +312,7 @@ Partial Public Class frmOblaTia
             ProFormOperations.Main(ProFormPath)
             IsStartingProForm = False
         Else
-            Dim result As DialogResult = MessageBox.Show("", "", MessageBoxButtons.OK)
+            MessageBox.Show("", "", MessageBoxButtons.OK)
         End If
     End Sub
 
@@ -329,7 +327,7 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Private Sub OnItemOpening(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemTextEditing
+    Private Sub OnItemTextEditing(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemTextEditing
         If Not e.Item.Tag Is Nothing Then
             If Not CallByName(e.Item.Tag, "", CallType.Get) Is Nothing Then
                 ShowAddEditItemForm(e.Item)
@@ -342,7 +340,7 @@ Partial Public Class frmOblaTia
         e.Cancel = True
     End Sub
 
-    Private Sub OnItemRemoving(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemDeleting
+    Private Sub OnItemDeleting(ByVal sender As Object, ByVal e As CalendarItemCancelEventArgs) Handles MainCalendar.ItemDeleting
     End Sub
 
     Private Sub SelectWeekOfDay(ByVal targetDay As DayOfWeek)
@@ -357,10 +355,10 @@ Partial Public Class frmOblaTia
         CalendarView.SelectionStart = Today.Date.AddDays(WorkWeekStartCombo.SelectedItem - targetDay + extraDays)
     End Sub
 
-    Private Sub OnViewIdle(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarView.DoubleClick
+    Private Sub OnViewDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarView.DoubleClick
     End Sub
 
-    Private Sub OnViewMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CalendarView.MouseUp
+    Private Sub OnViewMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CalendarView.MouseUp
     End Sub
 
     Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarView.SelectionChanged
@@ -400,7 +398,6 @@ Partial Public Class frmOblaTia
 
     Private Sub RunSelectedItemTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileMenuItem.Click
         Dim SelItem As CalendarItem
-        Dim MousePos As System.Drawing.Point = Control.MousePosition
         SelItem = MainCalendar.GetSelectedItems().FirstOrDefault()
         If Not SelItem Is Nothing Then
             If Not SelItem.Tag Is Nothing Then
@@ -431,7 +428,7 @@ Partial Public Class frmOblaTia
     End Sub
 
     Private Sub BrowseProformPath(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProformPathButton.Click
-        Dim InitDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & ""
+        Dim InitDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
         ProformPathBox.Text = BrowseFile("", "", InitDir, ProformPathBox.Text)
     End Sub
 
@@ -485,7 +482,7 @@ Partial Public Class frmOblaTia
         RefreshNeededLabel.Visible = False
         ' Runs the refresh tick directly, so the calendar reloads at once instead of waiting for
         ' the next interval.
-        TimerRefresh_Tick(Nothing, Nothing)
+        RefreshIntervalTimer_Tick(Nothing, Nothing)
     End Sub
 
     Private Sub OnSettingsOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsOkButton.Click
@@ -539,95 +536,95 @@ Partial Public Class frmOblaTia
         SettingsGroup.Location = New System.Drawing.Point(6, 189)
     End Sub
 
-    Private Sub SuppressKeyPress01(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ExaminerBox.KeyDown
+    Private Sub ExaminerBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ExaminerBox.KeyDown
         ' The key never reaches the box, so its text cannot be changed from the keyboard.
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress02(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WhoHasBox.KeyDown
+    Private Sub WhoHasBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WhoHasBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress03(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MarketSourceBox.KeyDown
+    Private Sub MarketSourceBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MarketSourceBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress04(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ProductCodeBox.KeyDown
+    Private Sub ProductCodeBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ProductCodeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress05(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PurchaseRefiBox.KeyDown
+    Private Sub PurchaseRefiBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PurchaseRefiBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress06(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BuyerNameBox.KeyDown
+    Private Sub BuyerNameBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BuyerNameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress07(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SellerBox.KeyDown
+    Private Sub SellerBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SellerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress08(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PropertyAddressBox.KeyDown
+    Private Sub PropertyAddressBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PropertyAddressBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress09(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CountyBox.KeyDown
+    Private Sub CountyBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CountyBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress10(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent701NameBox.KeyDown
+    Private Sub Agent701NameBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent701NameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent702NameBox.KeyDown
+    Private Sub Agent702NameBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Agent702NameBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress12(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EscrowerBox.KeyDown
+    Private Sub EscrowerBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EscrowerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress13(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles OfficeBox.KeyDown
+    Private Sub OfficeBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles OfficeBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress14(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SettlementStatusBox.KeyDown
+    Private Sub SettlementStatusBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SettlementStatusBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress15(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirmFileBox.KeyDown
+    Private Sub FirmFileBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirmFileBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress16(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CloserBox.KeyDown
+    Private Sub CloserBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CloserBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress17(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StatusCommentBox.KeyDown
+    Private Sub StatusCommentBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StatusCommentBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress18(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LenderBox.KeyDown
+    Private Sub LenderBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LenderBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress19(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanOfficerBox.KeyDown
+    Private Sub LoanOfficerBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanOfficerBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress20(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanProcessorBox.KeyDown
+    Private Sub LoanProcessorBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LoanProcessorBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
     Private Sub OnKeyPressIgnored(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HighlightedItemBox.KeyDown
     End Sub
 
-    Private Sub SuppressKeyPress21(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemStartBox.KeyDown
+    Private Sub ItemStartBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemStartBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 
-    Private Sub SuppressKeyPress22(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemEndBox.KeyDown
+    Private Sub ItemEndBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemEndBox.KeyDown
         e.SuppressKeyPress = True
     End Sub
 #End Region

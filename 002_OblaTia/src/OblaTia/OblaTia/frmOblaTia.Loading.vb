@@ -559,7 +559,7 @@ Partial Public Class frmOblaTia
         If Not MyClosingTimeChangeCollectionX Is Nothing Then
             For Each ItemClosingTimeChange As MyClosingTimeChange In MyClosingTimeChangeCollectionX
                 ' This appends without checking for duplicates. Callers ask only for ranges not
-                ' yet loaded, and TimerRefresh_Tick clears the list before it reloads.
+                ' yet loaded, and RefreshIntervalTimer_Tick clears the list before it reloads.
                 Me.MyClosingTimeChange.Add(ItemClosingTimeChange)
             Next
         End If
@@ -613,7 +613,7 @@ Partial Public Class frmOblaTia
         End If
     End Sub
 
-    Public Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshIntervalTimer.Tick
+    Public Sub RefreshIntervalTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshIntervalTimer.Tick
         ' The selection is saved first and put back after PlaceItems, so the user stays on the
         ' same days across a refresh.
         Dim SStart As System.DateTime = CalendarView.SelectionStart
