@@ -1,13 +1,7 @@
 Option Compare Text
 
 Imports App
-Imports ProLibrary.A
-Imports Eval3.UI.A
-Imports Eval3.UI
-Imports Eval3
-Imports Eval3.postponeditem
 Imports System.Windows.Forms.Calendar
-Imports OblaTia.Schedule
 
 
 Namespace OblaTia.OblaTia
@@ -54,7 +48,7 @@ Partial Public Class frmOblaTia
         Me.CalendarView.ArrowsSelectedColor = Color.Blue
         Me.CalendarView.DaySelectedBackgroundColor = System.Drawing.Color.LightBlue
         Me.CalendarView.TodayBorderColor = System.Drawing.Color.Green
-        'Make sure focus is on the CalendarMonthView.
+        'Make sure focus is on the CalendarView.
         Me.CalendarView.Select()
         ' Make sure the colors are visible.
         Me.CalendarView.DaySelectedTextColor = Me.CalendarView.ForeColor
@@ -126,13 +120,10 @@ Partial Public Class frmOblaTia
                     .SelectionEnd = Today.Date.AddDays(4)
                 End With
             Case StringTable.B(17533) 'Current Week
-                ' mydow is a String, so the arithmetic below depends on VB converting it back to a
-                ' number.
-                Dim mydow As String = Today.DayOfWeek
                 SelectWeekOfDay(Today.DayOfWeek)
 
             Case StringTable.B(17550) 'Remaining Week
-                Dim mydow As String = Today.DayOfWeek
+                Dim mydow As Integer = Today.DayOfWeek
 
                 With CalendarView
                     ' DayOfWeek counts Sunday as 0, so 6 - mydow is the number of days left up to
@@ -150,7 +141,7 @@ Partial Public Class frmOblaTia
 
         '**** Initialize the NoMatchListBox box
         Dim R As New SettlementStatusClass
-        Dim I As Boolean = False
+        Dim UserListUsed As Boolean = False
         '*** Check the User then the Company settings
         If MyUserSettings.NoMatchList.Count > 0 AndAlso MyUserSettings.NoMatchList(0) > "" Then
             For Each Item In MyUserSettings.NoMatchList
@@ -159,10 +150,10 @@ Partial Public Class frmOblaTia
                     NoMatchListBox.Add(Item.ToString)
                 End If
             Next
-            I = True
+            UserListUsed = True
         End If
 
-        If I = False Then
+        If UserListUsed = False Then
             For Each Item In MyCompanySettings.NoMatchList
                 NoMatchListBox.Add(Item.ToString)
             Next
@@ -174,10 +165,10 @@ Partial Public Class frmOblaTia
         '***** Initialize the Ignore fieldcombo box
         Me.MatchListBox.DataSource = NoMatchItems
 
-        ' IgnoredStatusList is bound to the same NoMatchListBox list that LoadProFormDataRange
+        ' UnmatchedListBox is bound to the same NoMatchListBox list that LoadProFormDataRange
         ' passes as ExcludedList, so changing the ignored statuses changes what later date-range
         ' loads exclude.
-        Me.UnmatchedListBox.DataSource = (NoMatchListBox)
+        Me.UnmatchedListBox.DataSource = NoMatchListBox
 
         With Me.LicenseOblaTia
             .SerialNumber = MyCompanySettings.SerialNumber
@@ -345,13 +336,10 @@ Partial Public Class frmOblaTia
         ' so the numeric form must increase with the date.
         Dim MyNowDateInt As String = FormatDate(System.DateTime.Now.Subtract(New System.TimeSpan(5, 0, 0, 0))) ' subtract 5 days
         Dim MyNowDateIntEnd As String = FormatDate(System.DateTime.Now.Add(New System.TimeSpan(7, 0, 0, 0)))  ' add 7 days
-        Dim MyStartAsDate As DateTime = Now
 
         LoadProFormDataRange(MyNowDateInt, MyNowDateIntEnd)
         GetMoreOblaTiaData(ProFormDatetoDate(MyNowDateInt, StringTable.B(18021)), ProFormDatetoDate(MyNowDateIntEnd, StringTable.B(18038)))
-        Dim MyEndAsDate As DateTime = Now
         PlaceItems()
-        Dim MyEndPlaceAsDate As DateTime = Now
 
 
         MainCalendar.Focus()
@@ -476,7 +464,6 @@ Partial Public Class frmOblaTia
 
             For Each ItemOblaTia As MyCalendarData In CalendarItems
 
-                Dim SP As New MySoftProData
                 Try
                     ' A calendar entry with no firm file, or whose lookup throws, gets Nothing
                     ' here. It still goes through ConvertCalendarItem and into the cache, but
@@ -495,8 +482,7 @@ Partial Public Class frmOblaTia
                 If Not Result Is Nothing Then
                     SetupHelper.ConvertCalendarItem(ItemOblaTia, Result)
 
-                    Dim MySoftProDataXX As New ProFormDataLayer
-                    Result.Entities = MySoftProDataXX.GetEntitiesbyVersion(Result, MyCompanySettings.ProFormVersion)
+                    Result.Entities = IA.GetEntitiesbyVersion(Result, MyCompanySettings.ProFormVersion)
 
                 Else
                     SetupHelper.ConvertCalendarItem(ItemOblaTia, Result)
@@ -516,7 +502,6 @@ Partial Public Class frmOblaTia
         ' widened.
         GetClosingTimeChanges(ProFormDatetoDate(A, StringTable.B(18092)), ProFormDatetoDate(B, StringTable.B(18109)))
 
-        Dim TI As DateTime = Now
         Me.LoadingLabel.Visible = True
         ' A zero start or end means nothing is cached yet. Otherwise the cached range only ever
         ' grows: a lower A or a higher B extends it, and a narrower request leaves it as it was.
@@ -527,11 +512,9 @@ Partial Public Class frmOblaTia
             MySpDataEndDate = B
         End If
         Me.LoadingLabel.Visible = False
-        Dim TE As DateTime = Now
         Dim IA As New ProFormDataLayer
         Dim IB As New MySoftProDataCollection
 
-        Dim C As New SettlementStatusClass
         Dim ExcludedList As List(Of String) = NoMatchListBox
 
         IB = IA.GetByDateRange(MyCompanySettings.ProFormVersion.ToUpper, A, B, ExcludedList)
@@ -541,23 +524,15 @@ Partial Public Class frmOblaTia
 
             MySpData.Add(Item)
         Next
-        Dim t As DateTime = Now
-
-        Dim span As TimeSpan
-        span = TE.Subtract(TI)
-        Dim span2 As TimeSpan
-        span2 = t.Subtract(TE)
 
     End Sub
 
     Public Sub GetClosingTimeChanges(ByVal StartDate As Date, ByVal EndDate As Date)
         Dim ID As New ClosingTimeChangeBLL
-        Dim MyClosingTimeChangeCollectionX As New MyClosingTimeChangeCollection
+        Dim ClosingTimeChanges As MyClosingTimeChangeCollection = ID.GetByDateRange(StartDate, EndDate)
 
-        MyClosingTimeChangeCollectionX = ID.GetByDateRange(StartDate, EndDate)
-
-        If Not MyClosingTimeChangeCollectionX Is Nothing Then
-            For Each ItemClosingTimeChange As MyClosingTimeChange In MyClosingTimeChangeCollectionX
+        If Not ClosingTimeChanges Is Nothing Then
+            For Each ItemClosingTimeChange As MyClosingTimeChange In ClosingTimeChanges
                 ' This appends without checking for duplicates. Callers ask only for ranges not
                 ' yet loaded, and RefreshIntervalTimer_Tick clears the list before it reloads.
                 Me.MyClosingTimeChange.Add(ItemClosingTimeChange)

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms.Calendar
-Imports Eval3.LicensingManager
 
 Namespace OblaTia.OblaTia
 
