@@ -97,7 +97,7 @@ Public Class DialogTests
                                 ' After this tick, so that the closer can dismiss the test's message.
                                 lookup.BeginInvoke(Sub()
                                                        lookup.SubjectBox.Text = "Closing <FileNumb> for <ByrName>"
-                                                       lookup.MessageBox.Text = "Due in [[2+5]] days"
+                                                       lookup.MessageBodyBox.Text = "Due in [[2+5]] days"
                                                        Raise(lookup.FormulaTestButton, "OnClick", EventArgs.Empty)
                                                        Raise(lookup.UseButton, "OnClick", EventArgs.Empty)
                                                    End Sub)

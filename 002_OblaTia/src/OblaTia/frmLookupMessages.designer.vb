@@ -26,7 +26,7 @@ Partial Class frmLookupMessages
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLookupMessages))
         Me.LookupList = New System.Windows.Forms.ListBox
-        Me.MessageBox = New System.Windows.Forms.TextBox
+        Me.MessageBodyBox = New System.Windows.Forms.TextBox
         Me.AddButton = New System.Windows.Forms.Button
         Me.UpdateButton = New System.Windows.Forms.Button
         Me.UseButton = New System.Windows.Forms.Button
@@ -57,15 +57,15 @@ Partial Class frmLookupMessages
         Me.ToolTip.SetToolTip(Me.LookupList, "A series of sentences for the Message or program will pick one of these at random" & _
                 "  and insert it into the message")
         '
-        'MessageBox
+        'MessageBodyBox
         '
-        Me.MessageBox.Location = New System.Drawing.Point(281, 39)
-        Me.MessageBox.Multiline = True
-        Me.MessageBox.Name = "txtMessage"
-        Me.MessageBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.MessageBox.Size = New System.Drawing.Size(363, 147)
-        Me.MessageBox.TabIndex = 3
-        Me.ToolTip.SetToolTip(Me.MessageBox, "Enter the MailMerge Text here, later you will have the option of selected a mail " & _
+        Me.MessageBodyBox.Location = New System.Drawing.Point(281, 39)
+        Me.MessageBodyBox.Multiline = True
+        Me.MessageBodyBox.Name = "txtMessage"
+        Me.MessageBodyBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.MessageBodyBox.Size = New System.Drawing.Size(363, 147)
+        Me.MessageBodyBox.TabIndex = 3
+        Me.ToolTip.SetToolTip(Me.MessageBodyBox, "Enter the MailMerge Text here, later you will have the option of selected a mail " & _
                 "merge document created from this text")
         '
         'AddButton
@@ -251,7 +251,7 @@ Partial Class frmLookupMessages
         Me.Controls.Add(Me.UseButton)
         Me.Controls.Add(Me.UpdateButton)
         Me.Controls.Add(Me.AddButton)
-        Me.Controls.Add(Me.MessageBox)
+        Me.Controls.Add(Me.MessageBodyBox)
         Me.Controls.Add(Me.LookupList)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmLookupMessages"
@@ -261,7 +261,7 @@ Partial Class frmLookupMessages
 
     End Sub
     Friend WithEvents LookupList As System.Windows.Forms.ListBox
-    Friend WithEvents MessageBox As System.Windows.Forms.TextBox
+    Friend WithEvents MessageBodyBox As System.Windows.Forms.TextBox
     Friend WithEvents AddButton As System.Windows.Forms.Button
     Friend WithEvents UpdateButton As System.Windows.Forms.Button
     Friend WithEvents UseButton As System.Windows.Forms.Button

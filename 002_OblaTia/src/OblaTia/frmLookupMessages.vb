@@ -61,7 +61,7 @@ Public Class frmLookupMessages
         ' be overwritten.
         If Not _NewItem Is Nothing Then
             LookupValueBox.Text = NewItem.LookupValue
-            MessageBox.Text = NewItem.EmailMessage
+            MessageBodyBox.Text = NewItem.EmailMessage
             SubjectBox.Text = NewItem.EmailSubject
         End If
 
@@ -71,7 +71,7 @@ Public Class frmLookupMessages
         Dim MyBll As New MessagesBLL
 
         If LookupValueBox.Text.Length > 0 Then
-            MyBll.InsertNew(LookupValueBox.Text, MessageBox.Text, SubjectBox.Text)
+            MyBll.InsertNew(LookupValueBox.Text, MessageBodyBox.Text, SubjectBox.Text)
             ReloadData()
         End If
         ' sub_SetPosition takes a 1-based position, so Count selects the last entry. This runs
@@ -93,7 +93,7 @@ Public Class frmLookupMessages
     End Sub
 
     Private Sub btnUseEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseButton.Click
-        NewItem.EmailMessage = MessageBox.Text
+        NewItem.EmailMessage = MessageBodyBox.Text
         ' The lookup value comes from the selected list entry, while subject and message come from
         ' the boxes, so unsaved edits to those two are returned.
         NewItem.LookupValue = LookupList.Text
@@ -112,7 +112,7 @@ Public Class frmLookupMessages
         Dim curMessages As MyMessages = DirectCast(LookupList.SelectedItem, MyMessages)
         If Not curMessages Is Nothing Then
             Dim id As String = curMessages.ID
-            Dim Results As Boolean = mybll.UpdateByID(id, LookupValueBox.Text, MessageBox.Text, SubjectBox.Text)
+            Dim Results As Boolean = mybll.UpdateByID(id, LookupValueBox.Text, MessageBodyBox.Text, SubjectBox.Text)
         End If
         ReloadData()
         ' SelectedIndex is 0-based and adding 1 converts it. With no selection (-1) this gives 0,
@@ -154,7 +154,7 @@ Public Class frmLookupMessages
 
     Private Sub lbLookupValue_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LookupList.MouseDoubleClick
 
-        NewItem.EmailMessage = MessageBox.Text
+        NewItem.EmailMessage = MessageBodyBox.Text
         NewItem.LookupValue = LookupList.Text
         NewItem.EmailSubject = SubjectBox.Text
 
@@ -171,7 +171,7 @@ Public Class frmLookupMessages
         Try
             If Not LookupList.SelectedItem Is Nothing Then
                 Dim curMessage As MyMessages = DirectCast(LookupList.SelectedItem, MyMessages)
-                MessageBox.Text = curMessage.EmailMessage
+                MessageBodyBox.Text = curMessage.EmailMessage
                 SubjectBox.Text = curMessage.EmailSubject
                 IdBox.Text = curMessage.ID
                 LookupValueBox.Text = curMessage.LookupValue
@@ -200,7 +200,7 @@ Public Class frmLookupMessages
             ' expressions are evaluated on text whose fields are already filled.
             myFilePath = SetupHelper.FillTemplate(SubjectBox.Text, mysoftpro)
             myFilePath = SetupHelper.EvaluateEmbeddedExpression(myFilePath)
-            PxPath = SetupHelper.FillTemplate(MessageBox.Text, mysoftpro)
+            PxPath = SetupHelper.FillTemplate(MessageBodyBox.Text, mysoftpro)
             PxPath = SetupHelper.EvaluateEmbeddedExpression(PxPath)
             MsgBox("Subject = " & myFilePath & vbCrLf & vbCrLf & " Message = " & PxPath, MsgBoxStyle.OkOnly, StringTable.B(39171))
         Else
