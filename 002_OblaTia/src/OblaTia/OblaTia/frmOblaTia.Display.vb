@@ -88,24 +88,23 @@ Partial Public Class frmOblaTia
 
     Private Sub OnTimeScaleChanged(sender As Object, e As EventArgs) Handles CalendarScaleCombo.SelectedIndexChanged
 
-        Dim GetIn As Integer = 0
         ' Converts the current scroll offset to hours while TimeScale still holds the old scale,
         ' with TimeScale read as minutes per unit. An offset of -16 at a 30 minute scale gives 16
         ' * 30 / 60 = 8 hours. This must run before the Select changes the scale.
-        Dim Position As Double = Math.Round(CInt(GetIn - MainCalendar.TimeUnitsOffset) * MainCalendar.TimeScale / 60)
+        Dim Position As Double = Math.Round(CInt(-MainCalendar.TimeUnitsOffset) * MainCalendar.TimeScale / 60)
         Dim Position2 As Integer = Position
 
 
         Select Case CalendarScaleCombo.Text
-            Case CType(My.Resources.ResString21, String)
+            Case My.Resources.ResString21
                 MainCalendar.TimeScale = CalendarTimeScale.SixtyMinutes
-            Case CType(My.Resources.ResString23, String)
+            Case My.Resources.ResString23
                 MainCalendar.TimeScale = CalendarTimeScale.ThirtyMinutes
-            Case CType(My.Resources.ResString25, String)
+            Case My.Resources.ResString25
                 MainCalendar.TimeScale = CalendarTimeScale.FifteenMinutes
-            Case CType(My.Resources.ResString27, String)
+            Case My.Resources.ResString27
                 MainCalendar.TimeScale = CalendarTimeScale.TenMinutes
-            Case CType(My.Resources.ResString29, String)
+            Case My.Resources.ResString29
                 MainCalendar.TimeScale = CalendarTimeScale.FiveMinutes
         End Select
 

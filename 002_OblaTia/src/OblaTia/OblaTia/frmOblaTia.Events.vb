@@ -723,10 +723,9 @@ Partial Public Class frmOblaTia
             ' added to the other list before it is removed from this one.
             NoMatchListBox.Add(MatchListBox.SelectedItem)
             RefreshNoMatchList()
-            Dim xx As Boolean
             ' Remove must run before RefreshMatchList, because rebinding MatchListBox changes its
             ' SelectedItem and the wrong entry would be removed.
-            xx = NoMatchItems.Remove(MatchListBox.SelectedItem)
+            NoMatchItems.Remove(MatchListBox.SelectedItem)
             RefreshMatchList()
 
             RefreshNeededLabel.Visible = True
@@ -742,10 +741,9 @@ Partial Public Class frmOblaTia
         If Not UnmatchedListBox.SelectedItem Is Nothing Then
             NoMatchItems.Add(UnmatchedListBox.SelectedItem)
             RefreshMatchList()
-            Dim xx As Boolean
             ' Removal happens before RefreshNoMatchList for the same reason: rebinding
             ' UnmatchedListBox changes its SelectedItem.
-            xx = NoMatchListBox.Remove(UnmatchedListBox.SelectedItem)
+            NoMatchListBox.Remove(UnmatchedListBox.SelectedItem)
             RefreshNoMatchList()
 
             RefreshNeededLabel.Visible = True
