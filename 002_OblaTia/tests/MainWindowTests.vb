@@ -56,10 +56,14 @@ Public Class MainWindowTests
     Public Sub SelectingAnItemFillsTheDetailBoxes()
         NewSharedDirectory()
         Dim main As frmOblaTia = NewLoadedMainWindow()
-        NewClosing(main)
+        Dim closing As MySoftProData = NewClosing(main)
+        closing.LoanOfcr = "Olly Officer"
+        closing.LoanPrcr = "Pat Processor"
         main.PlaceItems()
         Raise(main.MainCalendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 120, 0))
         Assert.Equal("Bea Buyer", main.BuyerNameBox.Text)
+        Assert.Equal("Olly Officer", main.LoanOfficerBox.Text)
+        Assert.Equal("Pat Processor", main.LoanProcessorBox.Text)
         Assert.Equal("Sam Seller", main.SellerBox.Text)
         Assert.Equal("F-100", main.FirmFileBox.Text)
         Assert.Equal("F-100 closing", main.HighlightedItemBox.Text)

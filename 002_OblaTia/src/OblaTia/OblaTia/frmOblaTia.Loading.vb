@@ -392,7 +392,7 @@ Partial Public Class frmOblaTia
                     Me.CountyBox.Text = OneMySftPro.County
                     Me.LenderBox.Text = OneMySftPro.LenName
                     Me.LoanProcessorBox.Text = OneMySftPro.LoanPrcr
-                    Me.LoanOfficerBox.Text = OneMySftPro.LoanPrcr
+                    Me.LoanOfficerBox.Text = OneMySftPro.LoanOfcr
                     Me.StatusCommentBox.Text = OneMySftPro.StatCmt
                     Me.ExaminerBox.Text = OneMySftPro.Examiner
                     Me.MarketSourceBox.Text = OneMySftPro.MktSourc
