@@ -63,11 +63,6 @@ Partial Public Class frmOblaTia
     Friend WithEvents CalendarScaleCombo As System.Windows.Forms.ComboBox
     Friend WithEvents SaveSettingsButton As System.Windows.Forms.Button
     Friend WithEvents RestartLabel As System.Windows.Forms.Label
-    ''' <summary>
-    ''' This field has the same name as the inherited Form.DecreaseOffsetButton property and hides it inside
-    ''' this class. Plain "DecreaseOffsetButton" here means this Button field. Reach the form's Escape-key
-    ''' button setting through MyBase.DecreaseOffsetButton.
-    ''' </summary>
     Friend WithEvents DecreaseOffsetButton As System.Windows.Forms.Button
     Friend WithEvents IncreaseOffsetButton As System.Windows.Forms.Button
     Friend WithEvents InfoLabel2 As System.Windows.Forms.Label
